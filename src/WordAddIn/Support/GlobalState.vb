@@ -1,0 +1,18 @@
+Imports Word实用工具箱
+Namespace Global.WordAddIn.Support
+    Friend Module GlobalState
+        Public IsEnabled As Boolean
+        Public RetryCount As Integer
+        Public TimeoutSeconds As Integer
+
+        Public Declare Ansi Function SetForegroundWindow Lib "user32.dll" (ByVal hwnd As Integer) As Integer
+
+        Public DefaultLevel As Integer = 5
+        ''' <summary>
+        ''' Read once, when the module is first used, so the add-in's Application object must
+        ''' already exist by then.
+        ''' </summary>
+        Public WordApplication As Microsoft.Office.Interop.Word.Application = AddInHost.AddInContext.ThisAddIn.Application
+        Public ApiWindow As API.Window = New API.Window()
+    End Module
+End Namespace

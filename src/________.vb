@@ -1,0 +1,99 @@
+Imports Word = Microsoft.Office.Interop.Word
+Imports Microsoft.Office.Interop.Word
+Imports Resources2
+Imports WordAddIn.Support
+Public Class 章节标题批量设置
+
+    Public Sub New()
+        InitializeComponent()
+        AddHandler 确定.Click, AddressOf 确定_Click
+    End Sub
+
+    Private Sub 章节标题批量设置_Checkedged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一章.CheckedChanged
+        ' Checked and Indeterminate both enable the matching style list; only Unchecked disables
+        ' it.
+        If 第一章.CheckState <> 0 Then
+            ComboBox1.Enabled = True
+        Else
+            ComboBox1.Enabled = False
+        End If
+    End Sub
+
+    Private Sub 章节标题批量设置_Checkedged节(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一节.CheckedChanged
+        If 第一节.CheckState <> 0 Then
+            ComboBox2.Enabled = True
+        Else
+            ComboBox2.Enabled = False
+        End If
+    End Sub
+
+    Private Sub 章节标题批量设置_Checkedged_概要(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 一.CheckedChanged
+        If 一.CheckState <> 0 Then
+            ComboBox3.Enabled = True
+        Else
+            ComboBox3.Enabled = False
+        End If
+    End Sub
+    Private Sub 章节标题批量设置_Checkedged_概要1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
+        If CheckBox4.CheckState <> 0 Then
+            ComboBox4.Enabled = True
+        Else
+            ComboBox4.Enabled = False
+        End If
+    End Sub
+    Private Sub 章节标题批量设置_Checkedged_概要2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
+        If CheckBox5.CheckState <> 0 Then
+            ComboBox5.Enabled = True
+        Else
+            ComboBox5.Enabled = False
+        End If
+    End Sub
+    Private Sub 章节标题批量设置_Checkedged_概要3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
+        If CheckBox6.CheckState <> 0 Then
+            ComboBox6.Enabled = True
+        Else
+            ComboBox6.Enabled = False
+        End If
+    End Sub
+
+    Private Sub 取消_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 取消.Click
+        Me.Close()
+    End Sub
+
+    Private Sub 章节标题批量设置_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Turns Word redrawing back on while the dialog is open, since the table-of-contents
+        ' button switches it off.
+        GlobalState.WordApplication.ScreenUpdating = True
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim 目录最大层级 As String = 目录级别.Text
+        Dim isNumResult As Boolean = IsNumeric(目录最大层级)
+        ' A bare number is turned into a range from that number to itself; other text, including a
+        ' blank box, is passed on unchanged.
+        If isNumResult = True Then
+            目录最大层级 = 目录最大层级 & StringTable.GetString(6800) & 目录最大层级
+        End If
+        GlobalState.WordApplication.ScreenUpdating = False
+        GlobalState.WordApplication.Run(StringTable.GetString(11618))
+        ' InsertAfter widens the selection to take in the new text, so the field update below
+        ' reaches what was just inserted.
+        GlobalState.WordApplication.Selection.InsertAfter(StringTable.GetString(11654) & 目录最大层级)
+        GlobalState.WordApplication.Selection.Fields.Update()
+        GlobalState.WordApplication.ScreenUpdating = True
+    End Sub
+
+    Public Sub my置顶(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 置顶.Click
+
+        ' The button caption is the only record of the on-top state, so it must start as the same
+        ' text the designer gives it.
+        If 置顶.Text = StringTable.GetString(4428) Then
+            置顶.Text = StringTable.GetString(4848)
+            Me.TopMost = True
+
+        Else
+            置顶.Text = StringTable.GetString(4428)
+            Me.TopMost = False
+        End If
+    End Sub
+End Class
