@@ -36,6 +36,8 @@ Partial Public Class Ribbon1
 
     Friend WithEvents 无空行粘贴 As RibbonButton
 
+    Friend WithEvents 全文去除域和超链接 As RibbonButton
+
     Friend WithEvents 清除格式 As RibbonButton
 
     Friend WithEvents 选定段落增加大写编号 As RibbonButton

@@ -1,6 +1,11 @@
 Partial Public Class Ribbon1
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
+    Public Sub New()
+        MyBase.New(AddInHost.AddInContext.ApplicationFactory.GetRibbonFactory())
+        BuildRibbonControls()
+    End Sub
+
     ''' <summary>
     ''' WithEvents lets methods with a Handles clause receive these controls' events. Renaming a
     ''' field means changing every Handles clause that names it, or compilation fails.
