@@ -1,0 +1,16 @@
+Imports Microsoft.Office.Tools.Ribbon
+
+Public Class StartTests
+    <Fact>
+    Public Sub AddInLoadsThroughTheHostAndBuildsItsRibbon()
+        Assert.Same(Host.Session.AddIn, AddInHost.AddInContext.ThisAddIn)
+        Dim ribbon = AddInHost.AddInContext.RibbonWrapper.Ribbon1
+        Assert.Same(Host.Session.Application, AddInHost.AddInContext.ThisAddIn.Application)
+        Assert.Same(Host.Session.Ribbons.Single(), ribbon)
+        Dim outline As String = Host.Session.Outline()
+        Assert.Equal(1, ribbon.Tabs.Count)
+        Assert.Equal({"Group8", "Group10", "Group2", "Group3", "Group4", "Group5", "Group9", "Group6", "Group7", "Group1"}, ribbon.WordTab.Groups.Select(Function(g) Host.Session.ControlName(g)).ToArray())
+        Assert.Contains("  Group8 [launcher]" & vbLf & "    查找替换" & vbLf, outline)
+        Assert.Same(ribbon.软件注册, ribbon.Group1.Items.Single())
+    End Sub
+End Class

@@ -1,0 +1,63 @@
+Imports Word = Microsoft.Office.Interop.Word
+
+' One Word, many documents: the add-in's modules read the Word application once, so all tests share
+' the one host session, and each test opens its own document in it.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Host
+    Private _session As WordHost.HostSession
+
+    ''' <summary>The add-in loaded once through the host's sequence.</summary>
+    Public ReadOnly Property Session As WordHost.HostSession
+        Get
+            If _session Is Nothing Then _session = WordHost.HostSession.Load(Nothing)
+            Return _session
+        End Get
+    End Property
+
+    ''' <summary>Writes the lines as a document file in a new folder and opens it; it becomes the active document.</summary>
+    Public Function OpenDocument(ParamArray lines As String()) As Word.Document
+        Dim path As String = IO.Path.Combine(NewFolder(), "doc.docx")
+        IO.File.WriteAllText(path, String.Join(vbLf, lines) & vbLf)
+        Return Session.Application.Documents.Open(path)
+    End Function
+
+    Public Function NewFolder() As String
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "wordtests", Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    ''' <summary>Clicks a control (or types "Field=text") as Word does; modal dialogs it opens go to answer
+    ''' (Nothing: closed with their default). Returns the texts of the dialogs shown.</summary>
+    Public Function Click(ByVal spec As String, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
+        Return Dialogs.Run(Sub() Session.Run(spec), answer)
+    End Function
+End Module
+
+Public Module Dialogs
+    ''' <summary>Runs action; each modal dialog (MsgBox, InputBox, ShowDialog) it opens is handed to answer on
+    ''' a WinForms timer, or closed with its default answer. Returns what the dialogs showed.</summary>
+    Public Function Run(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim seen As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
+                                       shown.Add(f.Text & ": " & String.Join(" | ", WordHost.DialogPrinter.TextsOf(f)))
+                                       If answer IsNot Nothing Then answer(f)
+                                       If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = If(f.AcceptButton IsNot Nothing AndAlso f.AcceptButton.DialogResult <> DialogResult.None, f.AcceptButton.DialogResult, DialogResult.OK)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return shown
+    End Function
+End Module
