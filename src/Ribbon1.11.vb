@@ -423,4 +423,67 @@ KKK1:
         _wordApp.ActiveDocument.Range(lEnd1, _wordApp.Selection.End).Font.Superscript = 1
 
     End Sub
+    Private Sub OutlineLevelsToHeadings(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 大纲级别转标题.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        For Each para As word.Paragraph In _wordApp.ActiveDocument.Paragraphs
+            ' Outline level n (1 to 9) takes 标题 n, whose built-in style number is -1 - n; body text stays.
+            If para.OutlineLevel < word.WdOutlineLevel.wdOutlineLevelBodyText Then para.Style = -1 - para.OutlineLevel
+        Next
+    End Sub
+
+    Private Sub PasteSkippingBlankLines(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 无空行粘贴.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim 起点 As Integer = _wordApp.Selection.Start
+        _wordApp.Selection.Paste()
+        删除空段落(_wordApp.ActiveDocument.Range(起点, _wordApp.Selection.End))
+    End Sub
+
+    Private Sub DeleteBlankParagraphs(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button14.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        删除空段落(_wordApp.ActiveDocument.Content)
+    End Sub
+
+    Public Sub 删除空段落(ByVal rng As word.Range)
+        With rng.Find
+            .ClearFormatting()
+            .Replacement.ClearFormatting()
+            ' A run of paragraph marks becomes one, so the empty paragraphs between them go.
+            .Text = "^13{2,}"
+            .Replacement.Text = "^p"
+            .MatchWildcards = True
+            .Wrap = word.WdFindWrap.wdFindStop
+            .Execute(Replace:=word.WdReplace.wdReplaceAll)
+        End With
+    End Sub
+
+    Private Sub DeleteHeaderFromParagraphGroup(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button15.Click
+        ClearHeaderClick(sender, e)
+    End Sub
+
+    Private Sub AddLowerCaseNumbers(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button16.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim n As Integer = 0
+        ' Each selected paragraph gets the next lower-case letter: "a、", "b、", ...
+        For Each tt As word.Paragraph In _wordApp.Selection.Paragraphs
+            n += 1
+            tt.Range.InsertBefore(ChrW(AscW("a") + n - 1) & "、")
+        Next
+    End Sub
+
+    Private Sub StartGalleryTool(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Gallery1.Click
+        ' The clicked item's Tag names the program to start.
+        Process.Start(Gallery1.SelectedItem.Tag)
+    End Sub
+
+    Private Sub RunProgressTestSimple(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button9.Click
+        进度条函数测试简单版()
+    End Sub
+
+    Private Sub RunProgressTestPro(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button10.Click
+        进度条函数测试专业版()
+    End Sub
+
+    Private Sub RunProgressTestPro02(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button12.Click
+        进度条函数测试专业版02()
+    End Sub
 End Class

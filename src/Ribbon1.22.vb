@@ -115,4 +115,92 @@ Partial Public Class Ribbon1
         End If
     End Sub
 
+    Private Sub InsertPicturesAtSelection(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 批量插入图片.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim ofd As New OpenFileDialog With {.Multiselect = True, .Filter = "图片|*.jpg;*.jpeg;*.png;*.bmp;*.gif;*.tif"}
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
+        ' Each picture goes in at the cursor, in the order chosen, one a paragraph.
+        For Each f In ofd.FileNames
+            _wordApp.Selection.InlineShapes.AddPicture(f)
+            _wordApp.Selection.TypeParagraph()
+        Next
+    End Sub
+
+    Private Sub AdjustPictureBrightnessContrast(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 图片亮度对比度调整.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        ' Both values run from 0 to 1, and 0.5 is the picture as it came. An empty reply exits.
+        Dim 亮度 As String = InputBox("请输入亮度(0-1)", "图片亮度对比度调整", 0.5)
+        If 亮度 = "" Then Exit Sub
+        Dim 对比度 As String = InputBox("请输入对比度(0-1)", "图片亮度对比度调整", 0.5)
+        If 对比度 = "" Then Exit Sub
+        For Each ils As Word.InlineShape In _wordApp.Selection.InlineShapes
+            ils.PictureFormat.Brightness = CSng(亮度)
+            ils.PictureFormat.Contrast = CSng(对比度)
+        Next
+    End Sub
+
+    Private Sub SetSelectedImagesWidth(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 批量设定选定区域图片宽度.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim ratio As Double
+        ' Entering 0 or nothing exits. Height follows the saved ratio, as in 全文图片自动调整宽度.
+        Dim 宽度 As Double = Val(InputBox("请输入图片宽度(磅)", "批量设定选定区域图片宽度", 425.25))
+        If 宽度 = 0 Then Exit Sub
+        For Each ils As Word.InlineShape In _wordApp.Selection.InlineShapes
+            ratio = ils.Height / ils.Width
+            ils.Width = 宽度
+            ils.Height = ratio * ils.Width
+        Next
+    End Sub
+
+    Private Sub UngroupPictures(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 图片去除组合.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        ' Counted down, since ungrouping changes the shapes after the group.
+        For i As Integer = _wordApp.ActiveDocument.Shapes.Count To 1 Step -1
+            If _wordApp.ActiveDocument.Shapes(i).Type = Microsoft.Office.Core.MsoShapeType.msoGroup Then _wordApp.ActiveDocument.Shapes(i).Ungroup()
+        Next
+    End Sub
+
+    Private Sub DeleteNonPictureShapes(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 删除非图片图形元素.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        For i As Integer = _wordApp.ActiveDocument.Shapes.Count To 1 Step -1
+            With _wordApp.ActiveDocument.Shapes(i)
+                If .Type <> Microsoft.Office.Core.MsoShapeType.msoPicture And .Type <> Microsoft.Office.Core.MsoShapeType.msoLinkedPicture Then .Delete()
+            End With
+        Next
+    End Sub
+
+    Private Sub TransposeTable(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格行列转置.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim 原表 As Word.Table = _wordApp.Selection.Tables(1)
+        Dim 行数 As Integer = 原表.Rows.Count, 列数 As Integer = 原表.Columns.Count
+        Dim 内容(行数, 列数) As String
+        For i As Integer = 1 To 行数
+            For j As Integer = 1 To 列数
+                ' A cell's text ends with the end-of-cell mark (vbCr and Chr(7)), which is cut off.
+                内容(i, j) = Left(原表.Cell(i, j).Range.Text, Len(原表.Cell(i, j).Range.Text) - 2)
+            Next
+        Next
+        ' The new table takes the old one's place, with row i of the old one as its column i.
+        Dim 位置 As Word.Range = 原表.Range
+        原表.Delete()
+        Dim 新表 As Word.Table = _wordApp.ActiveDocument.Tables.Add(位置, 列数, 行数)
+        For i As Integer = 1 To 行数
+            For j As Integer = 1 To 列数
+                新表.Cell(j, i).Range.Text = 内容(i, j)
+            Next
+        Next
+    End Sub
+
+    Private Sub DeleteBlankPages(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 删除空白页.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim 页 As Word.Range
+        ' Counted down, so deleting a page leaves the numbers of the pages before it as they were.
+        For i As Integer = _wordApp.ActiveDocument.Content.ComputeStatistics(Word.WdStatistic.wdStatisticPages) To 1 Step -1
+            页 = 选定页内容(i)
+            ' A blank last page also takes the break before it, which is what makes it a page.
+            If 页.End = _wordApp.ActiveDocument.Content.End Then 页.MoveStart(Word.WdUnits.wdCharacter, -1)
+            If Trim(Replace(Replace(页.Text, vbCr, ""), Chr(12), "")) = "" Then 页.Delete()
+        Next
+    End Sub
+
 End Class

@@ -5,7 +5,7 @@ Imports System.Windows
 
 Public Class 软件注册
 
-    Private toolkit As WordToolkit
+    Private toolkit As New WordToolkit
 
     Private Sub 软件注册_Load(sender As Object, e As EventArgs) Handles Me.Load
         changshi()
