@@ -66,3 +66,10 @@ Namespace Global.WordAddIn.Support
         End Class
     End Module
 End Namespace
+
+Partial Public Class Ribbon1
+    Private Sub ShowRegistration(sender As Object, e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 软件注册.Click ' PLACEHOLDER for issue 3 (as in Ribbon1.7)
+        Dim 窗 As New 软件注册
+        窗.ShowDialog()
+    End Sub
+End Class

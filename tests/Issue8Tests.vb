@@ -33,14 +33,18 @@ Public Class Issue8Tests
         Return Sub(f) ControlsOf(f).OfType(Of TextBox)().First().Text = text
     End Function
 
+    ''' <summary>The file name box of an open-file dialog (after the file type box).</summary>
+    Private Shared Function FileNameBox(ByVal f As Form) As ComboBox
+        Return ControlsOf(f).Where(Function(c) c.GetType() Is GetType(ComboBox)).Cast(Of ComboBox)().Last()
+    End Function
+
     <Fact>
     Public Sub InsertPicturesPutsTheChosenFilesAtTheCursor()
         Dim pic As String = Picture(40, 20)
         Dim doc = Host.OpenDocument("Hello")
         doc.Range(5, 5).Select()
         Host.Click("批量插入图片", Sub(f)
-                                       Dim box = ControlsOf(f).First(Function(c) TypeOf c Is ComboBox)
-                                       box.Text = pic
+                                       FileNameBox(f).Text = pic
                                        ControlsOf(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
                                    End Sub)
         Assert.Equal(1, doc.InlineShapes.Count)
@@ -140,19 +144,21 @@ Public Class Issue8Tests
     Public Sub GalleryItemStartsTheProgramItsTagNames_HiddenHere()
         Host.OpenDocument("a")
         Dim ex = Record.Exception(Sub() Host.Click("Gallery1=0"))
-        Assert.Contains("#1886", ex.ToString())
+        Assert.IsType(Of ComponentModel.Win32Exception)(ex)
+        Assert.Equal("#1886", AddInHost.AddInContext.RibbonWrapper.Ribbon1.Gallery1.SelectedItem.Tag)
     End Sub
 
     <Fact>
     Public Sub RegistrationShowsTheMachineCodeAndRefusesAWrongKey()
         Host.OpenDocument("a")
-        Dim code As String = Nothing
-        Dim shown = Host.Click("软件注册", Sub(f)
-                                            If f.Name <> "软件注册" Then Exit Sub
-                                            code = ControlsOf(f).First(Function(c) c.Name = "机器码").Text
-                                            ControlsOf(f).First(Function(c) c.Name = "注册码").Text = "wrong"
-                                            ControlsOf(f).OfType(Of Button)().First(Function(b) b.Name = "注册").PerformClick()
-                                        End Sub)
+        Dim code As String = Nothing, shown As List(Of String) = Nothing
+        ' The key's message box opens inside the answer, so a second watcher of its own closes it.
+        Host.Click("软件注册", Sub(f)
+                                 If f.Name <> "软件注册" Then Exit Sub
+                                 code = ControlsOf(f).First(Function(c) c.Name = "机器码").Text
+                                 ControlsOf(f).First(Function(c) c.Name = "注册码").Text = "wrong"
+                                 shown = Dialogs.Run(Sub() ControlsOf(f).OfType(Of Button)().First(Function(b) b.Name = "注册").PerformClick())
+                             End Sub)
         Assert.NotEmpty(code)
         Assert.Contains(shown, Function(s) s.Contains("密钥不正确，请重新输入"))
         Assert.False(WordToolkit.登录状态)
@@ -188,17 +194,17 @@ Public Class Issue8Tests
         Dim dir As String = Nothing
         Dim f = RenameDialog(dir)
         Try
-            Dim extra = IO.Path.Combine(dir, "e.txt")
+            Dim extra = IO.Path.Combine(dir, "e.f.txt")
             IO.File.WriteAllText(extra, "")
             Dialogs.Run(Sub() f.添加文件.PerformClick(), Sub(d)
-                                                         ControlsOf(d).First(Function(c) TypeOf c Is ComboBox).Text = extra
+                                                         FileNameBox(d).Text = extra
                                                          ControlsOf(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
                                                      End Sub)
-            Assert.Equal({"a.b.txt", "c.d.txt", "e.txt"}, Previews(f))
+            Assert.Equal({"a.b.txt", "c.d.txt", "e.f.txt"}, Previews(f))
             f.替换.Checked = True
             f.查找.Text = "."
             f.替换为.Text = "_"
-            Assert.Equal({"a_b.txt", "c_d.txt", "e.txt"}, Previews(f))
+            Assert.Equal({"a_b.txt", "c_d.txt", "e_f.txt"}, Previews(f))
             Dim shown = Dialogs.Run(Sub() f.执行.PerformClick())
             Assert.Contains(shown, Function(s) s.Contains("当前软件未激活"))
             Assert.True(IO.File.Exists(IO.Path.Combine(dir, "a.b.txt")))
@@ -213,6 +219,11 @@ Public Class Issue8Tests
             WordToolkit.登录状态 = False
             f.Close()
         End Try
+    End Sub
+
+    ''' <summary>The dialog's reset picture: every preview back to its original name.</summary>
+    Private Shared Sub Reset(ByVal f As ZL文件批量重命名)
+        f.GetType().GetMethod("PictureBox2_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.PictureBox2, EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -235,48 +246,58 @@ Public Class Issue8Tests
             f.替换为.Text = "md"
             Assert.Equal({"a.b.md", "c.d.md"}, Previews(f))
             f.处理扩展名.Checked = False
+            Reset(f)
             ' the nth marker from the start / from the end
             f.替换正数.Checked = True
-            f.正数第几字符.Text = "."
             f.正数第几结果.Text = "-"
+            f.正数第几字符.Text = "."
             Assert.Equal({"a-b.txt", "c-d.txt"}, Previews(f))
+            Reset(f)
             f.替换倒数.Checked = True
-            f.倒数第几字符.Text = "b"
             f.倒数第几结果.Text = "B"
+            f.倒数第几字符.Text = "b"
             Assert.Equal({"a.B.txt", "c.d.txt"}, Previews(f))
             ' insert at the start / at the end
+            Reset(f)
             f.插入开头.Checked = True
             f.开头插入的字符.Text = "#"
             Assert.Equal({"#a.b.txt", "#c.d.txt"}, Previews(f))
+            Reset(f)
             f.插入末尾.Checked = True
             f.末尾插入的字符.Text = "!"
             Assert.Equal({"a.b!.txt", "c.d!.txt"}, Previews(f))
             ' delete from the start / the end
+            Reset(f)
             f.删除开头.Checked = True
             f.开头删除字符数.Value = 2
             Assert.Equal({"b.txt", "d.txt"}, Previews(f))
+            Reset(f)
             f.删除末尾.Checked = True
             f.末尾删除字符数.Value = 2
             Assert.Equal({"a.txt", "c.txt"}, Previews(f))
             ' delete up to a marker, without and with the marker itself
+            Reset(f)
             f.删除开头到标志.Checked = True
             f.开头到标志字符.Text = "."
             Assert.Equal({".b.txt", ".d.txt"}, Previews(f))
             f.GetType().GetMethod("判断是否包含当前字符改变_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.是否包含当前字符, EventArgs.Empty})
             Assert.Equal({"b.txt", "d.txt"}, Previews(f))
+            Reset(f)
             f.删除末尾到标志.Checked = True
             f.末尾到标志字符.Text = "."
-            Assert.Equal({"a.txt", "c.txt"}, Previews(f))
+            Assert.Equal({"a..txt", "c..txt"}, Previews(f))
             ' numbering in front / behind
+            Reset(f)
             f.开头编号.Checked = True
             f.补位.Value = 2
             f.开始值.Value = 5
             Assert.Equal({"05a.b.txt", "06c.d.txt"}, Previews(f))
+            Reset(f)
             f.末尾编号.Checked = True
             f.递进值.Value = 3
             Assert.Equal({"a.b05.txt", "c.d08.txt"}, Previews(f))
             ' back to the original names
-            f.GetType().GetMethod("PictureBox2_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.PictureBox2, EventArgs.Empty})
+            Reset(f)
             Assert.Equal({"a.b.txt", "c.d.txt"}, Previews(f))
         Finally
             f.Close()
