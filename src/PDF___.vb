@@ -328,10 +328,11 @@ Public Class PDF分割器
         分割范围 = 正则表达式.Replace(分割范围, "")
 
 
-        正则表达式 = New System.Text.RegularExpressions.Regex("eval\(0&,\!\((\d+)<=@page&&(\d+)<=@page\)\)")
+        ' The delete rule, as left by the line above (no "," or "<"): keep 1 to $1 and $2 to the end.
+        正则表达式 = New System.Text.RegularExpressions.Regex("eval\(0&\!\((\d+)=@page&&(\d+)=@page\)\)")
 
 
-        分割范围 = 正则表达式.Replace(分割范围, "<=@page&&")
+        分割范围 = 正则表达式.Replace(分割范围, "1-$1<=@page&&$2-" & 源文档页数)
 
 
         正则表达式 = New System.Text.RegularExpressions.Regex("\d+\-\d+")

@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 Imports System.Text.RegularExpressions
 Public Class PDF加页码0
     Private 置顶前的颜色 As System.Drawing.Color
-    Private Sub PDF加页码_Load(sender As Object, e As EventArgs)
+    Private Sub PDF加页码_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim 字体集合 As New SortedDictionary(Of String, String)
         Dim installedFonts As New InstalledFontCollection
         '枚举并列出所有可用字体
@@ -136,7 +136,7 @@ Public Class PDF加页码0
 
             Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
             ' FONT is only a file name, as returned by getFontFileName.
-            Dim bf As BaseFont = BaseFont.CreateFont("c:\windows\fonts\" + FONT, BaseFont.IDENTITY_H, BaseFont.NOT_EMBEDDED)
+            Dim bf As BaseFont = BaseFont.CreateFont(System.Environment.GetEnvironmentVariable("windir") & "\Fonts\" + FONT, BaseFont.IDENTITY_H, BaseFont.NOT_EMBEDDED)
 
             Dim pdfFont As iTextSharp.text.Font
 
@@ -153,7 +153,7 @@ Public Class PDF加页码0
 
             ' CSng throws on non-numeric size text. A style other than the three listed stays
             ' Regular.
-            pdfFont = New iTextSharp.text.Font(bf, CSng(字体大小框.Text), 好字体类型, New iTextSharp.text.Color(CInt(color.BackColor.R), CInt(color.BackColor.G), CInt(color.BackColor.B)))
+            pdfFont = New iTextSharp.text.Font(bf, CSng(字体大小框.Text), 好字体类型, New iTextSharp.text.BaseColor(CInt(color.BackColor.R), CInt(color.BackColor.G), CInt(color.BackColor.B)))
 
 
             Dim cb As PdfContentByte

@@ -197,6 +197,24 @@ Public Class PDF合并工具
         End If
     End Sub
 
+    '合并: every row of the grid, as the columns stand, into one PDF beside the first file
+    Private Sub 合并_Click(sender As Object, e As EventArgs)
+        Dim cols As Integer = DataGridView1.Columns.Count
+        Dim files(DataGridView1.Rows.Count - 2, cols - 1) As String
+        For i = 0 To DataGridView1.Rows.Count - 2
+            For j = 0 To cols - 1
+                files(i, j) = DataGridView1.Rows(i).Cells(j).Value
+            Next
+        Next
+        Dim pdfpath As String = files(0, 0)
+        Dim pdfpath_c As String = System.IO.Directory.GetParent(pdfpath).ToString & "\" & System.IO.Path.GetFileNameWithoutExtension(pdfpath) & "-合并.pdf"
+        If MergePdfFiles(files, pdfpath_c, 智能加页.Checked, cols) Then
+            MsgBox("合并完成：" & pdfpath_c)
+        Else
+            MsgBox("合并失败！")
+        End If
+    End Sub
+
     Private Sub 智能加页_CheckedChanged(sender As Object, e As EventArgs)
     End Sub
 
@@ -416,10 +434,10 @@ Public Class PDF合并工具
                     Dim page_count_Regex_tilde As Regex = New Regex("~")
                     Page_End_txt = page_count_Regex_tilde.Replace(Page_End_txt, "")
 
-                    Dim page_count_Regex_hyphen As Regex = New Regex("\-")
-                    ' Hyphens separate ranges here, and each range is read below as "start,end".
-                    ' For example, "1,3-5,j" on 10 pages gives pages 1 to 3, then 5 to 10. A piece
-                    ' with digits but no comma throws on index (1), and the function returns
+                    Dim page_count_Regex_hyphen As Regex = New Regex(",")
+                    ' Commas separate ranges here, and each range is read below as "start-end".
+                    ' For example, "1-3,5-j" on 10 pages gives pages 1 to 3, then 5 to 10. A piece
+                    ' with digits but no hyphen throws on index (1), and the function returns
                     ' False.
                     Page_End_txt = page_count_Regex_hyphen.Replace(Page_End_txt, "|")
 
@@ -436,7 +454,7 @@ Public Class PDF合并工具
                             tmpValue(tmp_count) = page_end_string
                             tmp_count = tmp_count + 1
                         Else
-                            For Master_Page_Match_num = CInt(Split(page_end_string, ",")(0)) To CInt(Split(page_end_string, ",")(1))
+                            For Master_Page_Match_num = CInt(Split(page_end_string, "-")(0)) To CInt(Split(page_end_string, "-")(1))
                                 ReDim Preserve tmpValue(tmp_count)
                                 tmpValue(tmp_count) = CStr(Master_Page_Match_num)
                                 tmp_count = tmp_count + 1
@@ -446,7 +464,7 @@ Public Class PDF合并工具
 
                     ' The whole page selection repeats once for each copy.
                     For copy_num As Integer = 1 To Page_Start_txt
-                        For Each str In tmpValue
+                        For Each str As String In tmpValue
                             ' A rotation of 90 or 270 in the row swaps the page's width and
                             ' height.
                             If _inputFiles(intCount, 5) = 90 Or _inputFiles(intCount, 5) = 270 Then

@@ -123,6 +123,16 @@ Partial Public Class Ribbon1
         frm.Show()
     End Sub
 
+    Private Sub ShowPdfSplitForm(sender As Object, e As RibbonControlEventArgs) Handles PDF分割.Click
+        Dim frm As New PDF分割器
+        frm.Show()
+    End Sub
+
+    Private Sub ShowPdfMergeForm(sender As Object, e As RibbonControlEventArgs) Handles Button2.Click
+        Dim frm As New PDF合并工具
+        frm.Show()
+    End Sub
+
     Private Sub ExecuteCommandPair(sender As Object, e As RibbonControlEventArgs) Handles 去除段落首尾空格.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         ' The controls are looked up by built-in ID on every click and executed in this order on

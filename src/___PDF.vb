@@ -263,7 +263,7 @@ Public Class 图片转PDF
 
         '页边距
         文档.SetMargins(0.0F, 0.0F, -8.0F, 0.0F)
-        writer.SetPdfVersion(iTextSharp.text.pdf.PdfWriter.PDF_VERSION_1_7)
+        writer.SetPdfVersion(iTextSharp.text.pdf.PdfWriter.PdfVersion17)
         ' 9 is the strongest zlib compression level.
         writer.CompressionLevel = 9
 
