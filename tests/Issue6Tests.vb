@@ -1,0 +1,208 @@
+Imports System.Text.RegularExpressions
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+Imports Word实用工具箱
+
+' The PDF tools (issue 6): each form as the ribbon opens it (New, Show), fed small PDFs and pictures
+' made here; the files written are read back with iTextSharp.
+Public Class Issue6Tests
+    Private ReadOnly Dir As String = Host.NewFolder()
+    Private Shared ReadOnly No As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.No
+
+    ''' <summary>A PDF of the given pages, each page holding the text "Page n".</summary>
+    Private Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
+        Dim path As String = IO.Path.Combine(Dir, name)
+        Dim doc As New Document(PageSize.A4)
+        PdfWriter.GetInstance(doc, New FileStream(path, FileMode.Create))
+        doc.Open()
+        For i = 1 To pages
+            doc.NewPage()
+            doc.Add(New Paragraph("Page " & i))
+        Next
+        doc.Close()
+        Return path
+    End Function
+
+    ''' <summary>The file, read through a shared stream: 加页码 leaves its output stream open until collected.</summary>
+    Private Shared Function BytesOf(ByVal path As String) As Byte()
+        Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), m As New MemoryStream()
+            fs.CopyTo(m)
+            Return m.ToArray()
+        End Using
+    End Function
+
+    ''' <summary>Each page's content (its own stream and the forms it draws), decoded.</summary>
+    Private Shared Function Contents(ByVal path As String, Optional ByVal password As String = Nothing) As String()
+        Dim bytes As Byte() = BytesOf(path)
+        Dim r As PdfReader = If(password Is Nothing, New PdfReader(bytes), New PdfReader(bytes, Text.Encoding.UTF8.GetBytes(password)))
+        Dim result(r.NumberOfPages - 1) As String
+        For n = 1 To r.NumberOfPages
+            Dim s As String = Text.Encoding.Default.GetString(r.GetPageContent(n))
+            Dim xo = r.GetPageN(n).GetAsDict(PdfName.Resources)?.GetAsDict(PdfName.Xobject)
+            If xo IsNot Nothing Then
+                For Each k As PdfName In xo.Keys
+                    Dim st = TryCast(PdfReader.GetPdfObject(xo.Get(k)), PrStream)
+                    If st IsNot Nothing AndAlso PdfName.Form.Equals(st.Get(PdfName.Subtype)) Then s &= Text.Encoding.Default.GetString(PdfReader.GetStreamBytes(st))
+                Next
+            End If
+            result(n - 1) = s
+        Next
+        r.Close()
+        Return result
+    End Function
+
+    ''' <summary>The "Page n" texts of the file's pages, in order: "1,2,6".</summary>
+    Private Shared Function PagesOf(ByVal path As String, Optional ByVal password As String = Nothing) As String
+        Return String.Join(",", Contents(path, password).Select(Function(c) Regex.Match(c, "Page (\d+)").Groups(1).Value))
+    End Function
+
+    Private Function RunSplit(ByVal mode As Func(Of PDF分割器, RadioButton), ByVal fill As Action(Of PDF分割器)) As PDF分割器
+        WordToolkit.登录状态 = True
+        Dim frm As New PDF分割器
+        frm.Show()
+        frm.待分割PDF.Text = MakePdf("in.pdf", 8)
+        frm.分割后PDF保存路径.Text = IO.Path.Combine(Dir, "分割")
+        mode(frm).Checked = True
+        fill(frm)
+        Dialogs.Run(Sub() frm.开始分割.PerformClick(), No)
+        frm.Close()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub SplitKeepsTheRangeOfPages()
+        RunSplit(Function(f) f.保留页面, Sub(f)
+                                       f.保留页开始.Text = "3"
+                                       f.保留页结束.Text = "5"
+                                   End Sub)
+        Assert.Equal("3,4,5", PagesOf(IO.Path.Combine(Dir, "分割")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitByFreeRuleRunsToTheLastPage()
+        RunSplit(Function(f) f.自由保留, Sub(f) f.自由保留Text.Text = "6-eval(0&,@page! format=a:b)")
+        Assert.Equal("6,7,8", PagesOf(IO.Path.Combine(Dir, "分割")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitDeletesTheRangeOfPages()
+        RunSplit(Function(f) f.删除页面, Sub(f)
+                                       f.删除页开始.Text = "3"
+                                       f.删除页结束.Text = "5"
+                                   End Sub)
+        Assert.Equal("1,2,6,7,8", PagesOf(IO.Path.Combine(Dir, "分割")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitEveryThreePagesIntoNumberedFiles()
+        RunSplit(Function(f) f.按页分割, Sub(f) f.隔几页.Text = "3")
+        Assert.Equal("1,2,3", PagesOf(IO.Path.Combine(Dir, "分割_第001")))
+        Assert.Equal("4,5,6", PagesOf(IO.Path.Combine(Dir, "分割_第002")))
+        Assert.Equal("7,8", PagesOf(IO.Path.Combine(Dir, "分割_第003")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitModesStayGatedByTheLicence()
+        WordToolkit.登录状态 = False
+        Dim frm As New PDF分割器
+        frm.Show()
+        Dim shown = Dialogs.Run(Sub() frm.删除页面.Checked = True)
+        Assert.False(frm.删除页面.Checked)
+        shown.AddRange(Dialogs.Run(Sub() frm.开始分割.PerformClick()))
+        frm.Close()
+        Assert.Equal(2, shown.Count)
+        Assert.All(shown, Sub(s) Assert.Contains("本功能仅限VIP", s))
+    End Sub
+
+    Private Function MergeForm(ParamArray files As String()) As PDF合并工具
+        Dim frm As New PDF合并工具
+        frm.Show()
+        For Each f In files
+            Dim i As Integer = frm.DataGridView1.Rows.Add()
+            frm.DataGridView1.Rows(i).Cells(0).Value = f
+        Next
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub MergeJoinsTheRowsWithTheirRangesAndCopies()
+        Dim frm = MergeForm(MakePdf("a.pdf", 3), MakePdf("b.pdf", 2))
+        frm.DataGridView1.Rows(0).Cells(3).Value = "2-j"
+        frm.DataGridView1.Rows(1).Cells(2).Value = "2"
+        frm.智能加页.Checked = False
+        Dim shown = Dialogs.Run(Sub() frm.合并.PerformClick())
+        frm.Close()
+        Dim merged As String = IO.Path.Combine(Dir, "a-合并.pdf")
+        Assert.Contains("a-合并.pdf", shown.Single())
+        Assert.Equal("2,3,1,2,1,2", PagesOf(merged))
+    End Sub
+
+    <Fact>
+    Public Sub MergeAddsABlankPageAfterAnOddSelection()
+        Dim frm = MergeForm(MakePdf("a.pdf", 3), MakePdf("b.pdf", 2))
+        Dialogs.Run(Sub() frm.合并.PerformClick())
+        frm.Close()
+        Assert.Equal("1,2,3,,1,2", PagesOf(IO.Path.Combine(Dir, "a-合并.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub EncryptWritesAPasswordProtectedCopyOfEachRow()
+        WordToolkit.登录状态 = True
+        Dim frm = MergeForm(MakePdf("a.pdf", 2))
+        frm.打开密码.Text = "open"
+        frm.编辑密码.Text = "owner"
+        frm.禁止打印.Checked = True
+        Dialogs.Run(Sub() frm.PDF加密.PerformClick(), No)
+        frm.Close()
+        Dim path As String = IO.Path.Combine(Dir, "a-加密.pdf")
+        Assert.ThrowsAny(Of Exception)(Function() New PdfReader(path))
+        Assert.Equal("1,2", PagesOf(path, "open"))
+    End Sub
+
+    <Fact>
+    Public Sub PageNumbersAreStampedFromTheStartPage()
+        WordToolkit.登录状态 = True
+        Dim windir As String = Host.NewFolder()
+        IO.Directory.CreateDirectory(IO.Path.Combine(windir, "Fonts"))
+        IO.File.Copy("/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf", IO.Path.Combine(windir, "Fonts", "DejaVuSans.ttf"))
+        Environment.SetEnvironmentVariable("windir", windir)
+        Dim frm As New PDF加页码0
+        frm.Show()
+        Assert.Contains("DejaVu Sans", frm.字体名称.Items.Cast(Of String)())
+        frm.字体名称.Text = "DejaVu Sans"
+        frm.PDF选择文本框.Text = MakePdf("in.pdf", 4)
+        frm.PDF保存文本框.Text = IO.Path.Combine(Dir, "out.pdf")
+        frm.从第几页开始.Text = "3"
+        Dialogs.Run(Sub() frm.开始处理.PerformClick(), No)
+        frm.Close()
+        Dim pages = Contents(IO.Path.Combine(Dir, "out.pdf"))
+        Assert.Equal(4, pages.Length)
+        ' pages 1 and 2 stay bare: one text block each (their own "Page n"), pages 3 and 4 get a number too
+        Assert.Equal({1, 1, 2, 2}, pages.Select(Function(c) Regex.Matches(c, "\bTj\b").Count).ToArray())
+        Assert.Contains("DejaVuSans", Text.Encoding.Default.GetString(BytesOf(IO.Path.Combine(Dir, "out.pdf"))))
+    End Sub
+
+    <Fact>
+    Public Sub PicturesBecomeOnePdfAPagePerPicture()
+        WordToolkit.登录状态 = True
+        Dim frm As New 图片转PDF
+        frm.Show()
+        For Each size In {New Drawing.Size(100, 200), New Drawing.Size(300, 100)}
+            Dim path As String = IO.Path.Combine(Dir, size.Width & ".png")
+            Using bmp As New Drawing.Bitmap(size.Width, size.Height)
+                bmp.Save(path, Drawing.Imaging.ImageFormat.Png)
+            End Using
+            frm.ListView1.Items.Add(path).SubItems.Add("0Mb")
+        Next
+        frm.保存目录.Text = IO.Path.Combine(Dir, "图片转PDF.pdf")
+        Dialogs.Run(Sub() frm.开始合并.PerformClick(), No)
+        frm.Close()
+        Dim r As New PdfReader(IO.Path.Combine(Dir, "图片转PDF.pdf"))
+        Assert.Equal(2, r.NumberOfPages)
+        ' the tall picture on an upright A4 page, the wide one on a turned page
+        Assert.True(r.GetPageSizeWithRotation(1).Height > r.GetPageSizeWithRotation(1).Width)
+        Assert.True(r.GetPageSizeWithRotation(2).Width > r.GetPageSizeWithRotation(2).Height)
+        r.Close()
+        Assert.Equal({"图片转PDF.pdf", "100.png", "300.png"}.OrderBy(Function(s) s), IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
+    End Sub
+End Class
