@@ -214,13 +214,15 @@ Public Class PDF加页码0
             Next
 
         Finally
-            ' Flushed before doc.Close, which also closes the writer and its stream.
+            ' Flushed before doc.Close, which closes the writer; the package's writer leaves the
+            ' stream open, so it is closed after.
             If Not fs Is Nothing Then
                 fs.Flush()
             End If
             If Not doc Is Nothing Then
                 doc.Close()
             End If
+            If Not fs Is Nothing Then fs.Close()
         End Try
 
     End Sub

@@ -23,18 +23,9 @@ Public Class Issue6Tests
         Return path
     End Function
 
-    ''' <summary>The file, read through a shared stream: 加页码 leaves its output stream open until collected.</summary>
-    Private Shared Function BytesOf(ByVal path As String) As Byte()
-        Using fs As New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), m As New MemoryStream()
-            fs.CopyTo(m)
-            Return m.ToArray()
-        End Using
-    End Function
-
     ''' <summary>Each page's content (its own stream and the forms it draws), decoded.</summary>
     Private Shared Function Contents(ByVal path As String, Optional ByVal password As String = Nothing) As String()
-        Dim bytes As Byte() = BytesOf(path)
-        Dim r As PdfReader = If(password Is Nothing, New PdfReader(bytes), New PdfReader(bytes, Text.Encoding.UTF8.GetBytes(password)))
+        Dim r As PdfReader = If(password Is Nothing, New PdfReader(path), New PdfReader(path, Text.Encoding.UTF8.GetBytes(password)))
         Dim result(r.NumberOfPages - 1) As String
         For n = 1 To r.NumberOfPages
             Dim s As String = Text.Encoding.Default.GetString(r.GetPageContent(n))
@@ -179,7 +170,7 @@ Public Class Issue6Tests
         Assert.Equal(4, pages.Length)
         ' pages 1 and 2 stay bare: one text block each (their own "Page n"), pages 3 and 4 get a number too
         Assert.Equal({1, 1, 2, 2}, pages.Select(Function(c) Regex.Matches(c, "\bTj\b").Count).ToArray())
-        Assert.Contains("DejaVuSans", Text.Encoding.Default.GetString(BytesOf(IO.Path.Combine(Dir, "out.pdf"))))
+        Assert.Contains("DejaVuSans", IO.File.ReadAllText(IO.Path.Combine(Dir, "out.pdf"), Text.Encoding.Default))
     End Sub
 
     <Fact>
