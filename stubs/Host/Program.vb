@@ -34,6 +34,7 @@ Namespace WordHost
             If active.FullName <> "" Then active.Save()
             Console.WriteLine("== document " & active.FullName)
             Console.Write(active.Describe())
+            Console.WriteLine("selection: " & active.Selection.Start & "-" & active.Selection.End & " """ & active.Selection.Text.Replace(vbCr, "^p") & """")
             Return If(failed > 0, 1, 0)
         End Function
     End Module
