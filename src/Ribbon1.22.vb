@@ -95,7 +95,7 @@ Partial Public Class Ribbon1
     End Sub
 
     Private Sub ShowWildcardFind(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles Group10.DialogLauncherClick
-        Dim fwefd As New 通配符查找增强
+        Dim fwefd As New strongFind
         ' Stores the window handle FindWindow found, or zero when none matches.
         GlobalState.TimeoutSeconds = GlobalState.NativeMethods.FindWindow("MSWordDoc", Nothing)
         ' Ctrl+Shift shows only the message and never opens the form.

@@ -71,6 +71,24 @@ Public Class 批量查找替换
             Me.文件列表.SelectedIndex = index - 1
         End If
     End Sub
+    Private Sub 下移_Click(sender As System.Object, e As System.EventArgs)
+        Dim index As Integer
+        Dim tampzf As String
+
+        If Me.文件列表.Items.Count > 1 And Me.文件列表.SelectedIndex >= 0 And Me.文件列表.SelectedIndex < Me.文件列表.Items.Count - 1 Then
+            index = Me.文件列表.SelectedIndex
+            tampzf = Me.ArrayList1(Me.文件列表.SelectedIndex)
+            Me.ArrayList1(Me.文件列表.SelectedIndex) = Me.ArrayList1(Me.文件列表.SelectedIndex + 1)
+            Me.ArrayList1(Me.文件列表.SelectedIndex + 1) = tampzf
+            Me.文件列表.Items.Clear()
+            For t = 1 To Me.ArrayList1.Count
+                If Me.ArrayList1(t - 1).ToString().Length > 1 Then
+                    Me.文件列表.Items.Add(Me.ArrayList1(t - 1))
+                End If
+            Next
+            Me.文件列表.SelectedIndex = index + 1
+        End If
+    End Sub
     Private Sub 移除_Click(sender As System.Object, e As System.EventArgs) Handles 移除.Click
         If Me.文件列表.SelectedIndex < 0 Then
             Exit Sub
@@ -218,6 +236,66 @@ Public Class 批量查找替换
         GlobalState.WordApplication.ScreenUpdating = True
         doc.Close(SaveChanges:=-1)
         doc = Nothing
+    End Sub
+    ''' <summary>
+    ''' Reads the replace list (检查文件) in Word: each paragraph is a keyword, a tab and its
+    ''' replacement. Returns the open list document, whose ranges 处理文档 pastes from.
+    ''' </summary>
+    Function 读取替换列表(ByRef 关键字() As String, ByRef 批注区域() As Word.Range) As Word.Document
+        Dim 列表文档 As Word.Document
+        Dim 关键字表 As New List(Of String)
+        Dim 区域表 As New List(Of Word.Range)
+        列表文档 = GlobalState.WordApplication.Documents.Open(FileName:=Me.检查文件, Visible:=0)
+        For Each 段落 As Word.Paragraph In 列表文档.Paragraphs
+            Dim 分隔 As Integer = InStr(段落.Range.Text, vbTab)
+            If 分隔 > 1 Then
+                关键字表.Add(Strings.Left(段落.Range.Text, 分隔 - 1))
+                区域表.Add(列表文档.Range(段落.Range.Start + 分隔, 段落.Range.End - 1))
+            End If
+        Next
+        关键字 = 关键字表.ToArray()
+        批注区域 = 区域表.ToArray()
+        Return 列表文档
+    End Function
+    Sub 多个文件批量查找定位()
+        Dim 关键字() As String = Nothing
+        Dim 批注区域() As Word.Range = Nothing
+        Dim 列表文档 As Word.Document = 读取替换列表(关键字, 批注区域)
+        Dim 结果 As New System.Text.StringBuilder()
+        For Each 文件名 As String In Me.文件列表.Items
+            Dim doc As Word.Document = GlobalState.WordApplication.Documents.Open(FileName:=Path.Combine(Me.文件目录.Text, 文件名), Visible:=0)
+            For t = 0 To UBound(关键字)
+                Dim str As Word.Range = doc.Content
+                Do While str.Find.Execute(关键字(t), , , IIf(Me.通配符模式.Checked, 1, 0))
+                    结果.Append(文件名 & vbTab & 关键字(t) & vbTab & str.Start & vbCr)
+                    str.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+                Loop
+            Next t
+            doc.Close(SaveChanges:=0)
+        Next
+        列表文档.Close(SaveChanges:=0)
+        GlobalState.WordApplication.Documents.Add().Content.Text = 结果.ToString()
+    End Sub
+    Sub 批量文件多个关键词替换Range()
+        Dim 关键字() As String = Nothing
+        Dim 批注区域() As Word.Range = Nothing
+        Dim 批注数量 As Integer
+        Dim 列表文档 As Word.Document = 读取替换列表(关键字, 批注区域)
+        For Each 文件名 As String In Me.文件列表.Items
+            处理文档(Path.Combine(Me.文件目录.Text, 文件名), 关键字, 批注区域, 0, 0, 批注数量)
+        Next
+        列表文档.Close(SaveChanges:=0)
+    End Sub
+    Sub 批量文件多个关键词替换通配符()
+        Dim 关键字() As String = Nothing
+        Dim 批注区域() As Word.Range = Nothing
+        Dim 批注数量 As Integer
+        Dim 列表文档 As Word.Document = 读取替换列表(关键字, 批注区域)
+        Dim 替换词() As String = 批注区域.Select(Function(r) r.Text).ToArray()
+        For Each 文件名 As String In Me.文件列表.Items
+            通配符快速替换文档(Path.Combine(Me.文件目录.Text, 文件名), 关键字, 替换词, IIf(Me.通配符模式.Checked, 1, 0), 0, 批注数量)
+        Next
+        列表文档.Close(SaveChanges:=0)
     End Sub
     Private Sub 图片模式_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles 图片模式.CheckedChanged
         If WordToolkit.登录状态 = False Then

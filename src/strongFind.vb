@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 Imports WordAddIn.Support
-Public Class strongFind
+Partial Public Class strongFind
 
     Public selectedRegexOptions As RegexOptions
 
@@ -489,8 +489,134 @@ Public Class strongFind
 
 
 
-    Private Sub ID_Click(sender As System.Object, e As System.EventArgs) Handles vbs查找下一个.Click, net查找下一个.Click
+    Private Sub ID_Click(sender As System.Object, e As System.EventArgs) Handles net查找下一个.Click
+        Net正则查找下一个()
+    End Sub
 
+    ''' <summary>
+    ''' The .NET find next: selects the first match after the selection, or else the first one.
+    ''' </summary>
+    Sub Net正则查找下一个()
+        If TextBox3.Text = "" Then
+            Exit Sub
+        End If
+        Try
+            Dim str As String = GlobalState.WordApplication.ActiveDocument.Content.Text
+            If 换行符模式.CheckState Then
+                str = Replace(str, "" & t.换行符标记 & "", Chr(3))
+            End If
+            Dim Regke As New Regex(TextBox3.Text, SelectOptions())
+            Dim mc As Match = Regke.Match(str, GlobalState.WordApplication.Selection.End)
+            If Not mc.Success Then mc = Regke.Match(str)
+            If mc.Success Then GlobalState.WordApplication.ActiveDocument.Range(mc.Index, mc.Index + mc.Length).Select()
+        Catch ex As Exception
+            Label6.Text = "表达式错误，请检查括号匹配"
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The VBS counterparts of the .NET live match, find all and find next, with the pattern of
+    ''' TextBox1; the _加强 ones through the PCRE2 object, as the replace-all routines do.
+    ''' </summary>
+    Sub vbs正则实时匹配()
+        If TextBox1.Text = "" Then
+            Exit Sub
+        End If
+        选定首个匹配(vbs正则对象())
+    End Sub
+
+    Sub vbs正则实时匹配_加强()
+        If TextBox1.Text = "" Then
+            Exit Sub
+        End If
+        选定首个匹配(加强正则对象())
+    End Sub
+
+    Sub vbs正则查找全部()
+        If TextBox1.Text = "" Then
+            Exit Sub
+        End If
+        选定全部匹配(vbs正则对象())
+    End Sub
+
+    Sub vbs正则查找全部_加强版()
+        If TextBox1.Text = "" Then
+            Exit Sub
+        End If
+        选定全部匹配(加强正则对象())
+    End Sub
+
+    Sub vbs正则查找下一个()
+        If TextBox1.Text = "" Then
+            Exit Sub
+        End If
+        选定下一个匹配(vbs正则对象())
+    End Sub
+
+    Sub vbs正则查找下一个_加强版()
+        If TextBox1.Text = "" Then
+            Exit Sub
+        End If
+        选定下一个匹配(加强正则对象())
+    End Sub
+
+    Private Function vbs正则对象() As Object
+        Dim re As Object
+        re = CreateObject("vbscript.regexp")
+        re.Global = 1
+        re.MultiLine = 1
+        re.Pattern = TextBox1.Text
+        Return re
+    End Function
+
+    Private Function 加强正则对象() As Object
+        Dim re As New VBPCRE2.RegExp
+        re.Multiline = True
+        re.GlobalSearch = True
+        re.Pattern = TextBox1.Text
+        Return re
+    End Function
+
+    ' With no match re_match(0) throws, so Label6 shows the same text as for a bad pattern.
+    Private Sub 选定首个匹配(ByVal re As Object)
+        Try
+            Dim re_match As Object = re.Execute(GlobalState.WordApplication.ActiveDocument.Content.Text)
+            GlobalState.WordApplication.ActiveDocument.Range(re_match(0).FirstIndex, re_match(0).FirstIndex + re_match(0).Length).Select()
+            Label6.Text = "搜索到" & re_match.Count & "处匹配,第一处为" & re_match(0).Value
+        Catch ex As Exception
+            Label6.Text = "表达式错误，请检查括号匹配"
+        End Try
+    End Sub
+
+    Private Sub 选定全部匹配(ByVal re As Object)
+        Try
+            Dim re_match As Object = re.Execute(GlobalState.WordApplication.ActiveDocument.Content.Text)
+            GlobalState.WordApplication.ScreenUpdating = False
+            GlobalState.WordApplication.ActiveDocument.DeleteAllEditableRanges(Microsoft.Office.Interop.Word.WdEditorType.wdEditorEveryone)
+            For i As Integer = 0 To re_match.Count - 1
+                GlobalState.WordApplication.ActiveDocument.Range(re_match(i).FirstIndex, re_match(i).FirstIndex + re_match(i).Length).Editors.Add(Microsoft.Office.Interop.Word.WdEditorType.wdEditorEveryone)
+            Next
+            GlobalState.WordApplication.ActiveDocument.SelectAllEditableRanges(Microsoft.Office.Interop.Word.WdEditorType.wdEditorEveryone)
+            GlobalState.WordApplication.ActiveDocument.DeleteAllEditableRanges(Microsoft.Office.Interop.Word.WdEditorType.wdEditorEveryone)
+            GlobalState.WordApplication.ScreenUpdating = True
+            Label6.Text = "搜索到" & re_match.Count & "处匹配,第一处为" & re_match(0).Value
+        Catch ex As Exception
+            Label6.Text = "表达式错误，请检查括号匹配"
+        End Try
+    End Sub
+
+    Private Sub 选定下一个匹配(ByVal re As Object)
+        Try
+            Dim re_match As Object = re.Execute(GlobalState.WordApplication.ActiveDocument.Content.Text)
+            Dim i As Integer
+            For i = 0 To re_match.Count - 1
+                If re_match(i).FirstIndex >= GlobalState.WordApplication.Selection.End Then Exit For
+            Next
+            If i = re_match.Count Then i = 0
+            GlobalState.WordApplication.ActiveDocument.Range(re_match(i).FirstIndex, re_match(i).FirstIndex + re_match(i).Length).Select()
+        Catch ex As Exception
+            Label6.Text = "表达式错误，请检查括号匹配"
+        End Try
     End Sub
 
 

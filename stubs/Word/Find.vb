@@ -63,6 +63,8 @@ Namespace Microsoft.Office.Interop.Word
                 Remembered.Remove(_parent)
                 Remembered.Add(_parent, scope)
             End If
+            ' Replacing one on a range that is the last match replaces that match itself.
+            If mode = WdReplace.wdReplaceOne AndAlso LastMatchIs(_parent) Then from = _parent.Start
             Dim wraps As Boolean = Me.Wrap = WdFindWrap.wdFindContinue
 
             If mode = WdReplace.wdReplaceAll Then
