@@ -376,7 +376,7 @@ Partial Public Class strongFind
                 ' Same nine-dot stripping as in vbs正则替换全部_加强, applied to TextBox3.
                 re3 = New Regex("[\s]\.\.\.\.\.\.\.\.\.[0-9]+[\s]+", RegexOptions.Multiline)
                 newRegStr = re3.Replace(TextBox3.Text, "")
-                re2 = New Regex(newRegStr)
+                re2 = New Regex(newRegStr, selectedRegexOptions)
                 GlobalState.WordApplication.ActiveDocument.Range(RangeStart, RangeEnd).Text = re2.Replace(GlobalState.WordApplication.ActiveDocument.Range(RangeStart, RangeEnd).Text, TextBox4.Text)
 
             Next
