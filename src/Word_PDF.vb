@@ -12,6 +12,43 @@ Public Class Word转PDF
         AddHandler 开始处理.Click, AddressOf 开始处理_Click
     End Sub
 
+    ''' <summary>
+    ''' Converts each listed file to PDF through Word (open, save as PDF, close) into the save folder;
+    ''' with merge on, the PDFs are merged into the path in the box and then removed.
+    ''' </summary>
+    Private Sub 开始处理_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ListView1.Items.Count = 0 Then MsgBox("没有文件可处理！") : Exit Sub
+        Dim app As Microsoft.Office.Interop.Word.Application = AddInHost.AddInContext.ThisAddIn.Application
+        Dim 目录 As String = If(合并成一个PDF.Checked, IO.Path.GetDirectoryName(保存目录.Text), 保存目录.Text)
+        Dim pdfs As New List(Of String)
+        ProgressBar1.Maximum = ListView1.Items.Count
+        ProgressBar1.Value = 0
+        For Each item As ListViewItem In ListView1.Items
+            进度条文件名.Text = IO.Path.GetFileName(item.Text)
+            Dim pdf As String = 重名检测(IO.Path.Combine(目录, IO.Path.GetFileNameWithoutExtension(item.Text) & ".pdf"))
+            Dim doc As Microsoft.Office.Interop.Word.Document = app.Documents.Open(item.Text, Visible:=False)
+            doc.SaveAs2(FileName:=pdf, FileFormat:=Microsoft.Office.Interop.Word.WdSaveFormat.wdFormatPDF)
+            doc.Close(0)
+            pdfs.Add(pdf)
+            ProgressBar1.Value += 1
+            Application.DoEvents()
+        Next
+        If 合并成一个PDF.Checked Then
+            ' Smart padding takes the full merge (page sizes and rotation kept); otherwise the simple
+            ' merge with the manual even-page option.
+            If 智能添加偶数页.Checked Then
+                PDF合并(pdfs, True, 保存目录.Text)
+            Else
+                PDF简单合并(pdfs, PDF偶数页.Checked, 保存目录.Text)
+            End If
+            For Each f In pdfs
+                IO.File.Delete(f)
+            Next
+        End If
+        进度条文件名.Text = "完成"
+        MsgBox("处理完成！")
+    End Sub
+
     Private Sub 文件选择模式_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 文件选择模式.Click
         Dim dlg As New OpenFileDialog
         Dim filename() As String, file As String
@@ -130,7 +167,7 @@ Public Class Word转PDF
         End If
     End Sub
 
-    Private Sub ListView1_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         '对listview 的某列进行排序，支持多列升降序排列
         Dim sort As New ColumnSort(e.Column)
         sort.bAscending = (Me.ListView1.Sorting = Windows.Forms.SortOrder.Ascending)
@@ -241,7 +278,7 @@ Public Class Word转PDF
     ''' </summary>
     Public Sub 获取目录文件(ByVal mdir As String, ByVal 是否递归 As Boolean, ByVal ext As String, ByRef myFiles As ArrayList)
         If 是否递归 Then
-            For Each dir In IO.Directory.GetDirectories(mdir)
+            For Each dir As String In IO.Directory.GetDirectories(mdir)
                 获取目录文件(dir, 是否递归, ext, myFiles)
             Next
         End If

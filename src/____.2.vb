@@ -5,7 +5,7 @@ Imports WordAddIn.Support
 Public Class 文档合并
     Dim dprr As String()
     Private Sub 添加文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 添加文件.Click
-        With GlobalState.WordApplication2(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
+        With GlobalState.WordApplication.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
             .Filters.Clear()
             .Filters.Add("Word文档(*.docx)", "*.Docx", 1)
             .Filters.Add("Word文件(*.Doc)", "*.Doc", 1)
@@ -21,7 +21,7 @@ Public Class 文档合并
                 End If
 
                 Dim aa As String
-                For t As Integer = 0 To .SelectedItems.Count - 1
+                For t As Integer = 1 To .SelectedItems.Count
                     ' This strips the folder prefix and keeps only the part after InitialFileName,
                     ' for example "C:\a\" and "C:\a\b.docx" give "b.docx".
                     aa = Microsoft.VisualBasic.Right(.SelectedItems(t), Len(.SelectedItems(t)) - Len(.InitialFileName))

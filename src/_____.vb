@@ -8,6 +8,20 @@ Public Class 文档转图片
         AddHandler 处理当前文档.CheckedChanged, AddressOf 处理当前文档_CheckedChanged
     End Sub
 
+    ''' <summary>Takes the active document instead of a chosen file, saved as the same temporary PDF.</summary>
+    Private Sub 处理当前文档_CheckedChanged(sender As Object, e As EventArgs)
+        If Not 处理当前文档.Checked Then Exit Sub
+        Dim Add As Microsoft.Office.Interop.Word.Document = GlobalState.WordApplication.ActiveDocument
+        文档输入.Text = Add.FullName
+        Dim PdfTempFile As String = Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf"
+        Add.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
+        Dim Pdf As New PdfReader(PdfTempFile)
+        起止页码.Text = "1-" & Pdf.NumberOfPages
+        Pdf.Close()
+        文档输出路径.Text = IO.Path.GetDirectoryName(文档输入.Text) & IO.Path.DirectorySeparatorChar
+        图片名.Text = IO.Path.GetFileNameWithoutExtension(文档输入.Text)
+    End Sub
+
     Private Sub 文档选择_Click(sender As Object, e As EventArgs) Handles 文档选择.Click
         Dim OFD = New OpenFileDialog
         With OFD

@@ -8,6 +8,45 @@ Public Class 文档内图片提取
         InitializeComponent()
         AddHandler 开始提取.Click, AddressOf 开始提取_Click
     End Sub
+    ''' <summary>
+    ''' Saves the active document's inline pictures as files in the folder, named picture name plus
+    ''' number; PDF mode keeps only embedded objects (PDFs) and saves them as jpg.
+    ''' </summary>
+    Private Sub 开始提取_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim doc As Microsoft.Office.Interop.Word.Document = AddInContext.ThisAddIn.Application.ActiveDocument
+        Dim 格式 As String = 图片保存格式.Text.ToLower
+        Dim fmt As Imaging.ImageFormat
+        Select Case 格式
+            Case "jpg", "jpeg"
+                fmt = Imaging.ImageFormat.Jpeg
+            Case "png"
+                fmt = Imaging.ImageFormat.Png
+            Case "emf"
+                fmt = Imaging.ImageFormat.Emf
+            Case "gif"
+                fmt = Imaging.ImageFormat.Gif
+            Case Else
+                fmt = Imaging.ImageFormat.Bmp
+        End Select
+        Dim n As Integer = 0
+        For Each shp As Microsoft.Office.Interop.Word.InlineShape In doc.InlineShapes
+            If RadioButton2.Checked AndAlso shp.Type <> Microsoft.Office.Interop.Word.WdInlineShapeType.wdInlineShapeEmbeddedOLEObject Then Continue For
+            n += 1
+            Dim file As String = Path.Combine(图片保存路径.Text, 图片名.Text & n & "." & 格式)
+            Using img As Image = Image.FromStream(New MemoryStream(CType(shp.Range.EnhMetaFileBits, Byte())))
+                If fmt Is Imaging.ImageFormat.Jpeg AndAlso 图片清晰度.Enabled Then
+                    Dim jpeg = Imaging.ImageCodecInfo.GetImageEncoders().First(Function(c) c.FormatID = Imaging.ImageFormat.Jpeg.Guid)
+                    Dim ps As New Imaging.EncoderParameters(1)
+                    ps.Param(0) = New Imaging.EncoderParameter(Imaging.Encoder.Quality, CLng(Val(图片清晰度.Text)))
+                    img.Save(file, jpeg, ps)
+                Else
+                    img.Save(file, fmt)
+                End If
+            End Using
+        Next
+        MsgBox("共提取图片 " & n & " 张")
+    End Sub
+
     Private Sub 选择保存路径(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 路径选择.Click
         Dim path As New FolderBrowserDialog
         Dim sf As String

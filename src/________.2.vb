@@ -5,17 +5,47 @@ Public Class 试卷重复题目对比
     ''' <summary>
     ''' Used as a set: keys are the full names already in ComboBox1, and the value is always 1.
     ''' </summary>
-    Dim ar As Dictionary(Of String, Int16)
+    Dim ar As New Dictionary(Of String, Int16)
     ''' <summary>
     ''' Same set for ComboBox2, kept separately so each list is filled on its own.
     ''' </summary>
-    Dim ar2 As Dictionary(Of String, Int16)
+    Dim ar2 As New Dictionary(Of String, Int16)
     Dim app
 
     Public Sub New()
         InitializeComponent()
         AddHandler 开始比较.Click, AddressOf 开始比较_Click
     End Sub
+
+    ''' <summary>
+    ''' Compares the questions of the two papers (paragraphs that start with a number: 1. 1、 1．),
+    ''' by their text after the number, and shows the ones found in both.
+    ''' </summary>
+    Private Sub 开始比较_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        app = GetObject(, "kwps.Application")
+        Dim 重复 As List(Of String) = 试卷题目(ComboBox1.Text).Intersect(试卷题目(ComboBox2.Text)).ToList()
+        If 重复.Count = 0 Then
+            MsgBox("两个试卷没有重复题目")
+        Else
+            MsgBox("重复题目 " & 重复.Count & " 道：" & vbCrLf & String.Join(vbCrLf, 重复))
+        End If
+    End Sub
+
+    Private Function 试卷题目(ByVal name As String) As List(Of String)
+        Dim doc As Word.Document = Nothing
+        For Each d As Word.Document In app.Documents
+            If String.Equals(d.FullName, name, StringComparison.OrdinalIgnoreCase) Then doc = d
+        Next
+        Dim opened As Boolean = doc Is Nothing
+        If opened Then doc = app.Documents.Open(name, Visible:=False)
+        Dim 题目 As New List(Of String)
+        For Each p As Word.Paragraph In doc.Paragraphs
+            Dim m = System.Text.RegularExpressions.Regex.Match(p.Range.Text, "^\s*\d+\s*[\.、．]\s*(.+?)\s*$")
+            If m.Success Then 题目.Add(m.Groups(1).Value)
+        Next
+        If opened Then doc.Close(0)
+        Return 题目.Distinct().ToList()
+    End Function
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim successChooseName As String

@@ -56,6 +56,28 @@ Public Class 章节标题批量设置
         End If
     End Sub
 
+    ''' <summary>
+    ''' Gives each paragraph that matches a ticked level the style chosen beside it, then inserts the
+    ''' table of contents when asked. A level's pattern is its caption ("第一章", "第一节", "一、"...):
+    ''' the numerals in it stand for any numeral, matched at the paragraph's start.
+    ''' </summary>
+    Private Sub 确定_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim 级别 = {(第一章, ComboBox1), (第一节, ComboBox2), (一, ComboBox3), (CheckBox4, ComboBox4), (CheckBox5, ComboBox5), (CheckBox6, ComboBox6)}
+        For Each para As Word.Paragraph In GlobalState.WordApplication.ActiveDocument.Paragraphs
+            Dim text As String = para.Range.Text
+            If 忽略空格.Checked Then text = text.Replace(" ", "").Replace("　", "")
+            For Each lv In 级别
+                Dim pattern As String = "^" & System.Text.RegularExpressions.Regex.Replace(System.Text.RegularExpressions.Regex.Escape(lv.Item1.Text), "[一二三四五六七八九十百零〇0-9]+", "[一二三四五六七八九十百零〇0-9]+")
+                If lv.Item1.Checked AndAlso System.Text.RegularExpressions.Regex.IsMatch(text, pattern) Then
+                    para.Range.Style = lv.Item2.Text
+                    Exit For
+                End If
+            Next
+        Next
+        If 光标位置插入目录.Checked Then Button2_Click(Button2, EventArgs.Empty)
+        Me.Close()
+    End Sub
+
     Private Sub 取消_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 取消.Click
         Me.Close()
     End Sub

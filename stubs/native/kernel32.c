@@ -1,0 +1,91 @@
+/* Stand-in for the Win32 kernel32.dll INI functions the add-in declares (GetPrivateProfileStringA,
+ * WritePrivateProfileStringA), built as libkernel32.so so Mono's Declare finds it. It really reads and
+ * writes the INI file: "[section]" lines, "key=value" lines, names compared without case. */
+#include <stdio.h>
+#include <stdlib.h>
+#include <string.h>
+#include <strings.h>
+#include <ctype.h>
+
+static char *read_all(const char *path) {
+    FILE *f = fopen(path, "rb");
+    if (!f) return NULL;
+    fseek(f, 0, SEEK_END); long n = ftell(f); fseek(f, 0, SEEK_SET);
+    char *s = malloc(n + 1);
+    n = (long)fread(s, 1, n, f); s[n] = 0; fclose(f);
+    return s;
+}
+
+static void trim(char *s, size_t *len) {           /* trims spaces and CR at both ends in place */
+    size_t b = 0, e = *len;
+    while (b < e && isspace((unsigned char)s[b])) b++;
+    while (e > b && isspace((unsigned char)s[e - 1])) e--;
+    memmove(s, s + b, e - b); s[e - b] = 0; *len = e - b;
+}
+
+/* Finds key in section; on success copies the value into out (size n) and returns 1. Also gives the
+ * offsets where the key's line starts/ends and where the section ends (for writing). */
+static int find(const char *text, const char *sec, const char *key, char *out, size_t n,
+                long *line_start, long *line_end, long *sec_end, int *sec_found) {
+    char line[4096]; const char *p = text; int in = 0; *sec_found = 0; *sec_end = -1;
+    while (*p) {
+        const char *q = strchr(p, '\n'); size_t len = q ? (size_t)(q - p) : strlen(p);
+        size_t l = len < sizeof line - 1 ? len : sizeof line - 1;
+        memcpy(line, p, l); line[l] = 0; trim(line, &l);
+        if (line[0] == '[') {
+            if (in) { *sec_end = p - text; in = 0; }
+            char *close = strchr(line, ']');
+            if (close) { *close = 0; if (strcasecmp(line + 1, sec) == 0) { in = 1; *sec_found = 1; } }
+        } else if (in && key) {
+            char *eq = strchr(line, '=');
+            if (eq) {
+                size_t kl = eq - line, vl = strlen(eq + 1);
+                *eq = 0; trim(line, &kl); trim(eq + 1, &vl);
+                if (strcasecmp(line, key) == 0) {
+                    if (out) { strncpy(out, eq + 1, n - 1); out[n - 1] = 0; }
+                    *line_start = p - text; *line_end = q ? (q - text) + 1 : (long)strlen(text);
+                    return 1;
+                }
+            }
+        }
+        p = q ? q + 1 : p + len;
+    }
+    if (in) *sec_end = (long)strlen(text);
+    return 0;
+}
+
+int GetPrivateProfileStringA(const char *sec, const char *key, const char *def, char *buf, int size, const char *file) {
+    if (!buf || size <= 0) return 0;
+    char *text = read_all(file); long ls, le, se; int sf;
+    if (!(text && sec && key && find(text, sec, key, buf, (size_t)size, &ls, &le, &se, &sf))) {
+        strncpy(buf, def ? def : "", size - 1); buf[size - 1] = 0;
+    }
+    free(text);
+    return (int)strlen(buf);
+}
+
+int WritePrivateProfileStringA(const char *sec, const char *key, const char *val, const char *file) {
+    if (!sec || !file) return 0;
+    char *text = read_all(file); if (!text) text = calloc(1, 1);
+    long ls = -1, le = -1, se = -1; int sf = 0;
+    int found = key ? find(text, sec, key, NULL, 0, &ls, &le, &se, &sf) : 0;
+    FILE *f = fopen(file, "wb");
+    if (!f) { free(text); return 0; }
+    if (found) {                                    /* replace (or with no value, delete) the line */
+        fwrite(text, 1, ls, f);
+        if (val) fprintf(f, "%s=%s\r\n", key, val);
+        fputs(text + le, f);
+    } else if (sf) {                                /* add the key at the end of its section */
+        fwrite(text, 1, se, f);
+        if (se > 0 && text[se - 1] != '\n') fputs("\r\n", f);
+        if (key && val) fprintf(f, "%s=%s\r\n", key, val);
+        fputs(text + se, f);
+    } else {                                        /* add the section at the end of the file */
+        fputs(text, f);
+        if (text[0] && text[strlen(text) - 1] != '\n') fputs("\r\n", f);
+        fprintf(f, "[%s]\r\n", sec);
+        if (key && val) fprintf(f, "%s=%s\r\n", key, val);
+    }
+    fclose(f); free(text);
+    return 1;
+}
