@@ -137,6 +137,31 @@ KKK1:
         Form.Show()
     End Sub
 
+    Private Sub OpenDocMerge(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 文档合并.Click
+        Dim Form = New 文档合并
+        Form.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Splits the active document into one document a page (选定页内容 gives each page's range),
+    ''' saved beside it as name_1, name_2 ... with its extension.
+    ''' </summary>
+    Private Sub SplitDocument(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 文档分割.Click
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        Dim doc As word.Document = _wordApp.ActiveDocument
+        If doc.Path = "" Then MsgBox("请先保存文档") : Exit Sub
+        Dim pages As Integer = doc.Content.ComputeStatistics(word.WdStatistic.wdStatisticPages)
+        For p As Integer = 1 To pages
+            Dim text As String = 选定页内容(p).Text
+            Dim part As word.Document = _wordApp.Documents.Add()
+            part.Content.Text = text.TrimEnd(ChrW(12))
+            part.SaveAs2(Path.Combine(doc.Path, Path.GetFileNameWithoutExtension(doc.Name) & "_" & p & Path.GetExtension(doc.Name)))
+            part.Close()
+        Next
+        doc.Activate()
+        MsgBox("文档已分割为 " & pages & " 个文档")
+    End Sub
+
     Public Function 全文替换(ByVal findText As String, ByVal replaceText As String, Optional ByVal matchCase As Boolean = True)
 
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application

@@ -1,6 +1,9 @@
 /* Stand-in for the Win32 kernel32.dll INI functions the add-in declares (GetPrivateProfileStringA,
  * WritePrivateProfileStringA), built as libkernel32.so so Mono's Declare finds it. It really reads and
- * writes the INI file: "[section]" lines, "key=value" lines, names compared without case. */
+ * writes the INI file: "[section]" lines, "key=value" lines, names compared without case.
+ * VB's Declare passes ByVal strings as copies that Mono converts back by their length in characters,
+ * which fails on multi-byte (UTF-8) text; the callee's copies of the in-strings are blanked after use
+ * (the caller's own strings do not change), so that conversion always reads plain spaces. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -54,6 +57,8 @@ static int find(const char *text, const char *sec, const char *key, char *out, s
     return 0;
 }
 
+static void blank(const char *s) { if (s) memset((char *)s, ' ', strlen(s)); }
+
 int GetPrivateProfileStringA(const char *sec, const char *key, const char *def, char *buf, int size, const char *file) {
     if (!buf || size <= 0) return 0;
     char *text = read_all(file); long ls, le, se; int sf;
@@ -61,6 +66,7 @@ int GetPrivateProfileStringA(const char *sec, const char *key, const char *def, 
         strncpy(buf, def ? def : "", size - 1); buf[size - 1] = 0;
     }
     free(text);
+    blank(sec); blank(key); blank(def); blank(file);
     return (int)strlen(buf);
 }
 
@@ -70,7 +76,7 @@ int WritePrivateProfileStringA(const char *sec, const char *key, const char *val
     long ls = -1, le = -1, se = -1; int sf = 0;
     int found = key ? find(text, sec, key, NULL, 0, &ls, &le, &se, &sf) : 0;
     FILE *f = fopen(file, "wb");
-    if (!f) { free(text); return 0; }
+    if (!f) { free(text); blank(sec); blank(key); blank(val); blank(file); return 0; }
     if (found) {                                    /* replace (or with no value, delete) the line */
         fwrite(text, 1, ls, f);
         if (val) fprintf(f, "%s=%s\r\n", key, val);
@@ -87,5 +93,6 @@ int WritePrivateProfileStringA(const char *sec, const char *key, const char *val
         if (key && val) fprintf(f, "%s=%s\r\n", key, val);
     }
     fclose(f); free(text);
+    blank(sec); blank(key); blank(val); blank(file);
     return 1;
 }
