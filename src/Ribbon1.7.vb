@@ -7,8 +7,8 @@ Imports System.Runtime.InteropServices.Marshal
 Imports Microsoft
 Partial Public Class Ribbon1
     Inherits RibbonBase
-    Private _toolkit As WordToolkit
-    Private _wordApp As Microsoft.Office.Interop.Word.Application
+    Private _toolkit As New WordToolkit
+    Private _wordApp As Microsoft.Office.Interop.Word.Application = AddInHost.AddInContext.ThisAddIn.Application
     Private Sub OpenUserGuide(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles Group3.DialogLauncherClick
         ' This feature needs a signed-in account, so an unregistered user only sees the message.
         If WordToolkit.登录状态 = False Then
@@ -42,6 +42,11 @@ Partial Public Class Ribbon1
     End Sub
     Private Sub ApplyMyIndent(sender As Object, e As RibbonControlEventArgs) Handles 选定段落首行缩进.Click
         我的缩进()
+    End Sub
+    Public Sub 我的缩进()
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        ' Every selected paragraph gets a first-line indent of two characters.
+        _wordApp.Selection.ParagraphFormat.CharacterUnitFirstLineIndent = 2
     End Sub
     Public Sub 进度条函数测试简单版()
         '调用函数
@@ -178,6 +183,19 @@ Partial Public Class Ribbon1
     Private Sub OnDecreaseParagraphSpacingClick(sender As Object, e As RibbonControlEventArgs) Handles 段落间距减小.Click
         缩小段落前后间距()
     End Sub
+    Public Sub 缩小段落前后间距()
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        '关闭屏幕更新
+        _wordApp.Application.ScreenUpdating = False
+        With _wordApp.Selection.ParagraphFormat
+            .DisableLineHeightGrid = True
+            .LineSpacingRule = Microsoft.Office.Interop.Word.WdLineSpacing.wdLineSpaceMultiple
+            .LineUnitBefore -= 0.1
+            .LineUnitAfter -= 0.1
+        End With
+        '打开屏幕更新
+        _wordApp.Application.ScreenUpdating = True
+    End Sub
     Private Sub ApplyThreeLineTablesToDocument(sender As Object, e As RibbonControlEventArgs) Handles 全文三线表.Click
         If WordToolkit.登录状态 = False Then
             MsgBox("亲，您还没有登录呢,升级为VIP用户可以解锁全部功能,使用软件其它功能不受影响.您可以找客服开通")
@@ -198,7 +216,7 @@ Partial Public Class Ribbon1
         _toolkit.全文字体清除底色()
     End Sub
 
-    Private Sub SetCharacterSpacing(sender As Object, e As RibbonControlEventArgs)
+    Private Sub SetCharacterSpacing(sender As Object, e As RibbonControlEventArgs) Handles Button6.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         ' An empty reply, including Cancel, exits. Text that is not a number makes CDbl raise an
         ' exception.

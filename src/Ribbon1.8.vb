@@ -18,6 +18,15 @@ Partial Public Class Ribbon1
         本节添加页码(_wordApp.Selection.Sections(1), 0)
     End Sub
 
+    Private Sub AddSectionRomanPageNumbersClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 罗马格式页码.Click
+        If WordToolkit.登录状态 = False Then
+            MsgBox("试用版功能有限，请购买正式版解除功能限制。", vbOKOnly)
+            Exit Sub
+        End If
+        _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        本节添加页码(_wordApp.Selection.Sections(1), Word.WdPageNumberStyle.wdPageNumberStyleUppercaseRoman)
+    End Sub
+
 
     Function 本节添加页码(ByVal 节 As Word.Section, ByVal lx As Integer)
         Dim 缺省页眉页脚 As Boolean
@@ -133,7 +142,7 @@ Partial Public Class Ribbon1
 
     Private Sub InsertContinuousBreakClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 分页符.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        _wordApp.Selection.InsertBreak(0)
+        _wordApp.Selection.InsertBreak(Word.WdBreakType.wdPageBreak)
     End Sub
 
     Private Sub ShowPageHeaderViewClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 页眉视图.Click

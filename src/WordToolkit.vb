@@ -20,6 +20,10 @@ Public Class WordToolkit
     Private Declare Ansi Function GetPrivateProfileSection Lib "kernel32" Alias "GetPrivateProfileSectionA" (ByVal lpAppName As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Long
 
     Public Shared DefaultLength As Integer = 16
+    ' The parts of the progress text, as programBarShow.进度条 builds it: "进度:  42%  message".
+    Private Const ZL时间格式渐变格式 As String = "{0:0}"
+    Private Const ZL外部信息 As String = "%  "
+    Private Const ZL中文窗体标题 As String = "进度:  "
 
     Public Shared Function GetvalueFromSection(ByVal section As String, ByVal iniFile As String) As List(Of String)
         Dim builder As New StringBuilder(32766)

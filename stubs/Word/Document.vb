@@ -100,11 +100,13 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub Load(ByVal path As String)
             Dim lines As String() = File.ReadAllText(path, Encoding.UTF8).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(ChrW(10)).Split(ChrW(10))
             Edit(0, Buffer.Length - 1, String.Join(vbCr, lines))
+            LoadTables()
             Saved = True
         End Sub
 
         Friend Overridable Sub WriteFile(ByVal path As String)
             Dim text As String = Buffer.ToString(0, Buffer.Length - 1)
+            SaveTables(text)
             File.WriteAllText(path, text.Replace(vbCr, vbLf) & vbLf, New UTF8Encoding(False))
         End Sub
 
@@ -261,6 +263,11 @@ Namespace Microsoft.Office.Interop.Word
         Partial Private Sub DescribeTables(ByVal sb As StringBuilder)
         End Sub
         Partial Private Sub DescribeShapes(ByVal sb As StringBuilder)
+        End Sub
+        ''' <summary>The file form's table lines (issue 3's part).</summary>
+        Partial Private Sub LoadTables()
+        End Sub
+        Partial Private Sub SaveTables(ByRef text As String)
         End Sub
 
         Friend Shared Function Values(ByVal d As Dictionary(Of String, Object)) As String

@@ -28,7 +28,8 @@ Namespace Microsoft.Office.Interop.Word
             _parent = parent
         End Sub
 
-        Public ReadOnly Property Parent As Range
+        ''' <summary>The range searched (and moved to each match); typed Object, as in Word.</summary>
+        Public ReadOnly Property Parent As Object
             Get
                 Return _parent
             End Get
