@@ -132,7 +132,7 @@ Public Class Issue3Tests
     Public Sub LineBreaksBecomeParagraphMarks()
         Dim d = Doc("a" & ChrW(11) & "b")
         Click("换行符转为段落标记")
-        Assert.Equal(3, d.Paragraphs.Count)
+        Assert.Equal(2, d.Paragraphs.Count)
         Assert.Equal("a" & vbCr & "b" & vbCr, d.Content.Text)
     End Sub
 
@@ -333,15 +333,17 @@ Public Class Issue3Tests
     Public Sub TocLevelOneEntriesBold()
         Dim d = Doc("x")
         Dim toc = d.Fields.Add(d.Range(0, 0), , "TOC \o")
-        toc.Result.Text = "第一章" & vbTab & "1" & vbCr & "1.1 节" & vbTab & "2" & vbCr
+        toc.Result.Text = "第一章目录" & vbTab & "1" & vbCr & "1.1 节" & vbTab & "2" & vbCr
         d.Paragraphs(1).Format.Style = "目录 1"
         d.Paragraphs(2).Format.Style = "目录 2"
         d.Content.Font.Bold = 1
-        d.Range(d.Content.End - 1, d.Content.End - 1).Select()
         d.Range(0, 0).Select()
         Dim shown = Click("一级目录加粗")
         Assert.Contains(shown, Function(s) s.Contains("一级目录加粗完毕"))
-        Assert.Equal(1, d.Paragraphs(1).Range.Characters(5).Font.Bold)
+        ' A level-1 entry is bold up to the first 目 or 录; the rest of the TOC is not.
+        Dim at As Integer = d.Content.Text.IndexOf("目")
+        Assert.Equal(1, d.Range(at - 3, at).Font.Bold)
+        Assert.Equal(0, d.Range(at, d.Paragraphs(1).Range.End).Font.Bold)
         Assert.Equal(0, d.Paragraphs(2).Range.Font.Bold)
     End Sub
 
@@ -350,10 +352,11 @@ Public Class Issue3Tests
         Dim d = Doc("[1] A", "[2] B", "end")
         Click("参考文献格式整理")
         Assert.Equal("Times New Roman", d.Range(0, 1).Font.NameAscii)
-        Sel(d, 0, 12)
+        Sel(d, 0, 3)
         Dim shown = Click("参考文献格式整理")
         Assert.Contains(shown, Function(s) s.Contains("参考文献格式整理完毕"))
-        Assert.Equal("宋体", d.Range(0, 5).Font.NameFarEast)
+        Assert.Equal("宋体", d.Range(0, 3).Font.NameFarEast)
+        Assert.Equal("SimSun", d.Range(3, 4).Font.NameFarEast)
         Assert.Equal(-2.0!, d.Paragraphs(1).Format.CharacterUnitFirstLineIndent)
         Assert.Equal(Word.WdLineSpacing.wdLineSpace1pt5, d.Paragraphs(1).Format.LineSpacingRule)
         Assert.Equal(0, d.Application.Selection.Start)

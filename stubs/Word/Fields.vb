@@ -63,9 +63,9 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class Selection
-        ''' <summary>Selects the first field after the selection's start and returns it.</summary>
+        ''' <summary>Selects the next field from the selection's start (the one it stands in, or the first after it) and returns it.</summary>
         Public Function NextField() As Field
-            Dim f = Document.FieldSpans().FirstOrDefault(Function(x) x(0) >= Start)
+            Dim f = Document.FieldSpans().FirstOrDefault(Function(x) x(2) >= Start)
             If f Is Nothing Then Return Nothing
             Dim field As New Field(Document, f(0))
             field.Select()

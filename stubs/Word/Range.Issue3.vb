@@ -299,7 +299,7 @@ Namespace Microsoft.Office.Interop.Word
             Return NameLocal
         End Function
         Public Function GetTypeCode() As TypeCode Implements IConvertible.GetTypeCode
-            Return TypeCode.Object
+            Return TypeCode.String
         End Function
         Public Function ToString1(ByVal provider As IFormatProvider) As String Implements IConvertible.ToString
             Return NameLocal
