@@ -11,31 +11,6 @@ Partial Friend Class 图片转PDF
     Inherits Form
 End Class
 
-' PLACEHOLDER for issue 7
-Partial Friend Class Word转PDF
-    Inherits Form
-End Class
-
-' PLACEHOLDER for issue 7
-Partial Friend Class 文档转图片
-    Inherits Form
-End Class
-
-' PLACEHOLDER for issue 7
-Partial Friend Class 章节标题批量设置
-    Inherits Form
-End Class
-
-' PLACEHOLDER for issue 7
-Partial Friend Class 文档内图片提取
-    Inherits Form
-End Class
-
-' PLACEHOLDER for issue 7
-Partial Friend Class Word文档图片删除
-    Inherits Form
-End Class
-
 ' PLACEHOLDER for issue 8
 Partial Friend Class 软件注册
     Inherits Form
@@ -47,18 +22,6 @@ Partial Friend Class ZL文件批量重命名
 End Class
 
 Partial Public Class Ribbon1
-    ' PLACEHOLDER for issue 5
-    Private Sub 普通查找()
-    End Sub
-
-    ' PLACEHOLDER for issue 5
-    Private Sub 通配符查找()
-    End Sub
-
-    ' PLACEHOLDER for issue 5
-    Private Sub vbs正则查找()
-    End Sub
-
     ' PLACEHOLDER for issue 4
     Sub 当前位置插入目录函数()
     End Sub
