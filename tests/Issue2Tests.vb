@@ -12,5 +12,8 @@ Public Class StartTests
         Assert.Equal({"Group8", "Group10", "Group2", "Group3", "Group4", "Group5", "Group9", "Group6", "Group7", "Group1"}, ribbon.WordTab.Groups.Select(Function(g) Host.Session.ControlName(g)).ToArray())
         Assert.Contains("  Group8 [launcher]" & vbLf & "    查找替换" & vbLf, outline)
         Assert.Same(ribbon.软件注册, ribbon.Group1.Items.Single())
+        ' BuildRibbonControls assigns the WithEvents fields, which joins each Handles clause to its control.
+        Dim clickOf = GetType(RibbonButton).GetField("ClickEvent", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Assert.NotNull(clickOf.GetValue(ribbon.清除格式))
     End Sub
 End Class
