@@ -1,16 +1,6 @@
 ' Placeholders so that Ribbon1.7 - 1.11 build before the other issues' code is merged.
 ' The integrator deletes this file when the real forms and methods arrive.
 
-' PLACEHOLDER for issue 6
-Partial Friend Class PDF加页码0
-    Inherits Form
-End Class
-
-' PLACEHOLDER for issue 6
-Partial Friend Class 图片转PDF
-    Inherits Form
-End Class
-
 ' PLACEHOLDER for issue 8
 Partial Friend Class 软件注册
     Inherits Form
