@@ -17,14 +17,14 @@ Partial Public Class Ribbon1
         Try
             ' GetObject with no path raises an error when no PowerPoint instance is running, so
             ' the catch stops the command before the document is changed.
-            PPT_Running = GetObject(, "PowerPoint.Application")
+            PPT_App = GetObject(, "PowerPoint.Application")
         Catch EX As Exception
             MsgBox("请打开目标PPT")
             Exit Sub
         End Try
         PPT_Nf = "空白演示文稿"
 
-        If PPT_App.ActivePresentation.Count = 1 Then
+        If PPT_App.ActivePresentation.Slides.Count = 1 Then
             PPT_App.ActivePresentation.ApplyTemplate(PPT_Nf)
             MsgBox("当前激活的PPT页面不存在，无法创建，请重新选中.请建立页面后再点击此按钮.")
             Exit Sub
@@ -109,5 +109,33 @@ Partial Public Class Ribbon1
             .Execute(FindText:="(　){1,}", ReplaceWith:=Chr(9), Replace:=2, MatchWildcards:=True)
         End With
 
+    End Sub
+    ''' <summary>
+    ''' Copies the questions, as 题目格式预处理 leaves them, into the running PowerPoint: one new slide a
+    ''' question after the slides there, the stem in the title and its options in the subtitle
+    ''' (the hint 题目格式预处理 shows).
+    ''' </summary>
+    Sub 复制word中题目到PPT中()
+        Dim slides As Object = GetObject(, "PowerPoint.Application").ActivePresentation.Slides
+        Dim stem As String = ""
+        Dim options As String = ""
+        For Each para As Word.Paragraph In _wordApp.ActiveDocument.Paragraphs
+            Dim t As String = Replace(para.Range.Text, vbCr, "")
+            If t Like "[A-Z][.、．]*" And stem <> "" Then
+                options = options & IIf(options = "", "", vbCr) & t
+            ElseIf Trim(t) <> "" Then
+                If stem <> "" Then 添加题目幻灯片(slides, stem, options)
+                stem = t
+                options = ""
+            End If
+        Next
+        If stem <> "" Then 添加题目幻灯片(slides, stem, options)
+    End Sub
+
+    Private Sub 添加题目幻灯片(ByVal slides As Object, ByVal stem As String, ByVal options As String)
+        ' Layout 1 (ppLayoutTitle) has the title and subtitle placeholders.
+        Dim slide As Object = slides.Add(slides.Count + 1, 1)
+        slide.Shapes(1).TextFrame.TextRange.Text = stem
+        slide.Shapes(2).TextFrame.TextRange.Text = options
     End Sub
 End Class

@@ -46,4 +46,62 @@ Partial Public Class Ribbon1
 
 	End Sub
 
+	''' <summary>
+	''' B-type questions (one list of options, then the questions that share it) become A-type ones:
+	''' each question without options of its own gets a copy of the list after it, and the shared list
+	''' goes. A bare cursor processes the whole document, as the other question tools do.
+	''' </summary>
+	Sub B型题转A型题函数()
+		_wordApp = CType(AddInHost.AddInContext.ThisAddIn.Application, Word.Application)
+		Dim rg As Word.Range = IIf(_wordApp.Selection.Type = WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
+		Dim ps As New List(Of Word.Range)
+		For Each p As Word.Paragraph In rg.Paragraphs
+			If Trim(Replace(p.Range.Text, vbCr, "")) <> "" Then ps.Add(p.Range)
+		Next
+		Dim isOption = Function(r As Word.Range) r.Text Like "[A-Z][.、．]*"
+		Dim options As String = ""
+		Dim block As Word.Range = Nothing
+		Dim sharedLists As New List(Of Word.Range)
+		Dim stems As New List(Of Word.Range)
+		Dim copies As New List(Of String)
+		For i As Integer = 0 To ps.Count - 1
+			If isOption(ps(i)) Then
+				If i = 0 OrElse Not isOption(ps(i - 1)) Then
+					options = ""
+					block = ps(i).Duplicate
+				Else
+					block.End = ps(i).End
+				End If
+				options = options & ps(i).Text
+			ElseIf options <> "" And (i = ps.Count - 1 OrElse Not isOption(ps(i + 1))) Then
+				stems.Add(ps(i))
+				copies.Add(options)
+				If Not sharedLists.Contains(block) Then sharedLists.Add(block)
+			End If
+		Next
+		For i As Integer = stems.Count - 1 To 0 Step -1
+			stems(i).InsertAfter(copies(i))
+		Next
+		For Each b As Word.Range In sharedLists
+			b.Delete()
+		Next
+	End Sub
+
+	''' <summary>
+	''' The selection branch of 自定义答案序列: in the selected single-choice questions each option letter
+	''' at a paragraph start becomes a SEQ field counting in capitals, restarted at each question's A,
+	''' so the answer sequence follows the options.
+	''' </summary>
+	Sub seq单选题带域设定答案序列处理()
+		Dim letters As New List(Of Word.Range)
+		For Each p As Word.Paragraph In _wordApp.Selection.Range.Paragraphs
+			If p.Range.Text Like "[A-Z][.、．]*" Then letters.Add(_wordApp.ActiveDocument.Range(p.Range.Start, p.Range.Start + 1))
+		Next
+		For i As Integer = letters.Count - 1 To 0 Step -1
+			Dim restart As String = IIf(letters(i).Text = "A", " \r 1", "")
+			letters(i).Text = ""
+			_wordApp.ActiveDocument.Range.Fields.Add(letters(i), -1, "SEQ 答案 \* ALPHABETIC" & restart, False)
+		Next
+	End Sub
+
 End Class

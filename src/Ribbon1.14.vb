@@ -22,10 +22,10 @@ Partial Public Class Ribbon1
             With objFind
                 Do While .Execute
                     Application.DoEvents()
-                    iLineCount = .Parent.ComputeStatistics
+                    iLineCount = .Parent.ComputeStatistics(Word.WdStatistic.wdStatisticLines)
 
                     Dim index As Integer = 0
-                    Do While Not .Parent.Paragraphs(1).Range Like "【*】"
+                    Do While Not .Parent.Paragraphs(1).Range.Text Like "【*】"
                         ' Unit 4 is a paragraph: the found range loses one paragraph from its end
                         ' until its first paragraph matches the bracket pattern.
                         .Parent.MoveEnd(4, -1)
@@ -52,7 +52,7 @@ Partial Public Class Ribbon1
                     ' Drops the first and last character, so a 5-character text yields 3.
                     strText = Mid(rngTmp.Text, 2, Len(rngTmp.Text) - 2)
                     .Parent.Paragraphs.First.Range.InsertAfter("equ" & strText & "quq")
-                    .Parent.Paragraphs.First.Next.Range.OMaths.Add(1)
+                    .Parent.Paragraphs.First.Next.Range.OMaths.Add(.Parent.Paragraphs.First.Next.Range)
                     rngTmp.Text = ChrW(12304)
                     ' Collapsing to the end makes the next Execute search on from this match, so
                     ' the same bracket pair is not found again.

@@ -45,7 +45,7 @@ Partial Public Class Ribbon1
                                 .Show()
                             End With
                         End If
-                        GlobalState.jZ9wIuly3F.SetForegroundWindow(GlobalState.TimeoutSeconds)
+                        GlobalState.SetForegroundWindow(GlobalState.TimeoutSeconds)
                         '等待用户选择
                         While GlobalState.IsEnabled
                             System.Windows.Forms.Application.DoEvents()
@@ -175,5 +175,24 @@ Partial Public Class Ribbon1
                 CallByName(.Parent, Resources2.StringTable.awr(&H2908), CallType.Method, 0)
             End While
         End With
+    End Sub
+    ''' <summary>
+    ''' Sizes each picture (inline and floating) to fill an A4 page's text area, 15 cm x 24.62 cm,
+    ''' keeping its proportions, so one certificate scan fills one page.
+    ''' </summary>
+    Public Sub 证件批量调整处理()
+        Dim maxWidth As Single = 425.25F
+        Dim maxHeight As Single = _wordApp.CentimetersToPoints(24.62F)
+        Dim factor As Double
+        For Each ils As Word.InlineShape In _wordApp.ActiveDocument.InlineShapes
+            factor = Math.Min(maxWidth / ils.Width, maxHeight / ils.Height)
+            ils.Height = ils.Height * factor
+            ils.Width = ils.Width * factor
+        Next
+        For Each shp As Word.Shape In _wordApp.ActiveDocument.Shapes
+            factor = Math.Min(maxWidth / shp.Width, maxHeight / shp.Height)
+            shp.Height = shp.Height * factor
+            shp.Width = shp.Width * factor
+        Next
     End Sub
 End Class

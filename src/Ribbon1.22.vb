@@ -15,7 +15,7 @@ Partial Public Class Ribbon1
     ''' wrap options.
     ''' </summary>
     Private Sub ResetFormatting(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 嵌入图片转环绕.Click
-        Dim wordObj As Object = GetObject(, "")
+        Dim wordObj As Object = AddInHost.AddInContext.ThisAddIn.Application
         For Each shape In wordObj.Selection.InlineShapes
             ' The loop variable is reassigned so the wrap settings below go to the new floating
             ' shape, not the inline one it replaced.
@@ -31,8 +31,8 @@ Partial Public Class Ribbon1
     ''' <summary>
     ''' Turns each floating shape in the selection back into an inline picture.
     ''' </summary>
-    Public Sub 环绕图片转嵌入()
-        Dim wordObj As Object = GetObject(, "")
+    Public Sub 环绕图片转嵌入() Handles 浮动图像转嵌入.Click
+        Dim wordObj As Object = AddInHost.AddInContext.ThisAddIn.Application
         For Each shape In wordObj.Selection.ShapeRange
             shape.ConvertToInlineShape()
         Next
@@ -82,7 +82,7 @@ Partial Public Class Ribbon1
         Return endqu
     End Function
 
-    Private Sub ConvertNumbersAndUnlinkFields(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ConvertNumbersAndUnlinkFields(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 全文去除域和超链接.Click
         ' Acts on the whole document, and both steps replace live numbering and fields with plain
         ' text.
         _wordApp.ActiveDocument.Range.ListFormat.ConvertNumbersToText()
@@ -95,7 +95,7 @@ Partial Public Class Ribbon1
     End Sub
 
     Private Sub ShowWildcardFind(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles Group10.DialogLauncherClick
-        Dim fwefd As New 通配符查找增强
+        Dim fwefd As New strongFind
         ' Stores the window handle FindWindow found, or zero when none matches.
         GlobalState.TimeoutSeconds = GlobalState.NativeMethods.FindWindow("MSWordDoc", Nothing)
         ' Ctrl+Shift shows only the message and never opens the form.

@@ -100,11 +100,13 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub Load(ByVal path As String)
             Dim lines As String() = File.ReadAllText(path, Encoding.UTF8).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(ChrW(10)).Split(ChrW(10))
             Edit(0, Buffer.Length - 1, String.Join(vbCr, lines))
+            LoadShapes()
             Saved = True
         End Sub
 
         Friend Overridable Sub WriteFile(ByVal path As String)
             Dim text As String = Buffer.ToString(0, Buffer.Length - 1)
+            SaveShapes(text)
             File.WriteAllText(path, text.Replace(vbCr, vbLf) & vbLf, New UTF8Encoding(False))
         End Sub
 
@@ -261,6 +263,11 @@ Namespace Microsoft.Office.Interop.Word
         Partial Private Sub DescribeTables(ByVal sb As StringBuilder)
         End Sub
         Partial Private Sub DescribeShapes(ByVal sb As StringBuilder)
+        End Sub
+        ' The picture lines of the file form (issue 4's part).
+        Partial Private Sub LoadShapes()
+        End Sub
+        Partial Private Sub SaveShapes(ByRef text As String)
         End Sub
 
         Friend Shared Function Values(ByVal d As Dictionary(Of String, Object)) As String

@@ -7,6 +7,10 @@ Namespace Global.WordAddIn.Support
 
         Public Declare Ansi Function SetForegroundWindow Lib "user32.dll" (ByVal hwnd As Integer) As Integer
 
+        Friend Class NativeMethods
+            Public Declare Ansi Function FindWindow Lib "user32.dll" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+        End Class
+
         Public DefaultLevel As Integer = 5
         ''' <summary>
         ''' Read once, when the module is first used, so the add-in's Application object must

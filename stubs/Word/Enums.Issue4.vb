@@ -1,0 +1,22 @@
+' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): the enumerations of
+' issue 4's commands, with Word's own values.
+Namespace Microsoft.Office.Interop.Word
+    Partial Public Module WdConstants
+        ''' <summary>Count for "as far as the document goes" (wdForward / wdBackward = -wdForward).</summary>
+        Public Const wdForward As Integer = 1073741823
+    End Module
+
+    Public Enum WdStatistic
+        wdStatisticWords = 0
+        wdStatisticLines = 1
+        wdStatisticPages = 2
+        wdStatisticCharacters = 3
+        wdStatisticParagraphs = 4
+        wdStatisticCharactersWithSpaces = 5
+    End Enum
+
+    Public Enum WdCompatibility
+        wdDontULTrailSpace = 15
+        wdApplyBreakingRules = 46
+    End Enum
+End Namespace
