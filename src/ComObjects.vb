@@ -6,11 +6,11 @@
 Friend Module ComObjects
     Friend Function GetObject(Optional ByVal PathName As String = Nothing, Optional ByVal [Class] As String = Nothing) As Object
         If PathName <> "" Then
-            Dim word As Object = RunningObjects.Get(If([Class] <> "", [Class], "Word.Application"))
+            Dim word As Object = RunningObjects.GetActive(If([Class] <> "", [Class], "Word.Application"))
             If word Is Nothing Then Throw New Exception("Cannot create ActiveX component.")
             Return word.Documents.Open(PathName)
         End If
-        Dim running As Object = RunningObjects.Get([Class])
+        Dim running As Object = RunningObjects.GetActive([Class])
         If running Is Nothing Then Throw New Exception("Cannot create ActiveX component.")
         Return running
     End Function

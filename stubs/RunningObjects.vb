@@ -1,26 +1,16 @@
-' Stand-in for Windows' running object table: the applications running beside Word, by ProgId
-' (the host registers its Word application and a running PowerPoint), for the add-in's GetObject.
-Public NotInheritable Class RunningObjects
-    Private Shared ReadOnly _items As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+' Stand-in for Windows' running object table, through which GetObject(, "ProgId") reaches a running
+' application (Word, PowerPoint). The Word stand-in host registers what it runs.
+Public Module RunningObjects
+    Private ReadOnly _running As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
-    Public Shared Sub Register(ByVal progId As String, ByVal instance As Object)
-        SyncLock _items
-            _items(progId) = instance
-        End SyncLock
+    Public Sub Register(ByVal progId As String, ByVal instance As Object)
+        _running(progId) = instance
     End Sub
 
-    Public Shared Sub Revoke(ByVal progId As String)
-        SyncLock _items
-            _items.Remove(progId)
-        End SyncLock
-    End Sub
-
-    ''' <summary>The running instance of progId, or Nothing.</summary>
-    Public Shared Function [Get](ByVal progId As String) As Object
-        SyncLock _items
-            Dim o As Object = Nothing
-            _items.TryGetValue(If(progId, ""), o)
-            Return o
-        End SyncLock
+    ''' <summary>The running instance registered under progId, or Nothing.</summary>
+    Public Function GetActive(ByVal progId As String) As Object
+        Dim o As Object = Nothing
+        _running.TryGetValue(progId, o)
+        Return o
     End Function
-End Class
+End Module
