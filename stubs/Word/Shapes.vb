@@ -173,7 +173,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' from the image at 96 dpi; `![chart](v1,v2,...)` an inline chart of one series of those values.</summary>
         Private Sub LoadShapes()
             Dim text As String = Buffer.ToString()
-            Dim re As New System.Text.RegularExpressions.Regex("(?m)^!\[(chart)?\]\(([^\r]*)\)(?=\r)")
+            Dim re As New System.Text.RegularExpressions.Regex("(?<=^|\r)!\[(chart)?\]\(([^\r]*)\)(?=\r)")
             Dim hits = re.Matches(text).Cast(Of System.Text.RegularExpressions.Match)().Reverse().ToList()
             For Each m In hits
                 Dim ils As InlineShape
