@@ -108,7 +108,7 @@ Partial Public Class Ribbon1
         ElseIf (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then
             fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))
             Exit Sub
-        ElseIf GlobalState.TimeoutSeconds <> 0 Then
+        ElseIf GlobalState.TimeoutSeconds = 0 Then
             fwefd.Show()
         Else
             fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))        '将窗体设为Word进程的子窗口

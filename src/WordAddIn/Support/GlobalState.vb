@@ -8,7 +8,9 @@ Namespace Global.WordAddIn.Support
         Public Declare Ansi Function SetForegroundWindow Lib "user32.dll" (ByVal hwnd As Integer) As Integer
 
         Friend Class NativeMethods
-            Public Declare Ansi Function FindWindow Lib "user32.dll" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+            <System.Runtime.InteropServices.DllImport("user32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Ansi)>
+            Public Shared Function FindWindow(ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+            End Function
         End Class
 
         Public DefaultLevel As Integer = 5
