@@ -11,6 +11,8 @@ Friend Module ComObjects
             Return word.Documents.Open(PathName)
         End If
         Dim running As Object = RunningObjects.GetActive([Class])
+        ' WPS's word processor (kwps.Application) is served by the running Word (issue 7's documents).
+        If running Is Nothing AndAlso String.Equals([Class], "kwps.Application", StringComparison.OrdinalIgnoreCase) Then running = RunningObjects.GetActive("Word.Application")
         If running Is Nothing Then Throw New Exception("Cannot create ActiveX component.")
         Return running
     End Function

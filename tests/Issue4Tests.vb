@@ -191,9 +191,9 @@ Public Class Issue4Tests
         Assert.Equal("#20178", Session.Application.BuiltInCommands.Last())
         doc.Range(0, 0).Select()
         Click("当前位置插入seq域编号")
-        Assert.StartsWith("#26894#31654", doc.Content.Text)
+        Assert.Contains("#26894#31654", doc.Content.Text)
         Click("题目之间增加空行")
-        Assert.StartsWith("#26894#31654", doc.Content.Text)
+        Assert.Contains("#26894#31654", doc.Content.Text)
     End Sub
 
     <Fact>

@@ -81,6 +81,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Sub SaveAs2(Optional ByVal FileName As Object = Nothing, Optional ByVal FileFormat As Object = Nothing, Optional ByVal LockComments As Object = Nothing, Optional ByVal Password As Object = Nothing, Optional ByVal AddToRecentFiles As Object = Nothing, Optional ByVal WritePassword As Object = Nothing, Optional ByVal ReadOnlyRecommended As Object = Nothing, Optional ByVal EmbedTrueTypeFonts As Object = Nothing, Optional ByVal SaveNativePictureFormat As Object = Nothing, Optional ByVal SaveFormsData As Object = Nothing, Optional ByVal SaveAsAOCELetter As Object = Nothing, Optional ByVal Encoding As Object = Nothing, Optional ByVal InsertLineBreaks As Object = Nothing, Optional ByVal AllowSubstitutions As Object = Nothing, Optional ByVal LineEnding As Object = Nothing, Optional ByVal AddBiDiMarks As Object = Nothing, Optional ByVal CompatibilityMode As Object = Nothing)
             Dim target As String = System.IO.Path.GetFullPath(CStr(If(FileName, FullName)))
+            If FileFormat IsNot Nothing AndAlso CInt(FileFormat) = WdSaveFormat.wdFormatPDF Then WritePdf(target) : Return
             WriteFile(target)
             FullName = target
             Saved = True
@@ -101,12 +102,14 @@ Namespace Microsoft.Office.Interop.Word
             Dim lines As String() = File.ReadAllText(path, Encoding.UTF8).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).TrimEnd(ChrW(10)).Split(ChrW(10))
             Edit(0, Buffer.Length - 1, String.Join(vbCr, lines))
             LoadShapes()
+            LoadTables()
             Saved = True
         End Sub
 
         Friend Overridable Sub WriteFile(ByVal path As String)
             Dim text As String = Buffer.ToString(0, Buffer.Length - 1)
             SaveShapes(text)
+            SaveTables(text)
             File.WriteAllText(path, text.Replace(vbCr, vbLf) & vbLf, New UTF8Encoding(False))
         End Sub
 
@@ -268,6 +271,11 @@ Namespace Microsoft.Office.Interop.Word
         Partial Private Sub LoadShapes()
         End Sub
         Partial Private Sub SaveShapes(ByRef text As String)
+        End Sub
+        ''' <summary>The file form's table lines (issue 3's part).</summary>
+        Partial Private Sub LoadTables()
+        End Sub
+        Partial Private Sub SaveTables(ByRef text As String)
         End Sub
 
         Friend Shared Function Values(ByVal d As Dictionary(Of String, Object)) As String

@@ -6,15 +6,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Const wdForward As Integer = 1073741823
     End Module
 
-    Public Enum WdStatistic
-        wdStatisticWords = 0
-        wdStatisticLines = 1
-        wdStatisticPages = 2
-        wdStatisticCharacters = 3
-        wdStatisticParagraphs = 4
-        wdStatisticCharactersWithSpaces = 5
-    End Enum
-
     Public Enum WdCompatibility
         wdDontULTrailSpace = 15
         wdApplyBreakingRules = 46

@@ -28,7 +28,8 @@ Namespace Microsoft.Office.Interop.Word
             _parent = parent
         End Sub
 
-        Public ReadOnly Property Parent As Range
+        ''' <summary>The range searched (and moved to each match); typed Object, as in Word.</summary>
+        Public ReadOnly Property Parent As Object
             Get
                 Return _parent
             End Get
@@ -63,6 +64,8 @@ Namespace Microsoft.Office.Interop.Word
                 Remembered.Remove(_parent)
                 Remembered.Add(_parent, scope)
             End If
+            ' Replacing one on a range that is the last match replaces that match itself.
+            If mode = WdReplace.wdReplaceOne AndAlso LastMatchIs(_parent) Then from = _parent.Start
             Dim wraps As Boolean = Me.Wrap = WdFindWrap.wdFindContinue
 
             If mode = WdReplace.wdReplaceAll Then

@@ -40,12 +40,6 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
     End Class
 
-    Partial Public Class Application
-        Public Function CentimetersToPoints(ByVal Centimeters As Single) As Single
-            Return CSng(Centimeters * 72 / 2.54)
-        End Function
-    End Class
-
     Partial Public Class Document
         Private ReadOnly _compatibility As New Dictionary(Of WdCompatibility, Boolean)
 

@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): the Range and Selection
-' members of issue 4's commands - moving until a character, Home/End keys, statistics, going to a
-' page, equations (OMaths) and the next paragraph.
+' members of issue 4's commands - moving until a character, Home/End keys, statistics, equations
+' (OMaths) and the next paragraph.
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class Range
         ''' <summary>Index of the first character of cset from p forward (count > 0) or backward, within
@@ -51,7 +51,7 @@ Namespace Microsoft.Office.Interop.Word
                 Case WdStatistic.wdStatisticLines
                     Return t.TrimEnd(vbCr).Split(New Char() {vbCr, ChrW(11)}).Count(Function(s) s <> "")
                 Case WdStatistic.wdStatisticPages
-                    Return Document.Buffer.ToString().Count(Function(c) c = ChrW(12)) + 1
+                    Return PageStarts().Count
                 Case WdStatistic.wdStatisticParagraphs
                     Return t.Split(vbCr).Count(Function(s) s.Trim() <> "")
                 Case WdStatistic.wdStatisticCharacters
@@ -59,23 +59,6 @@ Namespace Microsoft.Office.Interop.Word
                 Case Else
                     Return t.Count(Function(c) c <> vbCr)
             End Select
-        End Function
-
-        ''' <summary>Goes to a page (What = wdGoToPage; Which = wdGoToAbsolute, or next/previous by Count):
-        ''' a collapsed range where that page starts; pages are divided by page breaks.</summary>
-        Public Function [GoTo](Optional ByVal What As Object = Nothing, Optional ByVal Which As Object = Nothing, Optional ByVal Count As Object = Nothing, Optional ByVal Name As Object = Nothing) As Range
-            If What IsNot Nothing AndAlso CInt(What) <> 1 Then Throw New NotSupportedException("GoTo: only pages")
-            Dim text As String = Document.Buffer.ToString()
-            Dim starts As New List(Of Integer) From {0}
-            For i As Integer = 0 To text.Length - 1
-                If text(i) = ChrW(12) Then starts.Add(i + 1)
-            Next
-            Dim n As Integer = If(Count Is Nothing, 1, CInt(Count))
-            Dim page As Integer = n
-            If Which IsNot Nothing AndAlso CInt(Which) = 2 Then page = starts.FindLastIndex(Function(s) s <= Start) + 1 + n
-            If Which IsNot Nothing AndAlso CInt(Which) = 3 Then page = starts.FindLastIndex(Function(s) s <= Start) + 1 - n
-            Dim p As Integer = starts(Math.Max(0, Math.Min(starts.Count, page) - 1))
-            Return New Range(Document, p, p)
         End Function
 
         Public ReadOnly Property OMaths As OMaths

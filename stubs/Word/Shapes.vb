@@ -5,57 +5,22 @@
 Imports System.Text
 
 Namespace Microsoft.Office.Interop.Word
-    Partial Public Class InlineShapes
-        Implements IEnumerable
-        Private ReadOnly _items As List(Of InlineShape)
-
-        Friend Sub New(ByVal items As List(Of InlineShape))
-            _items = items
-        End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _items.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As InlineShape
-            Get
-                Return _items(Index - 1)
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _items.GetEnumerator()
-        End Function
-    End Class
-
     ''' <summary>A picture (or chart) standing in the text as one character.</summary>
     Partial Public Class InlineShape
-        Friend ReadOnly Doc As Document
-        Public Property Width As Single
-        Public Property Height As Single
-        ''' <summary>The picture's file (the path of its `![](path)` line).</summary>
-        Public Property SourceFullName As String
         Public ReadOnly Property Chart As Chart
 
-        Friend Sub New(ByVal doc As Document, ByVal path As String, ByVal chart As Chart)
-            Me.Doc = doc
-            SourceFullName = path
+        ''' <summary>A picture of the given size (a file not there, or a chart).</summary>
+        Friend Sub New(ByVal doc As Document, ByVal path As String, ByVal chart As Chart, ByVal width As Single, ByVal height As Single)
+            _doc = doc
+            SourcePath = path
             _Chart = chart
+            Me.Width = width
+            Me.Height = height
         End Sub
 
         Public ReadOnly Property HasChart As Boolean
             Get
                 Return _Chart IsNot Nothing
-            End Get
-        End Property
-
-        ''' <summary>Its position in the text.</summary>
-        Public ReadOnly Property Range As Range
-            Get
-                Dim i As Integer = Doc.Chars.FindIndex(Function(c) c.Anchor Is Me)
-                Return New Range(Doc, i, i + 1)
             End Get
         End Property
 
@@ -66,47 +31,18 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>Takes the picture out of the text and makes it a floating shape anchored there.</summary>
         Public Function ConvertToShape() As Shape
             Dim r As Range = Range
-            Dim s As New Shape(Doc, Me)
-            Doc.Chars(r.Start).Anchor = Nothing
-            Doc.Edit(r.Start, r.End, "")
-            s.Anchor = Doc.Range(r.Start, r.Start)
-            Doc.FloatingShapes.Add(s)
+            Dim s As New Shape(_doc, Me)
+            _doc.Chars(r.Start).Anchor = Nothing
+            _doc.Edit(r.Start, r.End, "")
+            s.Anchor = _doc.Range(r.Start, r.Start)
+            _doc.FloatingShapes.Add(s)
             Return s
-        End Function
-    End Class
-
-    Partial Public Class Shapes
-        Implements IEnumerable
-        Private ReadOnly _items As List(Of Shape)
-
-        Friend Sub New(ByVal items As List(Of Shape))
-            _items = items
-        End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _items.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Shape
-            Get
-                Return _items(Index - 1)
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _items.ToList().GetEnumerator()
         End Function
     End Class
 
     ''' <summary>A floating shape: a picture (or chart) anchored at a position of the text.</summary>
     Partial Public Class Shape
-        Private ReadOnly _doc As Document
         Friend Anchor As Range
-        Public Property Width As Single
-        Public Property Height As Single
-        Public Property SourceFullName As String
         Public ReadOnly Property Chart As Chart
         Public ReadOnly Property WrapFormat As New WrapFormat()
 
@@ -114,7 +50,7 @@ Namespace Microsoft.Office.Interop.Word
             _doc = doc
             Width = from.Width
             Height = from.Height
-            SourceFullName = from.SourceFullName
+            SourcePath = from.SourcePath
             _Chart = from.Chart
         End Sub
 
@@ -132,7 +68,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>Puts the picture back into the text at its anchor.</summary>
         Public Function ConvertToInlineShape() As InlineShape
             Dim p As Integer = Anchor.Start
-            Dim ils As New InlineShape(_doc, SourceFullName, _Chart) With {.Width = Width, .Height = Height}
+            Dim ils As New InlineShape(_doc, SourcePath, _Chart, Width, Height)
             _doc.FloatingShapes.Remove(Me)
             _doc.InsertInlineShape(p, ils)
             Return ils
@@ -150,20 +86,6 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class Document
-        Friend ReadOnly FloatingShapes As New List(Of Shape)
-
-        Public ReadOnly Property InlineShapes As InlineShapes
-            Get
-                Return Content.InlineShapes
-            End Get
-        End Property
-
-        Public ReadOnly Property Shapes As Shapes
-            Get
-                Return New Shapes(FloatingShapes)
-            End Get
-        End Property
-
         Friend Sub InsertInlineShape(ByVal p As Integer, ByVal ils As InlineShape)
             Edit(p, p, ChrW(1))
             Chars(p).Anchor = ils
@@ -178,16 +100,11 @@ Namespace Microsoft.Office.Interop.Word
             For Each m In hits
                 Dim ils As InlineShape
                 If m.Groups(1).Success Then
-                    ils = New InlineShape(Me, "", New Chart(m.Groups(2).Value.Split(","c).Select(Function(v) CDbl(Val(v))).ToArray())) With {.Width = 360, .Height = 216}
+                    ils = New InlineShape(Me, "", New Chart(m.Groups(2).Value.Split(","c).Select(Function(v) CDbl(Val(v))).ToArray()), 360, 216)
+                ElseIf IO.File.Exists(m.Groups(2).Value) Then
+                    ils = New InlineShape(Me, IO.Path.GetFullPath(m.Groups(2).Value))
                 Else
-                    Dim path As String = m.Groups(2).Value
-                    ils = New InlineShape(Me, path, Nothing)
-                    If IO.File.Exists(path) Then
-                        Using img = System.Drawing.Image.FromFile(path)
-                            ils.Width = CSng(img.Width * 72.0 / 96.0)
-                            ils.Height = CSng(img.Height * 72.0 / 96.0)
-                        End Using
-                    End If
+                    ils = New InlineShape(Me, m.Groups(2).Value, Nothing, 0, 0)
                 End If
                 Edit(m.Index, m.Index + m.Length, "")
                 InsertInlineShape(m.Index, ils)
@@ -204,7 +121,7 @@ Namespace Microsoft.Office.Interop.Word
                 ElseIf ils.HasChart Then
                     sb.Append("![chart](" & String.Join(",", ils.Chart.Values) & ")")
                 Else
-                    sb.Append("![](" & ils.SourceFullName & ")")
+                    sb.Append("![](" & ils.SourcePath & ")")
                 End If
             Next
             text = sb.ToString()
@@ -216,13 +133,13 @@ Namespace Microsoft.Office.Interop.Word
                 Dim ils = TryCast(Chars(i).Anchor, InlineShape)
                 If ils Is Nothing Then Continue For
                 n += 1
-                sb.AppendLine("inline picture " & n & " at " & i & ": " & If(ils.HasChart, "chart", ils.SourceFullName) & " " & Pt(ils.Width) & " x " & Pt(ils.Height))
+                sb.AppendLine("inline picture " & n & " at " & i & ": " & If(ils.HasChart, "chart", ils.SourcePath) & " " & Pt(ils.Width) & " x " & Pt(ils.Height))
                 If ils.HasChart Then ils.Chart.Describe(sb)
             Next
             n = 0
             For Each s In FloatingShapes
                 n += 1
-                sb.AppendLine("shape " & n & " at " & s.Anchor.Start & ": " & If(s.HasChart, "chart", s.SourceFullName) & " " & Pt(s.Width) & " x " & Pt(s.Height) &
+                sb.AppendLine("shape " & n & If(s.Anchor Is Nothing, "", " at " & s.Anchor.Start) & ": " & If(s.HasChart, "chart", s.SourcePath) & " " & Pt(s.Width) & " x " & Pt(s.Height) &
                               ", wrap type=" & s.WrapFormat.Type & " overlap=" & s.WrapFormat.AllowOverlap & " side=" & s.WrapFormat.Side & " top=" & Pt(s.WrapFormat.DistanceTop))
                 If s.HasChart Then s.Chart.Describe(sb)
             Next
@@ -237,12 +154,7 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>The inline pictures whose character lies in the range.</summary>
         Public ReadOnly Property InlineShapes As InlineShapes
             Get
-                Dim list As New List(Of InlineShape)
-                For i As Integer = Start To Math.Min([End], Document.Chars.Count) - 1
-                    Dim ils = TryCast(Document.Chars(i).Anchor, InlineShape)
-                    If ils IsNot Nothing Then list.Add(ils)
-                Next
-                Return New InlineShapes(list)
+                Return New InlineShapes(Document, Start, [End])
             End Get
         End Property
     End Class
@@ -252,7 +164,7 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property ShapeRange As Shapes
             Get
                 Dim first As Integer = Paragraphs.First.Range.Start, last As Integer = Paragraphs.Last.Range.End
-                Return New Shapes(Document.FloatingShapes.Where(Function(s) s.Anchor.Start >= first AndAlso s.Anchor.Start < last).ToList())
+                Return New Shapes(Document, Document.FloatingShapes.Where(Function(s) s.Anchor IsNot Nothing AndAlso s.Anchor.Start >= first AndAlso s.Anchor.Start < last).ToList())
             End Get
         End Property
     End Class
