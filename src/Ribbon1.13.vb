@@ -97,7 +97,7 @@ Partial Public Class Ribbon1
 		For Each p As Word.Paragraph In _wordApp.Selection.Range.Paragraphs
 			If p.Range.Text Like "[A-Z][.、．]*" Then letters.Add(_wordApp.ActiveDocument.Range(p.Range.Start, p.Range.Start + 1))
 		Next
-		For i As Integer = letters.Count - 1 To 0 Step -1
+		For i As Integer = 0 To letters.Count - 1
 			Dim restart As String = IIf(letters(i).Text = "A", " \r 1", "")
 			letters(i).Text = ""
 			_wordApp.ActiveDocument.Range.Fields.Add(letters(i), -1, "SEQ 答案 \* ALPHABETIC" & restart, False)

@@ -85,6 +85,18 @@ Public Class Issue4Tests
     End Sub
 
     <Fact>
+    Public Sub AnswerSequenceOverSelectedOptionsBecomesSeqFields()
+        Dim doc = OpenDocument("1.题目", "A.甲", "B.乙", "C.丙")
+        doc.Content.Select()
+        Click("自定义答案序列")
+        Assert.Equal({"SEQ 答案 \* ALPHABETIC \r 1", "SEQ 答案 \* ALPHABETIC", "SEQ 答案 \* ALPHABETIC"}, doc.Fields.Cast(Of Word.Field)().Select(Function(f) f.Code.Text).ToArray())
+        ' Fields and numbering to plain text (全文去除域和超链接): the letters come back as the fields' results.
+        Click("全文去除域和超链接")
+        Assert.Equal(0, doc.Fields.Count)
+        Assert.Equal({"1.题目", "A.甲", "B.乙", "C.丙"}, Paras(doc))
+    End Sub
+
+    <Fact>
     Public Sub AnswersAfterQuestionsLeaveADocumentWithoutMarkedAnswersAlone()
         Dim doc = OpenDocument("题目『甲』", "【答案】")
         Click("题目后面答案自动还原到题干后")
@@ -153,6 +165,15 @@ Public Class Issue4Tests
         Assert.Equal(0, doc.Shapes.Count)
         Assert.Equal(30.0!, doc.InlineShapes(1).Width)
         Assert.Equal(2, doc.InlineShapes(1).Range.Start)
+    End Sub
+
+    <Fact>
+    Public Sub TablesWrapAndBackInline()
+        Dim doc = OpenDocument("|a|b|", "|c|d|")
+        Click("嵌入表格转环绕")
+        Assert.Equal(-1, doc.Tables(1).Rows.WrapAroundText)
+        Click("环绕表格转嵌入")
+        Assert.Equal(0, doc.Tables(1).Rows.WrapAroundText)
     End Sub
 
     <Fact>

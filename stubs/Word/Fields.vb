@@ -177,19 +177,28 @@ Namespace Microsoft.Office.Interop.Word
             _doc.Range(f(0), f(2) + 1).Select()
         End Sub
 
-        ''' <summary>A SEQ field counts the SEQ fields of its name up to itself; other codes keep
-        ''' their result.</summary>
+        ''' <summary>A SEQ field counts the SEQ fields of its name up to itself (\r n restarts the count
+        ''' at n; \* ALPHABETIC / alphabetic shows it as letters); other codes keep their result.</summary>
         Public Function Update() As Boolean
             Dim m As Match = Regex.Match(Code.Text, "^\s*SEQ\s+(\S+)", RegexOptions.IgnoreCase)
             If Not m.Success Then Return True
             Dim n As Integer = 0
             For Each f In _doc.FieldSpans()
                 Dim other As Match = Regex.Match(_doc.Buffer.ToString(f(0) + 1, f(1) - f(0) - 1), "^\s*SEQ\s+(\S+)", RegexOptions.IgnoreCase)
-                If other.Success AndAlso String.Equals(other.Groups(1).Value, m.Groups(1).Value, StringComparison.OrdinalIgnoreCase) Then n += 1
+                If other.Success AndAlso String.Equals(other.Groups(1).Value, m.Groups(1).Value, StringComparison.OrdinalIgnoreCase) Then
+                    Dim restart As Match = Regex.Match(_doc.Buffer.ToString(f(0) + 1, f(1) - f(0) - 1), "\\r\s+(\d+)", RegexOptions.IgnoreCase)
+                    n = If(restart.Success, CInt(restart.Groups(1).Value), n + 1)
+                End If
                 If f(0) = _at.Start Then Exit For
             Next
+            Dim shown As String = CStr(n)
+            Dim letters As Match = Regex.Match(Code.Text, "\\\*\s*(ALPHABETIC)", RegexOptions.IgnoreCase)
+            If letters.Success AndAlso n > 0 Then
+                shown = New String(ChrW(AscW("A"c) + (n - 1) Mod 26), (n - 1) \ 26 + 1)
+                If letters.Groups(1).Value = "alphabetic" Then shown = shown.ToLower()
+            End If
             Dim r As Range = Result
-            _doc.Edit(r.Start, r.End, CStr(n))
+            _doc.Edit(r.Start, r.End, shown)
             Return True
         End Function
 
