@@ -10,9 +10,3 @@ End Class
 Partial Friend Class ZL文件批量重命名
     Inherits Form
 End Class
-
-Partial Public Class Ribbon1
-    ' PLACEHOLDER for issue 4
-    Sub 当前位置插入目录函数()
-    End Sub
-End Class

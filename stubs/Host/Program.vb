@@ -8,10 +8,13 @@ Imports Microsoft.Office.Tools.Ribbon
 Namespace WordHost
     Public Module Program
         Public Function Main(ByVal args As String()) As Integer
-            Dim doc As String = args.FirstOrDefault(Function(a) Not a.StartsWith("/m:") AndAlso Not a.StartsWith("/sel:"))
+            Dim doc As String = args.FirstOrDefault(Function(a) Not a.StartsWith("/m:") AndAlso Not a.StartsWith("/sel:") AndAlso a <> "/ppt")
             Dim runs = args.Where(Function(a) a.StartsWith("/m:")).Select(Function(a) a.Substring(3)).ToList()
             Dim sel As String = args.Where(Function(a) a.StartsWith("/sel:")).Select(Function(a) a.Substring(5)).FirstOrDefault()
             Dim session As HostSession = HostSession.Load(doc)
+            ' /ppt: a PowerPoint runs beside Word (an empty presentation), printed after the runs.
+            Dim ppt As Microsoft.Office.Interop.PowerPoint.Application = If(args.Contains("/ppt"), New Microsoft.Office.Interop.PowerPoint.Application(), Nothing)
+            If ppt IsNot Nothing Then RunningObjects.Register("PowerPoint.Application", ppt)
             If sel IsNot Nothing Then
                 Dim parts = sel.Split("-"c)
                 session.Application.ActiveDocument.Range(CInt(parts(0)), CInt(parts(1))).Select()
@@ -35,6 +38,7 @@ Namespace WordHost
             Console.WriteLine("== document " & active.FullName)
             Console.Write(active.Describe())
             Console.WriteLine("selection: " & active.Selection.Start & "-" & active.Selection.End & " """ & active.Selection.Text.Replace(vbCr, "^p") & """")
+            If ppt IsNot Nothing Then Console.Write(ppt.Describe())
             Return If(failed > 0, 1, 0)
         End Function
     End Module

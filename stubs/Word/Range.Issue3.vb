@@ -50,16 +50,6 @@ Namespace Microsoft.Office.Interop.Word
             Return New Range(Document, s, e)
         End Function
 
-        ''' <summary>Moves the end forward until a character of Cset; returns how far, 0 (and no move) when none follows.</summary>
-        Public Function MoveEndUntil(ByVal Cset As Object, Optional ByVal Count As Object = Nothing) As Integer
-            Dim text As String = Document.Buffer.ToString()
-            Dim i As Integer = text.IndexOfAny(CStr(Cset).ToCharArray(), [End])
-            If i < 0 Then Return 0
-            Dim moved As Integer = i - [End]
-            SetRange(Start, i)
-            Return moved
-        End Function
-
         Public ReadOnly Property Characters As Characters
             Get
                 Return New Characters(Me)

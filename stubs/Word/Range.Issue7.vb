@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): pages, as far as the
 ' document split asks. The stand-in lays out nothing, so a page ends only at a page or section break
 ' (ChrW(12) in Word's text): Range.GoTo(wdGoToPage, wdGoToAbsolute, n) gives the start of page n and
-' ComputeStatistics(wdStatisticPages) the number of pages.
+' ComputeStatistics(wdStatisticPages) the number of pages (Range.Issue4.vb).
 Namespace Microsoft.Office.Interop.Word
     Public Enum WdGoToItem
         wdGoToPage = 1
@@ -33,12 +33,7 @@ Namespace Microsoft.Office.Interop.Word
             Return New Range(Document, p, p)
         End Function
 
-        Public Function ComputeStatistics(ByVal Statistic As WdStatistic) As Integer
-            If Statistic <> WdStatistic.wdStatisticPages Then Throw New NotSupportedException("ComputeStatistics: only pages")
-            Return PageStarts().Count
-        End Function
-
-        Private Function PageStarts() As List(Of Integer)
+        Friend Function PageStarts() As List(Of Integer)
             Dim text As String = Document.Buffer.ToString()
             Dim starts As New List(Of Integer) From {0}
             For i As Integer = 0 To text.Length - 2

@@ -31,13 +31,18 @@ Namespace Microsoft.Office.Interop.Word
     Partial Public Class InlineShapes
         Implements IEnumerable
         Private ReadOnly _doc As Document
+        Private ReadOnly _start As Integer
+        Private ReadOnly _end As Integer
 
-        Friend Sub New(ByVal doc As Document)
+        Friend Sub New(ByVal doc As Document, Optional ByVal start As Integer = 0, Optional ByVal [end] As Integer = Integer.MaxValue)
             _doc = doc
+            _start = start
+            _end = [end]
         End Sub
 
+        ''' <summary>The inline pictures whose character lies in [start, end).</summary>
         Private Function All() As List(Of InlineShape)
-            Return _doc.Chars.Select(Function(c) TryCast(c.Anchor, InlineShape)).Where(Function(s) s IsNot Nothing).ToList()
+            Return _doc.Chars.Skip(_start).Take(Math.Max(0, Math.Min(_end, _doc.Chars.Count) - _start)).Select(Function(c) TryCast(c.Anchor, InlineShape)).Where(Function(s) s IsNot Nothing).ToList()
         End Function
 
         Public ReadOnly Property Count As Integer
@@ -102,20 +107,23 @@ Namespace Microsoft.Office.Interop.Word
     Partial Public Class Shapes
         Implements IEnumerable
         Private ReadOnly _doc As Document
+        Private ReadOnly _list As List(Of Shape)
 
-        Friend Sub New(ByVal doc As Document)
+        ''' <summary>The document's floating shapes, or those of list (a ShapeRange).</summary>
+        Friend Sub New(ByVal doc As Document, Optional ByVal list As List(Of Shape) = Nothing)
             _doc = doc
+            _list = If(list, doc.FloatingShapes)
         End Sub
 
         Public ReadOnly Property Count As Integer
             Get
-                Return _doc.FloatingShapes.Count
+                Return _list.Count
             End Get
         End Property
 
         Default Public ReadOnly Property Item(ByVal index As Object) As Shape
             Get
-                Return _doc.FloatingShapes(CInt(index) - 1)
+                Return _list(CInt(index) - 1)
             End Get
         End Property
 
@@ -128,7 +136,7 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _doc.FloatingShapes.ToList().GetEnumerator()
+            Return _list.ToList().GetEnumerator()
         End Function
     End Class
 
