@@ -1,6 +1,6 @@
 ' Stand-in for VBScript's RegExp object (CreateObject("VBScript.RegExp")): Pattern, Global,
 ' MultiLine, IgnoreCase; Execute gives the matches (FirstIndex, Length, Value), Replace and Test
-' hand on to .NET Regex. (Minimal, for issue 5's find dialogs; issue 4 owns the full one.)
+' hand on to .NET Regex.
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions
 
