@@ -15,7 +15,7 @@ Partial Public Class Ribbon1
     ''' wrap options.
     ''' </summary>
     Private Sub ResetFormatting(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 嵌入图片转环绕.Click
-        Dim wordObj As Object = GetObject(, "")
+        Dim wordObj As Object = AddInHost.AddInContext.ThisAddIn.Application
         For Each shape In wordObj.Selection.InlineShapes
             ' The loop variable is reassigned so the wrap settings below go to the new floating
             ' shape, not the inline one it replaced.
@@ -31,8 +31,8 @@ Partial Public Class Ribbon1
     ''' <summary>
     ''' Turns each floating shape in the selection back into an inline picture.
     ''' </summary>
-    Public Sub 环绕图片转嵌入()
-        Dim wordObj As Object = GetObject(, "")
+    Public Sub 环绕图片转嵌入() Handles 浮动图像转嵌入.Click
+        Dim wordObj As Object = AddInHost.AddInContext.ThisAddIn.Application
         For Each shape In wordObj.Selection.ShapeRange
             shape.ConvertToInlineShape()
         Next
@@ -82,7 +82,7 @@ Partial Public Class Ribbon1
         Return endqu
     End Function
 
-    Private Sub ConvertNumbersAndUnlinkFields(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs)
+    Private Sub ConvertNumbersAndUnlinkFields(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 全文去除域和超链接.Click
         ' Acts on the whole document, and both steps replace live numbering and fields with plain
         ' text.
         _wordApp.ActiveDocument.Range.ListFormat.ConvertNumbersToText()
@@ -95,7 +95,7 @@ Partial Public Class Ribbon1
     End Sub
 
     Private Sub ShowWildcardFind(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles Group10.DialogLauncherClick
-        Dim fwefd As New 通配符查找增强
+        Dim fwefd As New strongFind
         ' Stores the window handle FindWindow found, or zero when none matches.
         GlobalState.TimeoutSeconds = GlobalState.NativeMethods.FindWindow("MSWordDoc", Nothing)
         ' Ctrl+Shift shows only the message and never opens the form.
@@ -108,7 +108,7 @@ Partial Public Class Ribbon1
         ElseIf (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then
             fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))
             Exit Sub
-        ElseIf GlobalState.TimeoutSeconds <> 0 Then
+        ElseIf GlobalState.TimeoutSeconds = 0 Then
             fwefd.Show()
         Else
             fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))        '将窗体设为Word进程的子窗口
@@ -176,8 +176,8 @@ Partial Public Class Ribbon1
         Dim 内容(行数, 列数) As String
         For i As Integer = 1 To 行数
             For j As Integer = 1 To 列数
-                ' A cell's text ends with the end-of-cell mark (vbCr and Chr(7)), which is cut off.
-                内容(i, j) = Left(原表.Cell(i, j).Range.Text, Len(原表.Cell(i, j).Range.Text) - 2)
+                ' A cell's text ends with its end-of-cell mark, which starts at the last vbCr and is cut off.
+                内容(i, j) = Left(原表.Cell(i, j).Range.Text, InStrRev(原表.Cell(i, j).Range.Text, vbCr) - 1)
             Next
         Next
         ' The new table takes the old one's place, with row i of the old one as its column i.
@@ -186,7 +186,7 @@ Partial Public Class Ribbon1
         Dim 新表 As Word.Table = _wordApp.ActiveDocument.Tables.Add(位置, 列数, 行数)
         For i As Integer = 1 To 行数
             For j As Integer = 1 To 列数
-                新表.Cell(j, i).Range.Text = 内容(i, j)
+                新表.Cell(j, i).Range.InsertBefore(内容(i, j))
             Next
         Next
     End Sub

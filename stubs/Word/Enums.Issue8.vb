@@ -1,22 +1,6 @@
 ' Stand-in for Word's and Office's enumerations (Microsoft.Office.Interop.Word, Microsoft.Office.Core):
-' the ones issue 8's handlers and the files it brings in name, with Word's values.
+' the ones issue 8's handlers name, with Word's values.
 Namespace Microsoft.Office.Interop.Word
-    Public Enum WdStatistic
-        wdStatisticWords = 0
-        wdStatisticLines = 1
-        wdStatisticPages = 2
-        wdStatisticCharacters = 3
-        wdStatisticParagraphs = 4
-    End Enum
-
-    Public Enum WdGoToItem
-        wdGoToPage = 1
-    End Enum
-
-    Public Enum WdGoToDirection
-        wdGoToAbsolute = 1
-    End Enum
-
     Public Enum WdOutlineLevel
         wdOutlineLevel1 = 1
         wdOutlineLevel2 = 2
@@ -28,28 +12,6 @@ Namespace Microsoft.Office.Interop.Word
         wdOutlineLevel8 = 8
         wdOutlineLevel9 = 9
         wdOutlineLevelBodyText = 10
-    End Enum
-
-    Public Enum WdBuiltinStyle
-        wdStyleNormal = -1
-        wdStyleHeading1 = -2
-        wdStyleHeading2 = -3
-        wdStyleHeading3 = -4
-    End Enum
-
-    Public Enum WdCharacterWidth
-        wdWidthHalfWidth = 6
-        wdWidthFullWidth = 7
-    End Enum
-
-    Public Enum WdCompatibility
-        wdDontULTrailSpace = 15
-        wdApplyBreakingRules = 46
-    End Enum
-
-    Public Enum WdInlineShapeType
-        wdInlineShapePicture = 3
-        wdInlineShapeLinkedPicture = 4
     End Enum
 End Namespace
 

@@ -7,6 +7,12 @@ Namespace Global.WordAddIn.Support
 
         Public Declare Ansi Function SetForegroundWindow Lib "user32.dll" (ByVal hwnd As Integer) As Integer
 
+        Friend Class NativeMethods
+            <System.Runtime.InteropServices.DllImport("user32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Ansi)>
+            Public Shared Function FindWindow(ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+            End Function
+        End Class
+
         Public DefaultLevel As Integer = 5
         ''' <summary>
         ''' Read once, when the module is first used, so the add-in's Application object must
