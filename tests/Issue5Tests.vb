@@ -7,6 +7,7 @@ Public Class Issue5Tests
     End Function
 
     Private Shared Function OpenAtStart(ParamArray lines As String()) As Word.Document
+        Word实用工具箱.WordToolkit.登录状态 = False
         Dim doc As Word.Document = Host.OpenDocument(lines)
         doc.Range(0, 0).Select()
         Return doc

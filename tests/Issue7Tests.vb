@@ -66,6 +66,7 @@ Public Class Issue7Tests
 
     <Fact>
     Public Sub DocToImage_CurrentDocumentGivesOneImageAPageAndTheGateStaysInForce()
+        WordToolkit.登录状态 = False
         Dim doc = Host.OpenDocument("page 1", ChrW(12) & "page 2")
         Dim form As New 文档转图片
         form.Show()
@@ -93,6 +94,7 @@ Public Class Issue7Tests
 
     <Fact>
     Public Sub DocMerge_InsertsEachFileIntoANewDocumentWithTheChosenBreak()
+        WordToolkit.登录状态 = False
         Dim dir = Host.NewFolder()
         WriteDoc(dir, "a.docx", "A1", "A2")
         WriteDoc(dir, "b.docx", "B1")

@@ -149,6 +149,7 @@ Public Class Issue8Tests
 
     <Fact>
     Public Sub RegistrationShowsTheMachineCodeAndRefusesAWrongKey()
+        WordToolkit.登录状态 = False
         Host.OpenDocument("a")
         Dim code As String = Nothing, err As Exception = Nothing
         ' The expected key is made by EncryptDes with an IV of more than 8 bytes, so every key ends in
