@@ -20,10 +20,15 @@ Namespace VBScript
         End Function
 
         Public Function Execute(ByVal sourceString As String) As MatchCollection
+            Return New MatchCollection(Found(sourceString))
+        End Function
+
+        ''' <summary>All matches with Global, else the first (if any).</summary>
+        Friend Function Found(ByVal sourceString As String) As IEnumerable(Of System.Text.RegularExpressions.Match)
             Dim re As Regex = ToRegex()
-            If [Global] Then Return New MatchCollection(re.Matches(sourceString).Cast(Of System.Text.RegularExpressions.Match)())
+            If [Global] Then Return re.Matches(sourceString).Cast(Of System.Text.RegularExpressions.Match)()
             Dim m As System.Text.RegularExpressions.Match = re.Match(sourceString)
-            Return New MatchCollection(If(m.Success, {m}, New System.Text.RegularExpressions.Match() {}))
+            Return If(m.Success, {m}, New System.Text.RegularExpressions.Match() {})
         End Function
 
         Public Function Test(ByVal sourceString As String) As Boolean

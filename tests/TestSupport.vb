@@ -36,28 +36,9 @@ Public Module Host
 End Module
 
 Public Module Dialogs
-    ''' <summary>Runs action; each modal dialog (MsgBox, InputBox, ShowDialog) it opens is handed to answer on
-    ''' a WinForms timer, or closed with its default answer. Returns what the dialogs showed.</summary>
+    ''' <summary>Runs action; each modal dialog it opens goes to answer, or is closed with its default answer
+    ''' (the host's way). Returns what the dialogs showed.</summary>
     Public Function Run(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
-        Dim shown As New List(Of String)
-        Dim seen As New HashSet(Of Form)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
-                                       shown.Add(f.Text & ": " & String.Join(" | ", WordHost.DialogPrinter.TextsOf(f)))
-                                       If answer IsNot Nothing Then answer(f)
-                                       If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = If(f.AcceptButton IsNot Nothing AndAlso f.AcceptButton.DialogResult <> DialogResult.None, f.AcceptButton.DialogResult, DialogResult.OK)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return shown
+        Return WordHost.DialogPrinter.Run(action, answer)
     End Function
 End Module

@@ -26,12 +26,14 @@ Namespace WordHost
             Dim failed As Integer = 0
             For Each r In runs
                 Console.WriteLine("== /m:" & r)
+                Dim shown As New List(Of String)
                 Try
-                    DialogPrinter.Run(Sub() session.Run(r))
+                    DialogPrinter.Run(Sub() session.Run(r), Nothing, shown)
                 Catch ex As Exception
                     failed += 1
-                    Console.WriteLine("   error: " & ex.GetBaseException().GetType().Name & ": " & ex.GetBaseException().Message)
+                    shown.Add("error: " & ex.GetBaseException().GetType().Name & ": " & ex.GetBaseException().Message)
                 End Try
+                shown.ForEach(Sub(line) Console.WriteLine("   " & line))
             Next
             Dim active = session.Application.ActiveDocument
             If active.FullName <> "" Then active.Save()
@@ -43,18 +45,20 @@ Namespace WordHost
         End Function
     End Module
 
-    ''' <summary>During /m: runs nobody is at the screen: each modal dialog a run opens is printed and
-    ''' closed with its default answer, as if Enter were pressed.</summary>
+    ''' <summary>During /m: runs nobody is at the screen: each modal dialog a run opens (MsgBox, InputBox,
+    ''' ShowDialog) is noted as "caption: texts" and handed to answer on a WinForms timer, or closed with its
+    ''' default answer, as if Enter were pressed.</summary>
     Public Module DialogPrinter
-        Public Sub Run(ByVal action As Action)
+        Public Function Run(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing, Optional ByVal shown As List(Of String) = Nothing) As List(Of String)
+            If shown Is Nothing Then shown = New List(Of String)
             Dim seen As New HashSet(Of Form)
-            Dim t As New Timer With {.Interval = 100}
+            Dim t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal AndAlso seen.Add(f) Then
-                                           Console.WriteLine("   dialog """ & f.Text & """: " & String.Join(" | ", TextsOf(f)))
-                                           f.DialogResult = If(f.AcceptButton IsNot Nothing, f.AcceptButton.DialogResult, DialogResult.OK)
-                                           If f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.OK
+                                       If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
+                                           shown.Add(f.Text & ": " & String.Join(" | ", TextsOf(f)))
+                                           If answer IsNot Nothing Then answer(f)
+                                           If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = If(f.AcceptButton IsNot Nothing AndAlso f.AcceptButton.DialogResult <> DialogResult.None, f.AcceptButton.DialogResult, DialogResult.OK)
                                        End If
                                    Next
                                End Sub
@@ -63,8 +67,10 @@ Namespace WordHost
                 action()
             Finally
                 t.Stop()
+                t.Dispose()
             End Try
-        End Sub
+            Return shown
+        End Function
 
         ''' <summary>The texts a dialog shows: its controls' texts, and the message of a message box.</summary>
         Public Function TextsOf(ByVal f As Form) As List(Of String)
