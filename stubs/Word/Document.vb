@@ -267,12 +267,12 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
         Partial Private Sub DescribeShapes(ByVal sb As StringBuilder)
         End Sub
-        ' The picture lines of the file form (issue 4's part).
+        ' The picture lines of the file form (Shapes.vb).
         Partial Private Sub LoadShapes()
         End Sub
         Partial Private Sub SaveShapes(ByRef text As String)
         End Sub
-        ''' <summary>The file form's table lines (issue 3's part).</summary>
+        ''' <summary>The file form's table lines (Tables.vb).</summary>
         Partial Private Sub LoadTables()
         End Sub
         Partial Private Sub SaveTables(ByRef text As String)

@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): pages, as far as the
 ' document split asks. The stand-in lays out nothing, so a page ends only at a page or section break
 ' (ChrW(12) in Word's text): Range.GoTo(wdGoToPage, wdGoToAbsolute, n) gives the start of page n and
-' ComputeStatistics(wdStatisticPages) the number of pages (Range.Issue4.vb).
+' ComputeStatistics(wdStatisticPages) the number of pages (Range.Moves.vb).
 Namespace Microsoft.Office.Interop.Word
     Public Enum WdGoToItem
         wdGoToPage = 1

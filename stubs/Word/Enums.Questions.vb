@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): the enumerations of
-' issue 4's commands, with Word's own values.
+' the question, picture and chart commands, with Word's own values.
 Namespace Microsoft.Office.Interop.Word
     Partial Public Module WdConstants
         ''' <summary>Count for "as far as the document goes" (wdForward / wdBackward = -wdForward).</summary>

@@ -1,5 +1,5 @@
-' Stand-in for Word's pictures and drawing shapes (Microsoft.Office.Interop.Word), the members issue 8's
-' handlers add to the picture model of Shapes.vb / Shapes.Issue7.vb: a picture's brightness and
+' Stand-in for Word's pictures and drawing shapes (Microsoft.Office.Interop.Word), the members the
+' picture commands add to the picture model of Shapes.vb / Shapes.Pictures.vb: a picture's brightness and
 ' contrast, drawing shapes that are not pictures, and groups of shapes (grouped and ungrouped).
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class InlineShape

@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): the Range, Selection,
-' Font and ParagraphFormat members that the ribbon commands of issue 3 call beyond the core ones
+' Font and ParagraphFormat members that the ribbon commands call beyond the core ones
 ' (expanding and stepping the selection, neighbouring ranges, character width, the range as Word
 ' XML and back, paragraph style, grid and wrap values).
 Imports System.Text

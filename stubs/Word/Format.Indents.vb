@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): the paragraph format
-' values of issue 4's commands - left indent in characters and tab stops (kept per paragraph as the
+' values of the question commands - left indent in characters and tab stops (kept per paragraph as the
 ' list of their positions in points).
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class ParagraphFormat

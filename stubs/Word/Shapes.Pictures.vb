@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word), the minimum of pictures
-' that the document dialogs (picture extraction, picture deletion) use; issue 4 owns pictures.
+' that the document dialogs (picture extraction, picture deletion) use (Shapes.vb adds charts and wrap).
 ' An inline picture stands at one character (ChrW(1), as in Word's text) whose Anchor it is; a
 ' floating picture is held by the document. A picture knows the file it came from: a PDF inserted is
 ' an embedded object, any other file a picture. Range.EnhMetaFileBits gives the picture of the first

@@ -1,5 +1,5 @@
 ' Stand-in for Word's object model (Microsoft.Office.Interop.Word): pasting and paragraph outline levels,
-' as far as issue 8's handlers use them.
+' as far as the paste and outline commands use them.
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class Selection
         ''' <summary>Pastes the clipboard's text in place of the selection (line ends become paragraphs);

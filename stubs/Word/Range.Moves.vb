@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): the Range and Selection
-' members of issue 4's commands - moving until a character, Home/End keys, statistics, equations
+' members of the question and picture commands - moving until a character, Home/End keys, statistics, equations
 ' (OMaths) and the next paragraph.
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class Range

@@ -1,5 +1,6 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): Tables.Add, for the batch
-' find/replace dialog: NumRows x NumColumns empty cells in place of the range, each cell ended by its mark.
+' find/replace dialog (NumRows x NumColumns empty cells in place of the range, each cell ended by its mark),
+' and Table.Delete, for the transpose command.
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class Tables
         Public Function Add(ByVal Range As Range, ByVal NumRows As Integer, ByVal NumColumns As Integer, Optional ByVal DefaultTableBehavior As Object = Nothing, Optional ByVal AutoFitBehavior As Object = Nothing) As Table
@@ -12,5 +13,12 @@ Namespace Microsoft.Office.Interop.Word
             Next
             Return New Table(doc, data)
         End Function
+    End Class
+
+    Partial Public Class Table
+        ''' <summary>Deletes the table's cells with their marks; ranges over it collapse where it stood.</summary>
+        Public Sub Delete()
+            Range.Delete()
+        End Sub
     End Class
 End Namespace

@@ -1,5 +1,5 @@
 ' Stand-in for Word's and Office's enumerations (Microsoft.Office.Interop.Word, Microsoft.Office.Core):
-' the ones issue 8's handlers name, with Word's values.
+' the ones the picture, outline and shape commands name, with Word's values.
 Namespace Microsoft.Office.Interop.Word
     Public Enum WdOutlineLevel
         wdOutlineLevel1 = 1
