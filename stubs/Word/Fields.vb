@@ -75,30 +75,18 @@ Namespace Microsoft.Office.Interop.Word
 
     ''' <summary>The fields that a range overlaps (a collapsed range: the fields around it).</summary>
     Partial Public Class Fields
-        Implements IEnumerable(Of Field)
+        Inherits WordCollection(Of Field)
         Private ReadOnly _range As Range
 
         Friend Sub New(ByVal range As Range)
             _range = range
         End Sub
 
-        Private Function All() As List(Of Field)
+        Friend Overrides Function All() As List(Of Field)
             Dim s As Integer = _range.Start, e As Integer = _range.End
             Return _range.Document.FieldSpans().Where(Function(f) If(s = e, f(0) < s AndAlso s <= f(2), f(0) < e AndAlso f(2) >= s)).
                 Select(Function(f) New Field(_range.Document, f(0))).ToList()
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All().Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Field
-            Get
-                Return All()(Index - 1)
-            End Get
-        End Property
 
         ''' <summary>Puts a field in place of Range; its code is Text. An empty field added at the
         ''' selection leaves the selection inside its code, ready for typing (as Ctrl+F9 does).</summary>
@@ -128,14 +116,6 @@ Namespace Microsoft.Office.Interop.Word
                 f.Unlink()
             Next
         End Sub
-
-        Public Function GetEnumerator() As IEnumerator(Of Field) Implements IEnumerable(Of Field).GetEnumerator
-            Return All().GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
-        End Function
     End Class
 
     Partial Public Class Field

@@ -260,7 +260,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class Paragraphs
-        Implements IEnumerable(Of Paragraph)
+        Inherits WordCollection(Of Paragraph)
         Private ReadOnly _doc As Document
         Private ReadOnly _start As Integer
         Private ReadOnly _end As Integer
@@ -271,42 +271,17 @@ Namespace Microsoft.Office.Interop.Word
             _end = [end]
         End Sub
 
-        Private Function All() As List(Of Paragraph)
+        Friend Overrides Function All() As List(Of Paragraph)
             Dim text As String = _doc.Buffer.ToString()
             Return _doc.ParagraphMarks(_start, _end).Select(Function(m) New Paragraph(_doc.Range(If(m = 0, 0, text.LastIndexOf(vbCr, Math.Max(0, m - 1)) + 1), m + 1))).ToList()
         End Function
 
-        Public ReadOnly Property Count As Integer
+        ''' <summary>Counted from the marks alone: no ranges are made.</summary>
+        Public Overrides ReadOnly Property Count As Integer
             Get
                 Return _doc.ParagraphMarks(_start, _end).Count
             End Get
         End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Paragraph
-            Get
-                Return All()(index - 1)
-            End Get
-        End Property
-
-        Public ReadOnly Property First As Paragraph
-            Get
-                Return All().First()
-            End Get
-        End Property
-
-        Public ReadOnly Property Last As Paragraph
-            Get
-                Return All().Last()
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of Paragraph) Implements IEnumerable(Of Paragraph).GetEnumerator
-            Return All().GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
-        End Function
     End Class
 
     Partial Public Class Paragraph

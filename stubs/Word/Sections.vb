@@ -180,7 +180,7 @@ Namespace Microsoft.Office.Interop.Word
 
     ''' <summary>The sections that [start, end) touches.</summary>
     Partial Public Class Sections
-        Implements IEnumerable(Of Section)
+        Inherits WordCollection(Of Section)
         Private ReadOnly _doc As Document
         Private ReadOnly _start As Integer
         Private ReadOnly _end As Integer
@@ -191,36 +191,10 @@ Namespace Microsoft.Office.Interop.Word
             _end = [end]
         End Sub
 
-        Private Function All() As List(Of Section)
+        Friend Overrides Function All() As List(Of Section)
             Dim spans = _doc.SectionSpans()
             Return spans.Where(Function(s) s.Item3 > _start AndAlso s.Item2 <= Math.Max(_start, _end - 1) OrElse (s.Item1 Is _doc.LastSection AndAlso _start >= s.Item2)).
                 Select(Function(s) New Section(_doc, s.Item1)).ToList()
-        End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All().Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Section
-            Get
-                Return All()(index - 1)
-            End Get
-        End Property
-
-        Public ReadOnly Property First As Section
-            Get
-                Return All().First()
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of Section) Implements IEnumerable(Of Section).GetEnumerator
-            Return All().GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
         End Function
     End Class
 

@@ -207,26 +207,13 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class Tables
-        Implements IEnumerable(Of Table)
+        Inherits WordCollection(Of Table)
         Private ReadOnly _all As List(Of Table)
         Friend Sub New(ByVal all As List(Of Table))
             _all = all
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _all.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Table
-            Get
-                Return _all(Index - 1)
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator(Of Table) Implements IEnumerable(Of Table).GetEnumerator
-            Return _all.GetEnumerator()
-        End Function
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
+        Friend Overrides Function All() As List(Of Table)
+            Return _all
         End Function
     End Class
 
