@@ -10,7 +10,12 @@ Public Module Host
     ''' <summary>The add-in loaded once through the host's sequence.</summary>
     Public ReadOnly Property Session As WordHost.HostSession
         Get
-            If _session Is Nothing Then _session = WordHost.HostSession.Load(Nothing)
+            If _session Is Nothing Then
+                ' Mono's file dialog reopens the folder it last showed and spins when that folder is
+                ' gone (an earlier run's deleted checkout): it forgets it here.
+                IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono", "mwf_config"))
+                _session = WordHost.HostSession.Load(Nothing)
+            End If
             Return _session
         End Get
     End Property
