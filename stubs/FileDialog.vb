@@ -10,16 +10,11 @@ Namespace Microsoft.Office.Core
     End Enum
 
     Public Class FileDialog
-        Public ReadOnly Property DialogType As MsoFileDialogType
         Public ReadOnly Property Filters As New FileDialogFilters
         Public ReadOnly Property SelectedItems As New FileDialogSelectedItems
         Public Property AllowMultiSelect As Boolean
         Public Property Title As String = ""
         Public Property InitialFileName As String = ""
-
-        Public Sub New(ByVal type As MsoFileDialogType)
-            _DialogType = type
-        End Sub
 
         ''' <summary>-1 when files were picked, 0 when cancelled (as Office's Show).</summary>
         Public Function Show() As Integer

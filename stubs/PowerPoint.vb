@@ -116,17 +116,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
     Public Class Shape
         Public Property Name As String
-        Public ReadOnly Property HasTextFrame As Integer = -1
         Public ReadOnly Property TextFrame As New TextFrame()
     End Class
 
     Public Class TextFrame
         Public ReadOnly Property TextRange As New TextRange()
-        Public ReadOnly Property HasText As Integer
-            Get
-                Return If(TextRange.Text <> "", -1, 0)
-            End Get
-        End Property
     End Class
 
     Public Class TextRange

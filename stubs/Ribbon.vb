@@ -33,7 +33,6 @@ Namespace Microsoft.Office.Tools.Ribbon
         Public Property Description As String
         Public Property ScreenTip As String
         Public Property SuperTip As String
-        Public Property KeyTip As String
         Public Property Image As Image
         Public Property ShowImage As Boolean
         Public Property ShowLabel As Boolean = True
@@ -117,11 +116,6 @@ Namespace Microsoft.Office.Tools.Ribbon
         Public ReadOnly Property Buttons As New List(Of RibbonButton)
         Public ReadOnly Property Items As New List(Of RibbonDropDownItem)
         Public Property SelectedItem As RibbonDropDownItem
-        Public ReadOnly Property SelectedItemIndex As Integer
-            Get
-                Return Items.IndexOf(SelectedItem)
-            End Get
-        End Property
         Public Event Click As RibbonControlEventHandler
         ''' <summary>What choosing an item does: it becomes SelectedItem, then Click is raised.</summary>
         Public Sub RaiseClick(ByVal item As RibbonDropDownItem)
@@ -146,7 +140,6 @@ Namespace Microsoft.Office.Tools.Ribbon
 
     Public Class RibbonTab
         Inherits RibbonControl
-        Public Property ControlId As Object
         Public Property Position As RibbonPosition
         Public ReadOnly Property Groups As New List(Of RibbonGroup)
     End Class
@@ -163,9 +156,6 @@ Namespace Microsoft.Office.Tools.Ribbon
     Public Class RibbonPositionFactory
         Public Function BeforeOfficeId(ByVal officeId As String) As RibbonPosition
             Return New RibbonPosition("Before", officeId)
-        End Function
-        Public Function AfterOfficeId(ByVal officeId As String) As RibbonPosition
-            Return New RibbonPosition("After", officeId)
         End Function
     End Class
 

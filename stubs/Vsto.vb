@@ -56,8 +56,6 @@ Namespace Microsoft.Office.Tools
             End Get
         End Property
 
-        Public ReadOnly Property IsInitialized As Boolean
-
         Protected Overridable Sub Initialize()
         End Sub
 
@@ -91,7 +89,6 @@ Namespace Microsoft.Office.Tools
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            _IsInitialized = True
         End Sub
 
         Private Sub EntryInitialize() Implements Microsoft.VisualStudio.Tools.Applications.Runtime.IEntryPoint.Initialize

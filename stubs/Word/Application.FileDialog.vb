@@ -4,7 +4,7 @@ Namespace Microsoft.Office.Interop.Word
     Partial Public Class Application
         Public ReadOnly Property FileDialog(ByVal FileDialogType As Microsoft.Office.Core.MsoFileDialogType) As Microsoft.Office.Core.FileDialog
             Get
-                Return New Microsoft.Office.Core.FileDialog(FileDialogType)
+                Return New Microsoft.Office.Core.FileDialog()
             End Get
         End Property
 

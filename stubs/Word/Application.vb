@@ -13,7 +13,6 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property CommandBars As Microsoft.Office.Core.CommandBars
         Public Property ScreenUpdating As Boolean = True
         Public Property Visible As Boolean = True
-        Public Property DisplayAlerts As Integer = -1
 
         Public Sub New()
             _Documents = New Documents(Me)
@@ -38,12 +37,6 @@ Namespace Microsoft.Office.Interop.Word
                 Return ActiveDocument.Selection
             End Get
         End Property
-
-        Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal OriginalFormat As Object = Nothing, Optional ByVal RouteDocument As Object = Nothing)
-            For Each d In Documents.ToList()
-                d.Close(SaveChanges)
-            Next
-        End Sub
 
         Friend Sub OnSelectionChange(ByVal sel As Selection)
             RaiseEvent WindowSelectionChange(sel)

@@ -16,7 +16,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property MatchCase As Boolean
         Public Property MatchWholeWord As Boolean
         Public Property MatchWildcards As Boolean
-        Public Property MatchByte As Boolean
         Public Property MatchSoundsLike As Boolean
         Public Property MatchAllWordForms As Boolean
         Public Property Found As Boolean

@@ -125,14 +125,6 @@ Namespace Microsoft.Office.Interop.Word
             SetRange(s, e + Text.Length)
         End Sub
 
-        Public Sub InsertParagraphAfter()
-            InsertAfter(vbCr)
-        End Sub
-
-        Public Sub InsertParagraphBefore()
-            InsertBefore(vbCr)
-        End Sub
-
         ''' <summary>Deletes the range, or with a collapsed range the Count characters after it.</summary>
         Public Function Delete(Optional ByVal Unit As Object = Nothing, Optional ByVal Count As Object = Nothing) As Integer
             Dim s As Integer = _start, e As Integer = _end

@@ -21,12 +21,6 @@ Namespace Microsoft.Office.Interop.Word
             Me.Type = type
         End Sub
 
-        Public ReadOnly Property GroupItems As Shapes
-            Get
-                Return New Shapes(_doc, Items)
-            End Get
-        End Property
-
         ''' <summary>Puts the group's shapes back in the document in its place and removes the group.</summary>
         Public Function Ungroup() As Shapes
             _doc.FloatingShapes.InsertRange(_doc.FloatingShapes.IndexOf(Me), Items)

@@ -80,9 +80,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Property AllowOverlap As Integer = -1
         Public Property Side As Integer = 0
         Public Property DistanceTop As Single
-        Public Property DistanceBottom As Single
-        Public Property DistanceLeft As Single = 9
-        Public Property DistanceRight As Single = 9
     End Class
 
     Partial Public Class Document
