@@ -162,18 +162,27 @@ Namespace Microsoft.Office.Interop.Word
         ''' <summary>The value over [start, end): one value when all characters agree, else wdUndefined
         ''' ("" for names), as Word gives for a mixed range. A collapsed range reads its character.</summary>
         Friend Function GetCharValue(ByVal start As Integer, ByVal [end] As Integer, ByVal key As String, ByVal defaultValue As Object) As Object
-            Dim last As Integer = Math.Max(start, [end] - 1)
-            Dim first As Object = Nothing
-            For i As Integer = start To Math.Min(last, Chars.Count - 1)
+            Dim last As Integer = Math.Min(Math.Max(start, [end] - 1), Chars.Count - 1)
+            Dim fonts = Enumerable.Range(start, Math.Max(0, last - start + 1)).Select(Function(i) Chars(i).Font)
+            Return OneValue(fonts, key, defaultValue, If(TypeOf defaultValue Is String, "", CObj(wdUndefined)))
+        End Function
+
+        ''' <summary>The value that all the dictionaries hold for key (defaultValue where one holds none),
+        ''' or mixed when they differ.</summary>
+        Private Shared Function OneValue(ByVal values As IEnumerable(Of Dictionary(Of String, Object)), ByVal key As String, ByVal defaultValue As Object, ByVal mixed As Object) As Object
+            Dim result As Object = Nothing
+            Dim firstOne As Boolean = True
+            For Each d In values
                 Dim v As Object = Nothing
-                If Not Chars(i).Font.TryGetValue(key, v) Then v = defaultValue
-                If i = start Then
-                    first = v
-                ElseIf Not Object.Equals(v, first) Then
-                    Return If(TypeOf defaultValue Is String, "", CObj(wdUndefined))
+                If Not d.TryGetValue(key, v) Then v = defaultValue
+                If firstOne Then
+                    result = v
+                    firstOne = False
+                ElseIf Not Object.Equals(v, result) Then
+                    Return mixed
                 End If
             Next
-            Return If(first, defaultValue)
+            Return If(result, defaultValue)
         End Function
 
         Friend Sub SetCharValue(ByVal start As Integer, ByVal [end] As Integer, ByVal key As String, ByVal value As Object)
@@ -197,19 +206,7 @@ Namespace Microsoft.Office.Interop.Word
         End Function
 
         Friend Function GetParaValue(ByVal start As Integer, ByVal [end] As Integer, ByVal key As String, ByVal defaultValue As Object) As Object
-            Dim result As Object = Nothing
-            Dim firstOne As Boolean = True
-            For Each m In ParagraphMarks(start, [end])
-                Dim v As Object = Nothing
-                If Not Chars(m).Para.TryGetValue(key, v) Then v = defaultValue
-                If firstOne Then
-                    result = v
-                    firstOne = False
-                ElseIf Not Object.Equals(v, result) Then
-                    Return CObj(wdUndefined)
-                End If
-            Next
-            Return If(result, defaultValue)
+            Return OneValue(ParagraphMarks(start, [end]).Select(Function(m) Chars(m).Para), key, defaultValue, CObj(wdUndefined))
         End Function
 
         Friend Sub SetParaValue(ByVal start As Integer, ByVal [end] As Integer, ByVal key As String, ByVal value As Object)
