@@ -121,7 +121,7 @@ Partial Public Class Ribbon1
         Dim options As String = ""
         For Each para As Word.Paragraph In _wordApp.ActiveDocument.Paragraphs
             Dim t As String = Replace(para.Range.Text, vbCr, "")
-            If t Like "[A-Z][.、．]*" And stem <> "" Then
+            If 是选项(t) And stem <> "" Then
                 options = options & IIf(options = "", "", vbCr) & t
             ElseIf Trim(t) <> "" Then
                 If stem <> "" Then 添加题目幻灯片(slides, stem, options)

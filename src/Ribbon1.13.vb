@@ -58,22 +58,21 @@ Partial Public Class Ribbon1
 		For Each p As Word.Paragraph In rg.Paragraphs
 			If Trim(Replace(p.Range.Text, vbCr, "")) <> "" Then ps.Add(p.Range)
 		Next
-		Dim isOption = Function(r As Word.Range) r.Text Like "[A-Z][.、．]*"
 		Dim options As String = ""
 		Dim block As Word.Range = Nothing
 		Dim sharedLists As New List(Of Word.Range)
 		Dim stems As New List(Of Word.Range)
 		Dim copies As New List(Of String)
 		For i As Integer = 0 To ps.Count - 1
-			If isOption(ps(i)) Then
-				If i = 0 OrElse Not isOption(ps(i - 1)) Then
+			If 是选项(ps(i).Text) Then
+				If i = 0 OrElse Not 是选项(ps(i - 1).Text) Then
 					options = ""
 					block = ps(i).Duplicate
 				Else
 					block.End = ps(i).End
 				End If
 				options = options & ps(i).Text
-			ElseIf options <> "" And (i = ps.Count - 1 OrElse Not isOption(ps(i + 1))) Then
+			ElseIf options <> "" And (i = ps.Count - 1 OrElse Not 是选项(ps(i + 1).Text)) Then
 				stems.Add(ps(i))
 				copies.Add(options)
 				If Not sharedLists.Contains(block) Then sharedLists.Add(block)
@@ -87,6 +86,11 @@ Partial Public Class Ribbon1
 		Next
 	End Sub
 
+	''' <summary>An option line: a capital letter, then ".", "、" or "．" ("A.甲").</summary>
+	Private Shared Function 是选项(ByVal text As String) As Boolean
+		Return text Like "[A-Z][.、．]*"
+	End Function
+
 	''' <summary>
 	''' The selection branch of 自定义答案序列: in the selected single-choice questions each option letter
 	''' at a paragraph start becomes a SEQ field counting in capitals, restarted at each question's A,
@@ -95,7 +99,7 @@ Partial Public Class Ribbon1
 	Sub seq单选题带域设定答案序列处理()
 		Dim letters As New List(Of Word.Range)
 		For Each p As Word.Paragraph In _wordApp.Selection.Range.Paragraphs
-			If p.Range.Text Like "[A-Z][.、．]*" Then letters.Add(_wordApp.ActiveDocument.Range(p.Range.Start, p.Range.Start + 1))
+			If 是选项(p.Range.Text) Then letters.Add(_wordApp.ActiveDocument.Range(p.Range.Start, p.Range.Start + 1))
 		Next
 		For i As Integer = 0 To letters.Count - 1
 			Dim restart As String = IIf(letters(i).Text = "A", " \r 1", "")

@@ -51,14 +51,21 @@ Public Class 批量查找替换
         Next
     End Sub
     Private Sub 上移_Click(sender As System.Object, e As System.EventArgs) Handles 上移.Click
+        移动选定文件(-1)
+    End Sub
+    Private Sub 下移_Click(sender As System.Object, e As System.EventArgs)
+        移动选定文件(1)
+    End Sub
+    ''' <summary>Swaps the selected file with the one above it (偏移 -1) or below it (偏移 1).</summary>
+    Private Sub 移动选定文件(ByVal 偏移 As Integer)
         Dim index As Integer
         Dim tampzf As String
 
-        If Me.文件列表.Items.Count > 1 And Me.文件列表.SelectedIndex > 0 Then
+        If Me.文件列表.Items.Count > 1 And Me.文件列表.SelectedIndex >= 0 And Me.文件列表.SelectedIndex + 偏移 >= 0 And Me.文件列表.SelectedIndex + 偏移 < Me.文件列表.Items.Count Then
             index = Me.文件列表.SelectedIndex
             tampzf = Me.ArrayList1(Me.文件列表.SelectedIndex)
-            Me.ArrayList1(Me.文件列表.SelectedIndex) = Me.ArrayList1(Me.文件列表.SelectedIndex - 1)
-            Me.ArrayList1(Me.文件列表.SelectedIndex - 1) = tampzf
+            Me.ArrayList1(Me.文件列表.SelectedIndex) = Me.ArrayList1(Me.文件列表.SelectedIndex + 偏移)
+            Me.ArrayList1(Me.文件列表.SelectedIndex + 偏移) = tampzf
             Me.文件列表.Items.Clear()
             For t = 1 To Me.ArrayList1.Count
                 ' The list box is rebuilt from ArrayList1, and entries of one character or fewer
@@ -67,26 +74,8 @@ Public Class 批量查找替换
                     Me.文件列表.Items.Add(Me.ArrayList1(t - 1))
                 End If
             Next
-            ' Reselecting the moved item lets repeated clicks keep moving it up.
-            Me.文件列表.SelectedIndex = index - 1
-        End If
-    End Sub
-    Private Sub 下移_Click(sender As System.Object, e As System.EventArgs)
-        Dim index As Integer
-        Dim tampzf As String
-
-        If Me.文件列表.Items.Count > 1 And Me.文件列表.SelectedIndex >= 0 And Me.文件列表.SelectedIndex < Me.文件列表.Items.Count - 1 Then
-            index = Me.文件列表.SelectedIndex
-            tampzf = Me.ArrayList1(Me.文件列表.SelectedIndex)
-            Me.ArrayList1(Me.文件列表.SelectedIndex) = Me.ArrayList1(Me.文件列表.SelectedIndex + 1)
-            Me.ArrayList1(Me.文件列表.SelectedIndex + 1) = tampzf
-            Me.文件列表.Items.Clear()
-            For t = 1 To Me.ArrayList1.Count
-                If Me.ArrayList1(t - 1).ToString().Length > 1 Then
-                    Me.文件列表.Items.Add(Me.ArrayList1(t - 1))
-                End If
-            Next
-            Me.文件列表.SelectedIndex = index + 1
+            ' Reselecting the moved item lets repeated clicks keep moving it.
+            Me.文件列表.SelectedIndex = index + 偏移
         End If
     End Sub
     Private Sub 移除_Click(sender As System.Object, e As System.EventArgs) Handles 移除.Click
