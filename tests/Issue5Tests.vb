@@ -138,6 +138,16 @@ Public Class Issue5Tests
         Return File.ReadAllText(Path.Combine(dir, name)).Replace(vbLf, "|")
     End Function
 
+    ' The batch modes are gated: each runs with the licence open, which is closed again after.
+    Private Shared Sub RunUnlocked(ByVal action As Action)
+        Word实用工具箱.WordToolkit.登录状态 = True
+        Try
+            action()
+        Finally
+            Word实用工具箱.WordToolkit.登录状态 = False
+        End Try
+    End Sub
+
     <Fact>
     Public Sub BatchReplaceChangesTheListedKeywordsInTwoFilesAndIsGated()
         OpenAtStart("x")
@@ -145,12 +155,7 @@ Public Class Issue5Tests
         Dim f = OpenBatch(dir, "apple" & vbTab & "pear" & vbLf & "pie" & vbTab & "cakex" & vbLf)
         Assert.Single(Dialogs.Run(Sub() f.开始执行.PerformClick()))
         Assert.Equal("one apple|two apples|", ReadDoc(dir, "a.docx"))
-        Word实用工具箱.WordToolkit.登录状态 = True
-        Try
-            f.开始执行.PerformClick()
-        Finally
-            Word实用工具箱.WordToolkit.登录状态 = False
-        End Try
+        RunUnlocked(Sub() f.开始执行.PerformClick())
         Assert.Equal("one pear|two pears|", ReadDoc(dir, "a.docx"))
         Assert.Equal("pear cake 2024|", ReadDoc(dir, "b.docx"))
         f.Close()
@@ -161,13 +166,10 @@ Public Class Issue5Tests
         OpenAtStart("x")
         Dim dir = Host.NewFolder()
         Dim f = OpenBatch(dir, "([0-9]{2})([0-9]{2})" & vbTab & "\2\1" & vbLf & "<app[a-z]@>" & vbTab & "fruit" & vbLf)
-        Word实用工具箱.WordToolkit.登录状态 = True
-        Try
-            f.通配符模式.Checked = True
-            f.开始执行.PerformClick()
-        Finally
-            Word实用工具箱.WordToolkit.登录状态 = False
-        End Try
+        RunUnlocked(Sub()
+                        f.通配符模式.Checked = True
+                        f.开始执行.PerformClick()
+                    End Sub)
         Assert.Equal("one fruit|two fruit|", ReadDoc(dir, "a.docx"))
         Assert.Equal("fruit pie 2420|", ReadDoc(dir, "b.docx"))
         f.Close()
@@ -178,13 +180,10 @@ Public Class Issue5Tests
         OpenAtStart("x")
         Dim dir = Host.NewFolder()
         Dim f = OpenBatch(dir, "apple" & vbTab & "kiwi" & vbLf)
-        Word实用工具箱.WordToolkit.登录状态 = True
-        Try
-            f.图片模式.Checked = True
-            f.开始执行.PerformClick()
-        Finally
-            Word实用工具箱.WordToolkit.登录状态 = False
-        End Try
+        RunUnlocked(Sub()
+                        f.图片模式.Checked = True
+                        f.开始执行.PerformClick()
+                    End Sub)
         Assert.Equal("one kiwi|two kiwis|", ReadDoc(dir, "a.docx"))
         Assert.Equal("kiwi pie 2024|", ReadDoc(dir, "b.docx"))
         f.Close()
@@ -195,13 +194,10 @@ Public Class Issue5Tests
         OpenAtStart("x")
         Dim dir = Host.NewFolder()
         Dim f = OpenBatch(dir, "apple" & vbTab & "pear" & vbLf)
-        Word实用工具箱.WordToolkit.登录状态 = True
-        Try
-            f.文件批量查找定位.Checked = True
-            f.开始执行.PerformClick()
-        Finally
-            Word实用工具箱.WordToolkit.登录状态 = False
-        End Try
+        RunUnlocked(Sub()
+                        f.文件批量查找定位.Checked = True
+                        f.开始执行.PerformClick()
+                    End Sub)
         Assert.Equal("a.docx" & vbTab & "apple" & vbTab & "4" & vbCr & "a.docx" & vbTab & "apple" & vbTab & "14" & vbCr & "b.docx" & vbTab & "apple" & vbTab & "0" & vbCr, Host.Session.Application.ActiveDocument.Content.Text)
         Assert.Equal("one apple|two apples|", ReadDoc(dir, "a.docx"))
         f.Close()
