@@ -107,10 +107,11 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         Friend Overridable Sub WriteFile(ByVal path As String)
-            Dim text As String = Buffer.ToString(0, Buffer.Length - 1)
-            SaveShapes(text)
-            SaveTables(text)
-            File.WriteAllText(path, text.Replace(vbCr, vbLf) & vbLf, New UTF8Encoding(False))
+            ' What each character is written as, so pictures and tables are written by the same positions.
+            Dim parts As String() = Buffer.ToString().Select(Function(c) CStr(c)).ToArray()
+            SaveShapes(parts)
+            SaveTables(parts)
+            File.WriteAllText(path, String.Concat(parts).Replace(vbCr, vbLf), New UTF8Encoding(False))
         End Sub
 
         ' ---- editing: every change of text goes through Edit, which keeps the character values and
@@ -267,12 +268,12 @@ Namespace Microsoft.Office.Interop.Word
         ' The picture lines of the file form (Shapes.vb).
         Partial Private Sub LoadShapes()
         End Sub
-        Partial Private Sub SaveShapes(ByRef text As String)
+        Partial Private Sub SaveShapes(ByVal parts As String())
         End Sub
         ''' <summary>The file form's table lines (Tables.vb).</summary>
         Partial Private Sub LoadTables()
         End Sub
-        Partial Private Sub SaveTables(ByRef text As String)
+        Partial Private Sub SaveTables(ByVal parts As String())
         End Sub
 
         Friend Shared Function Values(ByVal d As Dictionary(Of String, Object)) As String

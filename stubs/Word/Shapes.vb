@@ -109,19 +109,11 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         ''' <summary>Writes each inline picture back as its `![](path)` line.</summary>
-        Private Sub SaveShapes(ByRef text As String)
-            Dim sb As New StringBuilder()
-            For i As Integer = 0 To text.Length - 1
+        Private Sub SaveShapes(ByVal parts As String())
+            For i As Integer = 0 To parts.Length - 1
                 Dim ils = TryCast(Chars(i).Anchor, InlineShape)
-                If ils Is Nothing Then
-                    sb.Append(text(i))
-                ElseIf ils.HasChart Then
-                    sb.Append("![chart](" & String.Join(",", ils.Chart.Values) & ")")
-                Else
-                    sb.Append("![](" & ils.SourcePath & ")")
-                End If
+                If ils IsNot Nothing Then parts(i) = If(ils.HasChart, "![chart](" & String.Join(",", ils.Chart.Values) & ")", "![](" & ils.SourcePath & ")")
             Next
-            text = sb.ToString()
         End Sub
 
         Private Sub DescribeShapes(ByVal sb As StringBuilder)

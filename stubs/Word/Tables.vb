@@ -95,26 +95,13 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         ''' <summary>Writes each table back as | lines.</summary>
-        Private Sub SaveTables(ByRef text As String)
-            Dim starts As New HashSet(Of Integer)
-            Dim lastInRow As New HashSet(Of Integer)
+        Private Sub SaveTables(ByVal parts As String())
             For Each t In TableCells()
                 For Each c In t
-                    starts.Add(c.Start)
-                    If Not t.Any(Function(o) o.Mark.Row = c.Mark.Row AndAlso o.Mark.Column > c.Mark.Column) Then lastInRow.Add(c.MarkAt)
+                    parts(c.MarkAt) = If(t.Any(Function(o) o.Mark.Row = c.Mark.Row AndAlso o.Mark.Column > c.Mark.Column), "", "|" & vbCr)
+                    parts(c.Start) = "|" & parts(c.Start)
                 Next
             Next
-            If starts.Count = 0 Then Return
-            Dim sb As New StringBuilder()
-            For i As Integer = 0 To text.Length - 1
-                If starts.Contains(i) Then sb.Append("|"c)
-                If TypeOf Chars(i).Anchor Is CellMark AndAlso text(i) = vbCr Then
-                    If lastInRow.Contains(i) Then sb.Append("|" & vbCr)
-                Else
-                    sb.Append(text(i))
-                End If
-            Next
-            text = sb.ToString()
         End Sub
 
         Private Sub DescribeTables(ByVal sb As StringBuilder)
