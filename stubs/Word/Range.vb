@@ -67,6 +67,8 @@ Namespace Microsoft.Office.Interop.Word
             End Get
             Set(ByVal value As String)
                 Dim s As Integer = _start
+                ' A cell's end mark stays: the text replaces the cell's content, as in Word.
+                If _end > _start AndAlso TypeOf _doc.Chars(_end - 1).Anchor Is CellMark Then _end -= 1
                 _doc.Edit(_start, _end, value, Me)
                 SetRange(s, s + If(value, "").Length)
             End Set
