@@ -37,28 +37,25 @@ Namespace Microsoft.Office.Interop.Word
     Friend Class HeaderFooterData
         Public ReadOnly Story As Document
         Public LinkToPrevious As Boolean = True
-        Public ReadOnly PageNumbers As New List(Of Integer)
         Public PageNumberAlignment As Object
 
         Public Sub New(ByVal app As Application)
             Story = New Document(app, "")
         End Sub
 
-        ''' <summary>Takes over the other's text, values and page numbers (and link, when asked).</summary>
+        ''' <summary>Takes over the other's text and values (and link, when asked).</summary>
         Public Sub CopyFrom(ByVal other As HeaderFooterData, ByVal withLink As Boolean)
             Story.Buffer.Clear()
             Story.Buffer.Append(other.Story.Buffer.ToString())
             Story.Chars.Clear()
             Story.Chars.AddRange(other.Story.Chars.Select(Function(c) c.Copy()))
-            PageNumbers.Clear()
-            PageNumbers.AddRange(other.PageNumbers)
             PageNumberAlignment = other.PageNumberAlignment
             If withLink Then LinkToPrevious = other.LinkToPrevious
         End Sub
 
         Public ReadOnly Property IsEmpty As Boolean
             Get
-                Return Story.Buffer.Length = 1 AndAlso Story.Chars(0).Para.Count = 0 AndAlso Story.Chars(0).Font.Count = 0 AndAlso PageNumbers.Count = 0
+                Return Story.Buffer.Length = 1 AndAlso Story.Chars(0).Para.Count = 0 AndAlso Story.Chars(0).Font.Count = 0
             End Get
         End Property
     End Class
@@ -160,7 +157,7 @@ Namespace Microsoft.Office.Interop.Word
                 s.DescribeRuns(sb, paraStart, i)
                 paraStart = i + 1
             Next
-            If hf.PageNumbers.Count > 0 Then sb.AppendLine("    page numbers: " & String.Join(", ", hf.PageNumbers.Select(Function(a) "alignment " & a)))
+            s.DescribeFields(sb)
             If hf.PageNumberAlignment IsNot Nothing Then sb.AppendLine("    PageNumberAlignment=" & Convert.ToString(hf.PageNumberAlignment))
         End Sub
     End Class
@@ -314,7 +311,7 @@ Namespace Microsoft.Office.Interop.Word
         End Property
     End Class
 
-    ''' <summary>The page numbers of a header/footer (each held with its alignment) and the
+    ''' <summary>The page numbers of a header/footer (its PAGE fields, as in Word) and the
     ''' section's numbering values.</summary>
     Partial Public Class PageNumbers
         Private ReadOnly _owner As HeaderFooter
@@ -333,13 +330,14 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property Count As Integer
             Get
-                Return _owner.Shown.PageNumbers.Count
+                Return _owner.Range.Fields.Cast(Of Field)().Count(Function(f) f.Code.Text.Trim().Split(" "c)(0).ToUpper() = "PAGE")
             End Get
         End Property
 
         Public Function Add(Optional ByVal PageNumberAlignment As Object = Nothing, Optional ByVal FirstPage As Object = Nothing) As PageNumber
             Dim a As Integer = If(PageNumberAlignment Is Nothing, 1, CInt(PageNumberAlignment))
-            _owner.Shown.PageNumbers.Add(a)
+            Dim story As Document = _owner.Shown.Story
+            story.Fields.Add(story.Range(story.Buffer.Length - 1, story.Buffer.Length - 1), , "PAGE")
             Return New PageNumber(a)
         End Function
 
