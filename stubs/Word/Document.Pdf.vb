@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): saving a document as PDF
 ' (its text with iTextSharp: one PDF paragraph a paragraph, a new page at each page or section break;
 ' the document keeps its own name, as Word's SaveAs2 to PDF does), Range.InsertFile (a document file's
-' paragraphs inserted at the range) and Range.Style (the paragraph style set, kept on the paragraphs).
+' paragraphs, tables and pictures inserted at the range) and Range.Style (the paragraph style set,
+' kept on the paragraphs).
 Imports iTextSharp.text.pdf
 Imports PdfFont = iTextSharp.text.Font
 Imports PdfParagraph = iTextSharp.text.Paragraph
@@ -29,17 +30,16 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class Range
-        ''' <summary>Inserts the paragraphs of a document file (the stand-in's file form) at the range,
-        ''' replacing it; the range then ends after them.</summary>
+        ''' <summary>Inserts the paragraphs, tables and pictures of a document file (the stand-in's file
+        ''' form) at the range, replacing it; the range then ends after them.</summary>
         Public Sub InsertFile(ByVal FileName As String, Optional ByVal Range As Object = Nothing, Optional ByVal ConfirmConversions As Object = Nothing, Optional ByVal Link As Object = Nothing, Optional ByVal Attachment As Object = Nothing)
             Dim path As String = System.IO.Path.GetFullPath(FileName)
             If Not System.IO.File.Exists(path) Then Throw New System.Runtime.InteropServices.COMException("Sorry, we couldn't find your file: " & path)
             Dim source As New Document(Document.Application, path)
             source.Load(path)
-            Dim text As String = source.Buffer.ToString()
             Dim s As Integer = Start
-            Document.Edit(Start, [End], text, Me)
-            SetRange(s + text.Length, s + text.Length)
+            FormattedText = source.Content
+            SetRange(s + source.Buffer.Length, s + source.Buffer.Length)
         End Sub
 
         ''' <summary>The paragraph style of the paragraphs the range touches (a name, as set).</summary>

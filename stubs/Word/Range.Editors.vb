@@ -1,20 +1,20 @@
 ' Stand-in for Microsoft Word's object model (Microsoft.Office.Interop.Word): what the find
-' dialogs use of Range and Document - FormattedText (text with its font values, also across
-' documents), the story ranges (the main text), and editable ranges (Editors) that
+' dialogs use of Range and Document - FormattedText (text with its values, tables and pictures, also
+' across documents), the story ranges (the main text), and editable ranges (Editors) that
 ' SelectAllEditableRanges selects.
 Namespace Microsoft.Office.Interop.Word
     Partial Public Class Range
         ''' <summary>Get: the range itself. Set: this range's text becomes the source's text with the
-        ''' source's font values, character by character.</summary>
+        ''' source's font and paragraph values, character by character, and copies of its tables and pictures.</summary>
         Public Property FormattedText As Range
             Get
                 Return Duplicate()
             End Get
             Set(ByVal value As Range)
-                Dim fonts As List(Of Dictionary(Of String, Object)) = Enumerable.Range(value.Start, value.End - value.Start).Select(Function(i) New Dictionary(Of String, Object)(value.Document.Chars(i).Font)).ToList()
+                Dim copies As List(Of CharInfo) = value.Document.CopyChars(value.Start, value.End, _doc)
                 Text = value.Text
-                For i As Integer = 0 To fonts.Count - 1
-                    _doc.Chars(Start + i).Font = fonts(i)
+                For i As Integer = 0 To copies.Count - 1
+                    _doc.Chars(Start + i) = copies(i)
                 Next
             End Set
         End Property
@@ -42,6 +42,25 @@ Namespace Microsoft.Office.Interop.Word
 
     Partial Public Class Document
         Friend ReadOnly EditableRanges As New List(Of Range)
+
+        ''' <summary>Copies of the characters [start, end) for target: their values, and a new picture or
+        ''' table for each one anchored there (the cells of one table go to one new table).</summary>
+        Friend Function CopyChars(ByVal start As Integer, ByVal [end] As Integer, ByVal target As Document) As List(Of CharInfo)
+            Dim tables As New Dictionary(Of TableData, TableData)
+            Dim copies As New List(Of CharInfo)
+            For i As Integer = start To [end] - 1
+                Dim c As CharInfo = Chars(i).Copy()
+                Dim m = TryCast(Chars(i).Anchor, CellMark), p = TryCast(Chars(i).Anchor, InlineShape)
+                If m IsNot Nothing Then
+                    If Not tables.ContainsKey(m.Table) Then tables(m.Table) = m.Table.Copy()
+                    c.Anchor = New CellMark With {.Table = tables(m.Table), .Row = m.Row, .Column = m.Column}
+                ElseIf p IsNot Nothing Then
+                    c.Anchor = New InlineShape(target, p.SourcePath, p.Chart, p.Width, p.Height)
+                End If
+                copies.Add(c)
+            Next
+            Return copies
+        End Function
 
         ''' <summary>The document's stories: here the main text story.</summary>
         Public ReadOnly Property StoryRanges As IEnumerable(Of Range)

@@ -22,6 +22,21 @@ Namespace Microsoft.Office.Interop.Word
             If Not CellValues.ContainsKey(k) Then CellValues(k) = New Dictionary(Of String, Object)
             Return CellValues(k)
         End Function
+
+        ''' <summary>A copy for the table copied elsewhere (Range.FormattedText).</summary>
+        Public Function Copy() As TableData
+            Dim c As New TableData()
+            For Each p In Values
+                c.Values(p.Key) = p.Value
+            Next
+            For Each p In RowValues
+                c.RowValues(p.Key) = New Dictionary(Of String, Object)(p.Value)
+            Next
+            For Each p In CellValues
+                c.CellValues(p.Key) = New Dictionary(Of String, Object)(p.Value)
+            Next
+            Return c
+        End Function
     End Class
 
     ''' <summary>Carried by the paragraph mark that ends a cell.</summary>
