@@ -152,9 +152,10 @@ KKK1:
         If doc.Path = "" Then MsgBox("请先保存文档") : Exit Sub
         Dim pages As Integer = doc.Content.ComputeStatistics(word.WdStatistic.wdStatisticPages)
         For p As Integer = 1 To pages
-            Dim text As String = 选定页内容(p).Text
+            Dim page As word.Range = 选定页内容(p)
+            If page.Text.EndsWith(ChrW(12)) Then page.End -= 1
             Dim part As word.Document = _wordApp.Documents.Add()
-            part.Content.Text = text.TrimEnd(ChrW(12))
+            part.Content.FormattedText = page.FormattedText
             part.SaveAs2(Path.Combine(doc.Path, Path.GetFileNameWithoutExtension(doc.Name) & "_" & p & Path.GetExtension(doc.Name)))
             part.Close()
         Next
