@@ -23,7 +23,7 @@ Public Class PDF加页码0
         color.BackColor = 样式画板颜色
     End Sub
     Private Sub 输入PDF_Click(sender As Object, e As EventArgs) Handles 输入PDF.Click
-        Dim 输入浏览 As New OpenFileDialog With {
+        Dim 输入浏览 As New System.Windows.Forms.OpenFileDialog With {
             .Title = "请选择要处理的PDF",
             .Filter = "PDF|*.pdf",
             .Multiselect = False
@@ -39,7 +39,7 @@ Public Class PDF加页码0
 
     End Sub
     Private Sub 输出PDF_Click(sender As Object, e As EventArgs) Handles 输出PDF.Click
-        Dim 保存浏览 As New SaveFileDialog With {
+        Dim 保存浏览 As New System.Windows.Forms.SaveFileDialog With {
             .Title = "设置要保存的PDF",
             .Filter = "PDF|*.pdf"
         }

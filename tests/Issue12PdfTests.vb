@@ -1,0 +1,61 @@
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+Imports Word实用工具箱
+
+' Issue 12, PDF part: the page number, merge and Word to PDF dialogs, each opened by its ribbon control.
+Public Class Issue12PdfTests
+    Private ReadOnly Dir As String = Host.NewFolder()
+
+    ''' <summary>A PDF whose page n is 200 + n points wide and 500 high, so each page is known by its size.</summary>
+    Private Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
+        Dim path As String = IO.Path.Combine(Dir, name)
+        Dim doc As New Document()
+        PdfWriter.GetInstance(doc, New FileStream(path, FileMode.Create))
+        For i = 1 To pages
+            doc.SetPageSize(New Rectangle(200 + i, 500))
+            If i = 1 Then doc.Open() Else doc.NewPage()
+            doc.Add(New Paragraph("Page " & i))
+        Next
+        doc.Close()
+        Return path
+    End Function
+
+    ''' <summary>The pages' sizes as shown, a page drawn turned marked so: "201x500,500x202 turned". The
+    ''' file must be whole (read without repair).</summary>
+    Private Shared Function Sizes(ByVal path As String) As String
+        Dim r As New PdfReader(path)
+        Assert.False(r.IsRebuilt())
+        Sizes = String.Join(",", Enumerable.Range(1, r.NumberOfPages).Select(Function(n) r.GetPageSizeWithRotation(n).Width & "x" & r.GetPageSizeWithRotation(n).Height & If(Text.Encoding.ASCII.GetString(r.GetPageContent(n)).Contains("0 -1 1 0 "), " turned", "")))
+        r.Close()
+    End Function
+
+    Private Shared Function Open(Of T As Form)(ByVal control As String) As T
+        Host.Click(control)
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Answers a WinForms file dialog: the name typed into its name box, then its button.</summary>
+    Private Shared Function Choose(ByVal file As String, ByVal button As String) As Action(Of Form)
+        Return Sub(d)
+                   Dim found As New List(Of Control) From {d}
+                   For i = 0 To Integer.MaxValue
+                       If i >= found.Count Then Exit For
+                       found.AddRange(found(i).Controls.Cast(Of Control)())
+                   Next
+                   found.Where(Function(c) c.GetType() Is GetType(ComboBox)).Last().Text = file
+                   found.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub PageNumberBrowseButtonsTakeTheChosenFiles()
+        WordToolkit.登录状态 = True
+        Dim input As String = MakePdf("in.pdf", 2), output As String = IO.Path.Combine(Dir, "out.pdf")
+        Dim frm = Open(Of PDF加页码0)("加页码")
+        Dialogs.Run(Sub() frm.输入PDF.PerformClick(), Choose(input, "Open"))
+        Assert.Equal(input, frm.PDF选择文本框.Text)
+        Dialogs.Run(Sub() frm.输出PDF.PerformClick(), Choose(output, "Save"))
+        frm.Close()
+        Assert.Equal(output, frm.PDF保存文本框.Text)
+    End Sub
+End Class
