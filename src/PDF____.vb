@@ -199,6 +199,7 @@ Public Class PDF合并工具
 
     '合并: every row of the grid, as the columns stand, into one PDF beside the first file
     Private Sub 合并_Click(sender As Object, e As EventArgs)
+        If DataGridView1.Rows.Count < 2 Then MsgBox("没有文件可合并！") : Exit Sub
         Dim cols As Integer = DataGridView1.Columns.Count
         Dim files(DataGridView1.Rows.Count - 2, cols - 1) As String
         For i = 0 To DataGridView1.Rows.Count - 2
@@ -367,8 +368,8 @@ Public Class PDF合并工具
 
     ''' <summary>
     ''' Each row of _inputFiles describes one file: index 0 is the path, 2 is copies, 3 is the page
-    ''' range and 5 is rotation. Index 5 is always read, so each row needs at least six columns, and
-    ''' num must match the column count.
+    ''' range, 4 is rotation and 5 its shift. Index 5 is always read, so each row needs at least six
+    ''' columns, and num must match the column count.
     ''' </summary>
     Public Function MergePdfFiles(ByVal _inputFiles As String(,), ByVal _outputFile As String, Optional ByVal _isFirstPage As Boolean = False, Optional ByVal num As Integer = 4) As Boolean
         Dim tmpValue() As String
@@ -382,6 +383,7 @@ Public Class PDF合并工具
         Dim pageCount As Integer = 0
         Dim doc As Document = Nothing
         Dim writer As pdf.PdfWriter = Nothing
+        Dim fs As FileStream = Nothing
         Dim cb As pdf.PdfContentByte = Nothing
         Dim tmppage As pdf.PdfImportedPage
         Dim page As pdf.PdfImportedPage = Nothing
@@ -400,7 +402,8 @@ Public Class PDF合并工具
                 reader = New iTextSharp.text.pdf.PdfReader(FileName)
                 pageCount = reader.NumberOfPages
                 doc = New Document(reader.GetPageSizeWithRotation(1))
-                writer = PdfWriter.GetInstance(doc, New FileStream(_outputFile, FileMode.OpenOrCreate))
+                fs = New FileStream(_outputFile, FileMode.Create)
+                writer = PdfWriter.GetInstance(doc, fs)
                 doc.Open()
                 cb = writer.DirectContent
                 Do While intCount < mergeFilesCount
@@ -435,11 +438,10 @@ Public Class PDF合并工具
                     Page_End_txt = page_count_Regex_tilde.Replace(Page_End_txt, "")
 
                     Dim page_count_Regex_hyphen As Regex = New Regex(",")
-                    ' Commas separate ranges here, and each range is read below as "start-end".
-                    ' For example, "1-3,5-j" on 10 pages gives pages 1 to 3, then 5 to 10. A piece
-                    ' with digits but no hyphen throws on index (1), and the function returns
-                    ' False.
-                    Page_End_txt = page_count_Regex_hyphen.Replace(Page_End_txt, "|")
+                    ' Commas separate ranges here, and each range is read below as "start-end"
+                    ' ("a:b" as "a-b", a single number as that page). For example, "1-3,5-j" on
+                    ' 10 pages gives pages 1 to 3, then 5 to 10.
+                    Page_End_txt = page_count_Regex_hyphen.Replace(Page_End_txt, "|").Replace(":", "-")
 
                     Dim page_count_Regex As Regex = New Regex("[0-9]+")
 
@@ -454,7 +456,7 @@ Public Class PDF合并工具
                             tmpValue(tmp_count) = page_end_string
                             tmp_count = tmp_count + 1
                         Else
-                            For Master_Page_Match_num = CInt(Split(page_end_string, "-")(0)) To CInt(Split(page_end_string, "-")(1))
+                            For Master_Page_Match_num = CInt(Split(page_end_string, "-")(0)) To CInt(Split(page_end_string, "-").Last())
                                 ReDim Preserve tmpValue(tmp_count)
                                 tmpValue(tmp_count) = CStr(Master_Page_Match_num)
                                 tmp_count = tmp_count + 1
@@ -467,7 +469,7 @@ Public Class PDF合并工具
                         For Each str As String In tmpValue
                             ' A rotation of 90 or 270 in the row swaps the page's width and
                             ' height.
-                            If _inputFiles(intCount, 5) = 90 Or _inputFiles(intCount, 5) = 270 Then
+                            If _inputFiles(intCount, 4) = 90 Or _inputFiles(intCount, 4) = 270 Then
                                 doc.SetPageSize(reader.GetPageSizeWithRotation(str).Rotate())
                             Else
                                 doc.SetPageSize(reader.GetPageSizeWithRotation(str))
@@ -476,17 +478,16 @@ Public Class PDF合并工具
                             doc.NewPage()
                             page = writer.GetImportedPage(reader, str)
                             ' An empty rotation column uses the page's own /Rotate value.
-                            If _inputFiles(intCount, 5) = "" Then
+                            If _inputFiles(intCount, 4) = "" Then
                                 rotation = reader.GetPageRotation(str)
                             Else
-                                rotation = _inputFiles(intCount, 5)
+                                rotation = _inputFiles(intCount, 4)
                             End If
 
                             If rotation = 90 Then
                                 If _inputFiles(intCount, 5) <> "" Then
-                                    ' The value at index 5 serves both as the angle and as a
-                                    ' vertical shift. "90" on an 842-high page translates by 842 -
-                                    ' 90 = 752.
+                                    ' The shift at index 5 moves the turned page: "90" on an
+                                    ' 842-high page translates by 842 - 90 = 752.
                                     cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, CSng(reader.GetPageSizeWithRotation(str).Height - CDbl(_inputFiles(intCount, 5))))
                                 ElseIf 页面设置方案2.Checked Then
                                     ' 页面设置方案2 shifts the rotated page down by 200 points when the
@@ -539,6 +540,8 @@ Public Class PDF合并工具
         Catch ex As Exception
             MergePdfFiles = False
             Exit Function
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Function
 

@@ -58,4 +58,23 @@ Public Class Issue12PdfTests
         frm.Close()
         Assert.Equal(output, frm.PDF保存文本框.Text)
     End Sub
+
+    <Fact>
+    Public Sub MergeRefusesAnEmptyList_ReadsSinglePagesColonRangesAndTheRotationColumn_AndMergesAgain()
+        Dim frm = Open(Of PDF合并工具)("Button2")
+        frm.智能加页.Checked = False
+        Assert.Contains("没有文件可合并", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
+        ' rows: path, pages, copies, range, rotation, shift
+        frm.DataGridView1.Rows.Add(MakePdf("a.pdf", 3), 3, Nothing, "3,1:2", "90")
+        frm.DataGridView1.Rows.Add(MakePdf("b.pdf", 2), 2, Nothing, "2", Nothing, "90")
+        Dim merged As String = IO.Path.Combine(Dir, "a-合并.pdf")
+        Assert.Contains("合并完成", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
+        Assert.Equal("500x203 turned,500x201 turned,500x202 turned,202x500", Sizes(merged))
+        ' a shorter merge over the first one's file, in the same session
+        frm.DataGridView1.Rows.RemoveAt(1)
+        frm.DataGridView1.Rows(0).Cells(4).Value = Nothing
+        Assert.Contains("合并完成", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
+        frm.Close()
+        Assert.Equal("203x500,201x500,202x500", Sizes(merged))
+    End Sub
 End Class
