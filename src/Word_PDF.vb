@@ -14,12 +14,13 @@ Public Class Word转PDF
 
     ''' <summary>
     ''' Converts each listed file to PDF through Word (open, save as PDF, close) into the save folder;
-    ''' with merge on, the PDFs are merged into the path in the box and then removed.
+    ''' with merge on, the PDFs go to the temp folder, apart from the target, are merged into the
+    ''' path in the box and then removed.
     ''' </summary>
     Private Sub 开始处理_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If ListView1.Items.Count = 0 Then MsgBox("没有文件可处理！") : Exit Sub
         Dim app As Microsoft.Office.Interop.Word.Application = AddInHost.AddInContext.ThisAddIn.Application
-        Dim 目录 As String = If(合并成一个PDF.Checked, IO.Path.GetDirectoryName(保存目录.Text), 保存目录.Text)
+        Dim 目录 As String = If(合并成一个PDF.Checked, IO.Path.GetTempPath(), 保存目录.Text)
         Dim pdfs As New List(Of String)
         ProgressBar1.Maximum = ListView1.Items.Count
         ProgressBar1.Value = 0
@@ -337,7 +338,8 @@ Public Class Word转PDF
                 ' The first reader is opened before the Document exists because the document's
                 ' starting page size comes from page 1 of the first file.
                 document = New iTextSharp.text.Document(pdfreader.GetPageSizeWithRotation(1))
-                writer = iTextSharp.text.pdf.PdfWriter.GetInstance(document, New FileStream(filename, FileMode.OpenOrCreate))
+                Dim fs As New FileStream(filename, FileMode.Create)
+                writer = iTextSharp.text.pdf.PdfWriter.GetInstance(document, fs)
                 With document
                     .Open()
                 End With
@@ -384,6 +386,7 @@ Public Class Word转PDF
                     End If
                 Loop
                 document.Close()
+                fs.Close()
             End If
         Catch ex As System.Exception
         End Try
@@ -396,7 +399,8 @@ Public Class Word转PDF
         Dim reader As New iTextSharp.text.pdf.PdfReader(文件组(0))
         Dim pageSize As New iTextSharp.text.Rectangle(reader.GetPageSizeWithRotation(1))
         Dim document As New iTextSharp.text.Document(pageSize)
-        Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(document, New FileStream(filename, FileMode.Create))
+        Dim fs As New FileStream(filename, FileMode.Create)
+        Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(document, fs)
         document.Open()
         Dim cb As iTextSharp.text.pdf.PdfContentByte = writer.DirectContent
         Dim page As iTextSharp.text.pdf.PdfImportedPage
@@ -419,6 +423,7 @@ Public Class Word转PDF
             End If
         Next
         document.Close()
+        fs.Close()
     End Function
 
     Public Sub 删除目录下所有PDF(ByVal mDir As String)

@@ -77,4 +77,27 @@ Public Class Issue12PdfTests
         frm.Close()
         Assert.Equal("203x500,201x500,202x500", Sizes(merged))
     End Sub
+
+    <Fact>
+    Public Sub WordToPdfMergesIntoTheFirstFilesNameAndAgain()
+        Dim frm = Open(Of Word转PDF)("Word转PDF")
+        For Each name In {"a.docx", "b.docx"}
+            IO.File.WriteAllText(IO.Path.Combine(Dir, name), name & vbLf)
+            frm.ListView1.Items.Add(IO.Path.Combine(Dir, name))
+        Next
+        frm.保存目录.Text = IO.Path.Combine(Dir, "a.pdf")
+        Dim run = Sub(pages As Integer)
+                      Assert.Contains("处理完成", Dialogs.Run(Sub() frm.开始处理.PerformClick()).Single())
+                      Assert.Equal(pages, Sizes(frm.保存目录.Text).Split(","c).Length)
+                  End Sub
+        ' the simple merge, then the full one (smart padding) over the same file, then that with one file less
+        frm.智能添加偶数页.Checked = False
+        run(2)
+        frm.智能添加偶数页.Checked = True
+        run(4)
+        frm.ListView1.Items.RemoveAt(1)
+        run(2)
+        frm.Close()
+        Assert.Equal({"a.docx", "a.pdf", "b.docx"}, IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
+    End Sub
 End Class
