@@ -469,7 +469,7 @@ Public Class PDF合并工具
                         For Each str As String In tmpValue
                             ' A rotation of 90 or 270 in the row swaps the page's width and
                             ' height.
-                            If _inputFiles(intCount, 4) = 90 Or _inputFiles(intCount, 4) = 270 Then
+                            If _inputFiles(intCount, 4) = "90" Or _inputFiles(intCount, 4) = "270" Then
                                 doc.SetPageSize(reader.GetPageSizeWithRotation(str).Rotate())
                             Else
                                 doc.SetPageSize(reader.GetPageSizeWithRotation(str))

@@ -70,9 +70,9 @@ Public Class Issue12PdfTests
         Dim merged As String = IO.Path.Combine(Dir, "a-合并.pdf")
         Assert.Contains("合并完成", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
         Assert.Equal("500x203 turned,500x201 turned,500x202 turned,202x500", Sizes(merged))
-        ' a shorter merge over the first one's file, in the same session
+        ' a shorter merge over the first one's file, in the same session, 旋转 cleared
         frm.DataGridView1.Rows.RemoveAt(1)
-        frm.DataGridView1.Rows(0).Cells(4).Value = Nothing
+        frm.DataGridView1.Rows(0).Cells(4).Value = ""
         Assert.Contains("合并完成", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
         frm.Close()
         Assert.Equal("203x500,201x500,202x500", Sizes(merged))
