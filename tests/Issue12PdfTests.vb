@@ -34,16 +34,15 @@ Public Class Issue12PdfTests
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
+    Private Shared Function ControlsOf(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(ControlsOf(x)))
+    End Function
+
     ''' <summary>Answers a WinForms file dialog: the name typed into its name box, then its button.</summary>
     Private Shared Function Choose(ByVal file As String, ByVal button As String) As Action(Of Form)
         Return Sub(d)
-                   Dim found As New List(Of Control) From {d}
-                   For i = 0 To Integer.MaxValue
-                       If i >= found.Count Then Exit For
-                       found.AddRange(found(i).Controls.Cast(Of Control)())
-                   Next
-                   found.Where(Function(c) c.GetType() Is GetType(ComboBox)).Last().Text = file
-                   found.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+                   ControlsOf(d).Where(Function(c) c.GetType() Is GetType(ComboBox)).Last().Text = file
+                   ControlsOf(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
                End Sub
     End Function
 
