@@ -1,0 +1,102 @@
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
+Imports Word实用工具箱
+
+' Issue 12, PDF part: the page number, merge and Word to PDF dialogs, each opened by its ribbon control.
+Public Class Issue12PdfTests
+    Private ReadOnly Dir As String = Host.NewFolder()
+
+    ''' <summary>A PDF whose page n is 200 + n points wide and 500 high, so each page is known by its size.</summary>
+    Private Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
+        Dim path As String = IO.Path.Combine(Dir, name)
+        Dim doc As New Document()
+        PdfWriter.GetInstance(doc, New FileStream(path, FileMode.Create))
+        For i = 1 To pages
+            doc.SetPageSize(New Rectangle(200 + i, 500))
+            If i = 1 Then doc.Open() Else doc.NewPage()
+            doc.Add(New Paragraph("Page " & i))
+        Next
+        doc.Close()
+        Return path
+    End Function
+
+    ''' <summary>The pages' sizes as shown, a page drawn turned marked so: "201x500,500x202 turned". The
+    ''' file must be whole (read without repair).</summary>
+    Private Shared Function Sizes(ByVal path As String) As String
+        Dim r As New PdfReader(path)
+        Assert.False(r.IsRebuilt())
+        Sizes = String.Join(",", Enumerable.Range(1, r.NumberOfPages).Select(Function(n) r.GetPageSizeWithRotation(n).Width & "x" & r.GetPageSizeWithRotation(n).Height & If(Text.Encoding.ASCII.GetString(r.GetPageContent(n)).Contains("0 -1 1 0 "), " turned", "")))
+        r.Close()
+    End Function
+
+    Private Shared Function Open(Of T As Form)(ByVal control As String) As T
+        Host.Click(control)
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    Private Shared Function ControlsOf(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(ControlsOf(x)))
+    End Function
+
+    ''' <summary>Answers a WinForms file dialog: the name typed into its name box, then its button.</summary>
+    Private Shared Function Choose(ByVal file As String, ByVal button As String) As Action(Of Form)
+        Return Sub(d)
+                   ControlsOf(d).Where(Function(c) c.GetType() Is GetType(ComboBox)).Last().Text = file
+                   ControlsOf(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub PageNumberBrowseButtonsTakeTheChosenFiles()
+        WordToolkit.登录状态 = True
+        Dim input As String = MakePdf("in.pdf", 2), output As String = IO.Path.Combine(Dir, "out.pdf")
+        Dim frm = Open(Of PDF加页码0)("加页码")
+        Dialogs.Run(Sub() frm.输入PDF.PerformClick(), Choose(input, "Open"))
+        Assert.Equal(input, frm.PDF选择文本框.Text)
+        Dialogs.Run(Sub() frm.输出PDF.PerformClick(), Choose(output, "Save"))
+        frm.Close()
+        Assert.Equal(output, frm.PDF保存文本框.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MergeRefusesAnEmptyList_ReadsSinglePagesColonRangesAndTheRotationColumn_AndMergesAgain()
+        Dim frm = Open(Of PDF合并工具)("Button2")
+        frm.智能加页.Checked = False
+        Assert.Contains("没有文件可合并", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
+        ' rows: path, pages, copies, range, rotation, shift
+        frm.DataGridView1.Rows.Add(MakePdf("a.pdf", 3), 3, Nothing, "3,1:2", "90")
+        frm.DataGridView1.Rows.Add(MakePdf("b.pdf", 2), 2, Nothing, "2", Nothing, "90")
+        Dim merged As String = IO.Path.Combine(Dir, "a-合并.pdf")
+        Assert.Contains("合并完成", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
+        Assert.Equal("500x203 turned,500x201 turned,500x202 turned,202x500", Sizes(merged))
+        ' a shorter merge over the first one's file, in the same session, 旋转 cleared
+        frm.DataGridView1.Rows.RemoveAt(1)
+        frm.DataGridView1.Rows(0).Cells(4).Value = ""
+        Assert.Contains("合并完成", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
+        frm.Close()
+        Assert.Equal("203x500,201x500,202x500", Sizes(merged))
+    End Sub
+
+    <Fact>
+    Public Sub WordToPdfMergesIntoTheFirstFilesNameAndAgain()
+        Dim frm = Open(Of Word转PDF)("Word转PDF")
+        For Each name In {"a.docx", "b.docx"}
+            IO.File.WriteAllText(IO.Path.Combine(Dir, name), name & vbLf)
+            frm.ListView1.Items.Add(IO.Path.Combine(Dir, name))
+        Next
+        frm.保存目录.Text = IO.Path.Combine(Dir, "a.pdf")
+        Dim run = Sub(pages As Integer)
+                      Assert.Contains("处理完成", Dialogs.Run(Sub() frm.开始处理.PerformClick()).Single())
+                      Assert.Equal(pages, Sizes(frm.保存目录.Text).Split(","c).Length)
+                  End Sub
+        ' the simple merge, then the full one (smart padding) over the same file, then that with one file less
+        frm.智能添加偶数页.Checked = False
+        run(2)
+        frm.智能添加偶数页.Checked = True
+        run(4)
+        frm.ListView1.Items.RemoveAt(1)
+        run(2)
+        frm.Close()
+        Assert.Equal({"a.docx", "a.pdf", "b.docx"}, IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
+    End Sub
+End Class
