@@ -42,13 +42,11 @@ Public Class 批量查找替换
             文件路径 = Me.文件对话框.FileNames(i - 1)
             文件名 = Path.GetFileName(文件路径)
             Me.文件列表.Items.Add(文件名)
+            Me.ArrayList1.Add(文件名)
         Next
         ' Only the last chosen folder is kept; names added from earlier folders stay in the list.
         Me.文件目录.Text = 目录
         Me.Text = "Word实用工具箱--" & Me.文件列表.Items.Count
-        For t = 1 To Me.文件列表.Items.Count
-            Me.ArrayList1.Add(Me.文件列表.Items(t - 1).ToString())
-        Next
     End Sub
     Private Sub 上移_Click(sender As System.Object, e As System.EventArgs) Handles 上移.Click
         移动选定文件(-1)
@@ -122,7 +120,7 @@ Public Class 批量查找替换
             替换失败文档表格.Cell(1, 1).Range.Text = "待检查文件"
             替换失败文档表格.Cell(1, 2).Range.Text = "未查找到关键字"
             Me.检查文件 = NewWordDoc.FullName
-            If Path.GetFileName("检查文件.doc") <> "" Then
+            If File.Exists("检查文件.doc") Then
                 Me.检查文件 = "检查文件.doc"
             Else
                 MsgBox("未发现检查文件！")
@@ -316,12 +314,10 @@ Public Class 批量查找替换
             检查文件 = files(i - 1)
             文件名 = Path.GetFileName(检查文件)
             Me.文件列表.Items.Add(文件名)
+            Me.ArrayList1.Add(文件名)
         Next
         Me.文件目录.Text = 文件目录
         Me.Text = "Word实用工具箱--" & Me.文件列表.Items.Count
-        For k = 1 To Me.文件列表.Items.Count
-            Me.ArrayList1.Add(Me.文件列表.Items(k - 1).ToString())
-        Next
     End Sub
 
     Private Sub 文件列表_DragEnter(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles 文件列表.DragEnter
