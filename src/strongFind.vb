@@ -218,7 +218,7 @@ Partial Public Class strongFind
         Dim AppName As String
         AppName = "Microsoft Word"
         Dim wnd As Integer
-        wnd = FindWindow(AppName, vbNullString)
+        wnd = GlobalState.NativeMethods.FindWindow(AppName, vbNullString)
         SetForegroundWindow(wnd)
 
 
@@ -447,7 +447,10 @@ Partial Public Class strongFind
 
     Private Sub 加强版_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles 加强版.CheckedChanged
         If WordToolkit.登录状态 = False Then
-            MsgBox("更多功能敬请期待…………敬请期待…………敬请期待…………")
+            If 加强版.Checked = True Then
+                加强版.Checked = False
+                MsgBox("更多功能敬请期待…………敬请期待…………敬请期待…………")
+            End If
             Exit Sub
         End If
         vbs正则实时匹配_加强()

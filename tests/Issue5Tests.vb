@@ -88,6 +88,7 @@ Public Class Issue5Tests
         Assert.Single(shown)
         Word实用工具箱.WordToolkit.登录状态 = True
         Try
+            f.加强版.Checked = True
             f.TextBox1.Text = "(\w)-(\d)"
             Assert.Equal("a-1", Selected())
             f.TextBox2.Text = "$2$1"
