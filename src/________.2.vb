@@ -23,7 +23,9 @@ Public Class 试卷重复题目对比
     ''' </summary>
     Private Sub 开始比较_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         app = GetObject(, "kwps.Application")
-        Dim 重复 As List(Of String) = 试卷题目(ComboBox1.Text).Intersect(试卷题目(ComboBox2.Text)).ToList()
+        Dim 题目1 As List(Of String) = 试卷题目(ComboBox1.Text), 题目2 As List(Of String) = 试卷题目(ComboBox2.Text)
+        If 题目1 Is Nothing OrElse 题目2 Is Nothing Then MsgBox("未找到试卷" & If(题目1 Is Nothing, "一", "二") & "，请重新选择") : Exit Sub
+        Dim 重复 As List(Of String) = 题目1.Intersect(题目2).ToList()
         If 重复.Count = 0 Then
             MsgBox("两个试卷没有重复题目")
         Else
@@ -37,6 +39,7 @@ Public Class 试卷重复题目对比
             If String.Equals(d.FullName, name, StringComparison.OrdinalIgnoreCase) Then doc = d
         Next
         Dim opened As Boolean = doc Is Nothing
+        If name = "" OrElse opened AndAlso Not IO.File.Exists(name) Then Return Nothing
         If opened Then doc = app.Documents.Open(name, Visible:=False)
         Dim 题目 As New List(Of String)
         For Each p As Word.Paragraph In doc.Paragraphs
