@@ -14,6 +14,8 @@ Partial Public Class Word文档图片删除
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim doc As Microsoft.Office.Interop.Word.Document = AddInHost.AddInContext.ThisAddIn.Application.ActiveDocument
         Dim n As Integer = 0
+        Dim 限定值 As TextBox = If(高度.Checked, 高度限定值, If(宽度.Checked, 宽度限定值, 高度乘以宽度限定值))
+        If Not 删除所有.Checked AndAlso Trim(限定值.Text) = "" Then MsgBox("请输入限定值") : Exit Sub
         If 嵌入图片.Checked Then
             For i As Integer = doc.InlineShapes.Count To 1 Step -1
                 Dim shp = doc.InlineShapes(i)
