@@ -69,6 +69,8 @@ Public Class 章节标题批量设置
             For Each lv In 级别
                 Dim pattern As String = "^" & System.Text.RegularExpressions.Regex.Replace(System.Text.RegularExpressions.Regex.Escape(lv.Item1.Text), "[一二三四五六七八九十百零〇0-9]+", "[一二三四五六七八九十百零〇0-9]+")
                 If lv.Item1.Checked AndAlso System.Text.RegularExpressions.Regex.IsMatch(text, pattern) Then
+                    If 处理自动编号.Checked Then para.Range.ListFormat.ConvertNumbersToText()
+                    If 处理域.Checked Then para.Range.Fields.Unlink()
                     para.Range.Style = lv.Item2.Text
                     Exit For
                 End If
