@@ -57,9 +57,13 @@ Public Class 软件注册
         End If
 
         Dim 到期时间 As DateTime = Convert.ToDateTime(当前时间).AddDays(几年的时间)
-        Dim 密钥 As String = toolkit.EncryptDes(WordToolkit.MyCpuID + "&&&" + 到期时间.ToString("yyyy-MM-dd"), "asdfklje", "Word工具箱QQ10000001")
+        Dim 密钥 As String = Nothing
+        Try
+            密钥 = toolkit.EncryptDes(WordToolkit.MyCpuID + "&&&" + 到期时间.ToString("yyyy-MM-dd"), "asdfklje", "Word工具箱QQ10000001")
+        Catch ex As CryptographicException
+        End Try
 
-        If 注册码.Text = 密钥 Then
+        If 密钥 IsNot Nothing AndAlso 注册码.Text = 密钥 Then
             WordToolkit.登录状态 = True
             AddInHost.AddInContext.RibbonWrapper.Ribbon1.软件注册.Label = "已激活"
             toolkit.注册表写入("软件信息", "VIP身份", "密钥", 密钥)

@@ -151,17 +151,17 @@ Public Class Issue8Tests
     Public Sub RegistrationShowsTheMachineCodeAndRefusesAWrongKey()
         WordToolkit.登录状态 = False
         Host.OpenDocument("a")
-        Dim code As String = Nothing, err As Exception = Nothing
-        ' The expected key is made by EncryptDes with an IV of more than 8 bytes, so every key ends in
-        ' a CryptographicException before the comparison: a wrong key is refused that way.
+        Dim code As String = Nothing, shown As List(Of String) = Nothing
+        ' The expected key is made by EncryptDes with an IV of more than 8 bytes, so it can't be
+        ' computed: every key is refused with the wrong-key message.
         Host.Click("软件注册", Sub(f)
                                  If f.Name <> "软件注册" Then Exit Sub
                                  code = ControlsOf(f).First(Function(c) c.Name = "机器码").Text
                                  ControlsOf(f).First(Function(c) c.Name = "注册码").Text = "wrong"
-                                 err = Record.Exception(Sub() Dialogs.Run(Sub() ControlsOf(f).OfType(Of Button)().First(Function(b) b.Name = "注册").PerformClick()))
+                                 shown = Dialogs.Run(Sub() ControlsOf(f).OfType(Of Button)().First(Function(b) b.Name = "注册").PerformClick())
                              End Sub)
         Assert.NotEmpty(code)
-        Assert.IsType(Of Security.Cryptography.CryptographicException)(err)
+        Assert.Contains(shown, Function(s) s.Contains("密钥不正确，请重新输入"))
         Assert.False(WordToolkit.登录状态)
     End Sub
 
