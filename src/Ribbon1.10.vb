@@ -74,7 +74,7 @@ Partial Public Class Ribbon1
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
 
 
-        Dim mySelectRange As Microsoft.Office.Interop.Word.Range = IIf(_wordApp.Selection.Type = Microsoft.Office.Interop.Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.TablesOfContents(1).Range, _wordApp.Selection.Range)
+        Dim mySelectRange As Microsoft.Office.Interop.Word.Range = If(_wordApp.Selection.Type = Microsoft.Office.Interop.Word.WdSelectionType.wdSelectionIP And _wordApp.ActiveDocument.TablesOfContents.Count > 0, _wordApp.ActiveDocument.TablesOfContents(1).Range, _wordApp.Selection.Range)
 
 
         If mySelectRange.Fields.Count < 1 Then MsgBox("请先插入目录！  word ", MsgBoxStyle.OkOnly) : Exit Sub
