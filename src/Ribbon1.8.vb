@@ -77,7 +77,7 @@ Partial Public Class Ribbon1
         myrange = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
 
         myFind = myrange.Duplicate.Find
-        myFind.Text = "[0-9][0-9][0-9]#{3}" '替换的内容
+        myFind.Text = "[0-9]{4,}" '替换的内容
         ' The bracketed digit ranges in the pattern work only with wildcard matching on.
         myFind.MatchWildcards = True
 
@@ -85,7 +85,7 @@ Partial Public Class Ribbon1
         '千分位转换
         Do While myFind.Execute()
             endlen = 1
-            If Not myFind.Parent.Execute(myrange) Then Exit Do '如果范围搜索到开头结尾
+            If Not myFind.Parent.InRange(myrange) Then Exit Do '如果范围搜索到开头结尾
             If myFind.Parent.Start > _wordApp.ActiveDocument.Range().Start Then
                 If myFind.Parent.Paragraphs(1).Range.Text.ToString = "（" Then
                     endlen = 0
@@ -93,7 +93,7 @@ Partial Public Class Ribbon1
             End If
             ' A match is changed only when the previous paragraph is not empty and endlen was not
             ' zeroed above.
-            If myFind.Parent.Paragraphs.Previous.Range.Text.ToString <> Chr(13) And endlen <> 0 Then
+            If myFind.Parent.Paragraphs(1).Range.Previous(Word.WdUnits.wdParagraph)?.Text.ToString <> Chr(13) And endlen <> 0 Then
                 lineRange = myFind.Parent.Duplicate
                 kong = Len(myFind.Parent.Text) '返回行的长度
                 Dim bbc As Integer
@@ -103,10 +103,10 @@ Partial Public Class Ribbon1
                 ' three or fewer remain. With 7 digits, 1234567 becomes 1,234,567 and the loop
                 ' stops at i = 6. With 6 digits, 123456 becomes 123,456 and it stops at i = 3.
                 For i = 3 To bbc Step 3
-                    myFind.Parent.MoveLeft(1, -3)
+                    myFind.Parent.MoveEnd(1, -3)
                     If i / 3 = Int(i / 3) Then
-                        myFind.Parent.InsertBefore(",")
-                        myFind.Parent.MoveLeft(1, -1)
+                        myFind.Parent.InsertAfter(",")
+                        myFind.Parent.MoveEnd(1, -1)
                     End If
                     If kong - i <= 3 Then
                         Exit For
@@ -116,7 +116,7 @@ Partial Public Class Ribbon1
                 ' on after it.
                 myFind.Parent.Start = lineRange.End
             End If
-            myFind.Parent.MoveEnd(0)
+            myFind.Parent.Collapse(0)
         Loop
 
         myFind = Nothing

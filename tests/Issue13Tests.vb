@@ -9,4 +9,16 @@ Public Class Issue13Tests
         d.Range(0, 0).Select()
         Assert.Contains("请先插入目录", Click("一级目录加粗").Single())
     End Sub
+
+    <Fact>
+    Public Sub ThousandsSeparatorsInSelectionThenWholeDocument()
+        Dim d = Host.OpenDocument("1234567", "123456", "9876")
+        WordToolkit.登录状态 = True
+        d.Range(8, 14).Select()
+        Click("Button5")
+        Assert.Equal("1234567" & vbCr & "123,456" & vbCr & "9876" & vbCr, d.Content.Text)
+        d.Range(0, 0).Select()
+        Click("Button5")
+        Assert.Equal("1,234,567" & vbCr & "123,456" & vbCr & "9,876" & vbCr, d.Content.Text)
+    End Sub
 End Class

@@ -371,16 +371,6 @@ Public Class Issue3Tests
         Assert.Equal(1, d.Range(d.Fields(1).Code.Start - 1, d.Fields(1).Code.Start + 2).Font.Superscript)
     End Sub
 
-    <Fact>
-    Public Sub ThousandsSeparatorPatternFindsNoPlainNumber()
-        ' The pattern "[0-9][0-9][0-9]#{3}" asks for three digits and "###": plain numbers are left as they are.
-        Dim d = Sel(Doc("1234567"), 0, 0)
-        WordToolkit.登录状态 = True
-        Click("Button5")
-        Assert.Equal("1234567" & vbCr, d.Content.Text)
-        Assert.Equal(d.Content.End, d.Application.Selection.End)
-    End Sub
-
     ' ---- Group9: tables ----
 
     <Fact>

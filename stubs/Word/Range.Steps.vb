@@ -22,6 +22,11 @@ Namespace Microsoft.Office.Interop.Word
             Return ([End] - Start) - before
         End Function
 
+        ''' <summary>Whether this range lies within r.</summary>
+        Public Function InRange(ByVal r As Range) As Boolean
+            Return r.Document Is Document AndAlso Start >= r.Start AndAlso [End] <= r.End
+        End Function
+
         Public ReadOnly Property ListFormat As ListFormat
             Get
                 Return New ListFormat(Me)
