@@ -171,6 +171,7 @@ Partial Public Class Ribbon1
 
     Private Sub TransposeTable(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 表格行列转置.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
+        If _wordApp.Selection.Tables.Count = 0 Then MsgBox("请将光标放在要转置的表格中！") : Exit Sub
         Dim 原表 As Word.Table = _wordApp.Selection.Tables(1)
         Dim 行数 As Integer = 原表.Rows.Count, 列数 As Integer = 原表.Columns.Count
         Dim 内容(行数, 列数) As String

@@ -21,4 +21,14 @@ Public Class Issue13Tests
         Click("Button5")
         Assert.Equal("1,234,567" & vbCr & "123,456" & vbCr & "9,876" & vbCr, d.Content.Text)
     End Sub
+
+    <Fact>
+    Public Sub TransposeWithCaretOutsideTableSaysSoAndLeavesDocument()
+        Dim d = Host.OpenDocument("x", "|a|b|")
+        Dim before = d.Content.Text
+        d.Range(0, 0).Select()
+        Assert.Contains("表格", Click("表格行列转置").Single())
+        Assert.Equal(before, d.Content.Text)
+        Assert.Equal(1, d.Tables.Count)
+    End Sub
 End Class
