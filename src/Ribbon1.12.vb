@@ -101,7 +101,7 @@ Partial Public Class Ribbon1
         Dim rg As Word.Range = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
         '将2个以上选项空格全部替换为tab
         With rg.Find
-            .Execute(FindText:="(\(){2,}", ReplaceWith:=Chr(9), Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="( ){2,}", ReplaceWith:=Chr(9), Replace:=2, MatchWildcards:=True)
         End With
 
         With rg.Find

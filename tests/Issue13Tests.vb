@@ -31,4 +31,11 @@ Public Class Issue13Tests
         Assert.Equal(before, d.Content.Text)
         Assert.Equal(1, d.Tables.Count)
     End Sub
+
+    <Fact>
+    Public Sub TwoOrMoreSpacesAfterOptionsBecomeTabs()
+        Dim d = Host.OpenDocument("A.苹果  B.白菜 C.梨")
+        Click("选项后空格变制表符")
+        Assert.Equal("A.苹果" & vbTab & "B.白菜 C.梨" & vbCr, d.Content.Text)
+    End Sub
 End Class
