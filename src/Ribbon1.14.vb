@@ -148,7 +148,7 @@ Partial Public Class Ribbon1
                     End If
                 Loop
 
-                Dim words As Integer
+                Dim words As String
 
                 ' The first space-separated token of that paragraph is what the report lists for
                 ' this question.

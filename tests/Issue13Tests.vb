@@ -38,4 +38,10 @@ Public Class Issue13Tests
         Click("选项后空格变制表符")
         Assert.Equal("A.苹果" & vbTab & "B.白菜 C.梨" & vbCr, d.Content.Text)
     End Sub
+
+    <Fact>
+    Public Sub DuplicateOptionsCheckOnDottedQuestionNumbers()
+        Host.OpenDocument("1.下列哪个是水果", "A.苹果", "B.白菜")
+        Assert.Contains("没有发现重复选项", Click("重复选项检查").Single())
+    End Sub
 End Class
