@@ -200,8 +200,8 @@ Partial Public Class Ribbon1
         With _wordApp.Selection.ParagraphFormat
             .DisableLineHeightGrid = True
             .LineSpacingRule = Microsoft.Office.Interop.Word.WdLineSpacing.wdLineSpaceMultiple
-            .LineUnitBefore -= 0.1
-            .LineUnitAfter -= 0.1
+            .LineUnitBefore = Math.Max(.LineUnitBefore - 0.1, 0)
+            .LineUnitAfter = Math.Max(.LineUnitAfter - 0.1, 0)
         End With
         '打开屏幕更新
         _wordApp.Application.ScreenUpdating = True
