@@ -48,8 +48,9 @@ Partial Public Class Ribbon1
 
 	''' <summary>
 	''' B-type questions (one list of options, then the questions that share it) become A-type ones:
-	''' each question without options of its own gets a copy of the list after it, and the shared list
-	''' goes. A bare cursor processes the whole document, as the other question tools do.
+	''' each numbered stem without options of its own gets a copy of the list after it, and the shared list
+	''' goes. A list right after a numbered stem is that question's own and stays; a heading (二、判断题)
+	''' ends a group. A bare cursor processes the whole document, as the other question tools do.
 	''' </summary>
 	Sub B型题转A型题函数()
 		_wordApp = CType(AddInHost.AddInContext.ThisAddIn.Application, Word.Application)
@@ -59,6 +60,7 @@ Partial Public Class Ribbon1
 			If Trim(Replace(p.Range.Text, vbCr, "")) <> "" Then ps.Add(p.Range)
 		Next
 		Dim options As String = ""
+		Dim own As Boolean
 		Dim block As Word.Range = Nothing
 		Dim sharedLists As New List(Of Word.Range)
 		Dim stems As New List(Of Word.Range)
@@ -68,11 +70,14 @@ Partial Public Class Ribbon1
 				If i = 0 OrElse Not 是选项(ps(i - 1).Text) Then
 					options = ""
 					block = ps(i).Duplicate
+					own = i > 0 AndAlso ps(i - 1).Text Like "#*"
 				Else
 					block.End = ps(i).End
 				End If
-				options = options & ps(i).Text
-			ElseIf options <> "" And (i = ps.Count - 1 OrElse Not 是选项(ps(i + 1).Text)) Then
+				If Not own Then options = options & ps(i).Text
+			ElseIf ps(i).Text Like "[一二三四五六七八九十]*、*" Then
+				options = ""
+			ElseIf options <> "" And ps(i).Text Like "#*" And (i = ps.Count - 1 OrElse Not 是选项(ps(i + 1).Text)) Then
 				stems.Add(ps(i))
 				copies.Add(options)
 				If Not sharedLists.Contains(block) Then sharedLists.Add(block)
