@@ -24,10 +24,9 @@ Partial Public Class Ribbon1
 
         Dim sk As Object
 
-        sk = Replace(sourceText, vbCr, vbCr, 1, -1)
-        ' Word ends paragraphs with a carriage return, so splitting on vbCr gives one element per
-        ' paragraph. Line feeds stay inside the parts.
-        sk = Split(sourceText, vbCr)
+        sk = Replace(Replace(sourceText, vbCrLf, vbCr), vbLf, vbCr)
+        ' Clipboard lines end in CRLF (Windows) or LF (X): as vbCr, splitting gives one element per line.
+        sk = Split(sk, vbCr)
 
 
         For Each part In sk
@@ -460,7 +459,8 @@ KKK1:
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         Dim 起点 As Integer = _wordApp.Selection.Start
         _wordApp.Selection.Paste()
-        删除空段落(_wordApp.ActiveDocument.Range(起点, _wordApp.Selection.End))
+        ' One character more on each side takes in the marks beside the paste, so a blank paragraph formed at its edges goes too.
+        删除空段落(_wordApp.ActiveDocument.Range(Math.Max(起点 - 1, 0), _wordApp.Selection.End + 1))
     End Sub
 
     Private Sub DeleteBlankParagraphs(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button14.Click
