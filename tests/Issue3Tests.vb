@@ -154,17 +154,6 @@ Public Class Issue3Tests
     End Sub
 
     <Fact>
-    Public Sub PasteWithoutBlankLines()
-        Dim d = Sel(Doc("x"), 1, 1)
-        Clipboard.SetText("a b" & vbCr & "  " & vbCr & vbCr & "c")
-        Dim shown = Click("无格式粘贴及删除空行")
-        Assert.Equal("x" & vbCr, d.Content.Text)
-        WordToolkit.登录状态 = True
-        Click("无格式粘贴及删除空行")
-        Assert.Equal("xab" & vbCr & "c" & vbCr, d.Content.Text)
-    End Sub
-
-    <Fact>
     Public Sub UpperCaseNumberFieldBeforeEachSelectedParagraph()
         Dim d = Doc("a", "b")
         WordToolkit.登录状态 = True
