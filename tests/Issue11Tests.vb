@@ -28,8 +28,7 @@ Public Class Issue11Tests
     Public Sub BatchLocateWithoutAListKeepsTheReportTablesCells()
         Dim dir = Host.NewFolder(), cwd = Environment.CurrentDirectory
         IO.File.WriteAllText(IO.Path.Combine(dir, "检查文件.doc"), "")
-        Host.Click("Group8")
-        Dim f = Application.OpenForms.OfType(Of 批量查找替换)().Last()
+        Dim f = Opened(Of 批量查找替换)("Group8")
         Environment.CurrentDirectory = dir
         WordToolkit.登录状态 = True
         Try
@@ -60,8 +59,7 @@ Public Class Issue11Tests
     Public Sub DocMergeKeepsAFilesTable()
         Dim dir = Host.NewFolder()
         IO.File.WriteAllText(IO.Path.Combine(dir, "a.docx"), "A1" & vbLf & "|x|y|" & vbLf)
-        Host.Click("文档合并")
-        Dim form = Application.OpenForms.OfType(Of 文档合并)().Last()
+        Dim form = Opened(Of 文档合并)("文档合并")
         form.TXTPath.Text = dir & IO.Path.DirectorySeparatorChar
         form.ListBox1.Items.Add("a.docx")
         WordToolkit.登录状态 = True

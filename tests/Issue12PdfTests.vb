@@ -29,15 +29,6 @@ Public Class Issue12PdfTests
         r.Close()
     End Function
 
-    Private Shared Function Open(Of T As Form)(ByVal control As String) As T
-        Host.Click(control)
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    Private Shared Function ControlsOf(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(ControlsOf(x)))
-    End Function
-
     ''' <summary>Answers a WinForms file dialog: the name typed into its name box, then its button.</summary>
     Private Shared Function Choose(ByVal file As String, ByVal button As String) As Action(Of Form)
         Return Sub(d)
@@ -50,7 +41,7 @@ Public Class Issue12PdfTests
     Public Sub PageNumberBrowseButtonsTakeTheChosenFiles()
         WordToolkit.登录状态 = True
         Dim input As String = MakePdf("in.pdf", 2), output As String = IO.Path.Combine(Dir, "out.pdf")
-        Dim frm = Open(Of PDF加页码0)("加页码")
+        Dim frm = Opened(Of PDF加页码0)("加页码")
         Dialogs.Run(Sub() frm.输入PDF.PerformClick(), Choose(input, "Open"))
         Assert.Equal(input, frm.PDF选择文本框.Text)
         Dialogs.Run(Sub() frm.输出PDF.PerformClick(), Choose(output, "Save"))
@@ -60,7 +51,7 @@ Public Class Issue12PdfTests
 
     <Fact>
     Public Sub MergeRefusesAnEmptyList_ReadsSinglePagesColonRangesAndTheRotationColumn_AndMergesAgain()
-        Dim frm = Open(Of PDF合并工具)("Button2")
+        Dim frm = Opened(Of PDF合并工具)("Button2")
         frm.智能加页.Checked = False
         Assert.Contains("没有文件可合并", Dialogs.Run(Sub() frm.合并.PerformClick()).Single())
         ' rows: path, pages, copies, range, rotation, shift
@@ -79,7 +70,7 @@ Public Class Issue12PdfTests
 
     <Fact>
     Public Sub WordToPdfMergesIntoTheFirstFilesNameAndAgain()
-        Dim frm = Open(Of Word转PDF)("Word转PDF")
+        Dim frm = Opened(Of Word转PDF)("Word转PDF")
         For Each name In {"a.docx", "b.docx"}
             IO.File.WriteAllText(IO.Path.Combine(Dir, name), name & vbLf)
             frm.ListView1.Items.Add(IO.Path.Combine(Dir, name))

@@ -4,15 +4,6 @@ Imports Word实用工具箱
 
 ' Issue 12: faults of the find dialogs and other dialogs, each dialog opened as the ribbon opens it.
 Public Class Issue12Tests
-    Private Shared Function Opened(Of T As Form)(ByVal control As String) As T
-        Host.Click(control)
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    Private Shared Function ControlsOf(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(ControlsOf(x)))
-    End Function
-
     ' ---- 批量查找替换 (Group8's launcher) ----
 
     <Fact>
@@ -116,17 +107,5 @@ Public Class Issue12Tests
         Assert.Equal("#1 Intro 1" & vbCr, doc.Paragraphs(1).Range.Text)
         Assert.Equal("#9416", doc.Paragraphs(1).Range.Style)
         Assert.Equal(1, doc.Fields.Count)
-    End Sub
-
-    <Fact>
-    Public Sub Registration_EmptyKeyGetsTheWrongKeyMessageAndTheGateStaysClosed()
-        WordToolkit.登录状态 = False
-        Host.OpenDocument("a")
-        Dim shown As List(Of String) = Nothing
-        Host.Click("软件注册", Sub(f)
-                                 If f.Name = "软件注册" Then shown = Dialogs.Run(Sub() CType(f.Controls.Find("注册", True).Single(), Button).PerformClick())
-                             End Sub)
-        Assert.Contains(shown, Function(s) s.Contains("密钥不正确"))
-        Assert.False(WordToolkit.登录状态)
     End Sub
 End Class

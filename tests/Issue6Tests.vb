@@ -47,15 +47,9 @@ Public Class Issue6Tests
         Return String.Join(",", Contents(path, password).Select(Function(c) Regex.Match(c, "Page (\d+)").Groups(1).Value))
     End Function
 
-    ''' <summary>Clicks the ribbon control and returns the form it opened.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal control As String) As T
-        Host.Click(control)
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
     Private Function RunSplit(ByVal mode As Func(Of PDF分割器, RadioButton), ByVal fill As Action(Of PDF分割器)) As PDF分割器
         WordToolkit.登录状态 = True
-        Dim frm = Open(Of PDF分割器)("PDF分割")
+        Dim frm = Opened(Of PDF分割器)("PDF分割")
         frm.待分割PDF.Text = MakePdf("in.pdf", 8)
         frm.分割后PDF保存路径.Text = IO.Path.Combine(Dir, "分割")
         mode(frm).Checked = True
@@ -100,7 +94,7 @@ Public Class Issue6Tests
     <Fact>
     Public Sub SplitModesStayGatedByTheLicence()
         WordToolkit.登录状态 = False
-        Dim frm = Open(Of PDF分割器)("PDF分割")
+        Dim frm = Opened(Of PDF分割器)("PDF分割")
         Dim shown = Dialogs.Run(Sub() frm.删除页面.Checked = True)
         Assert.False(frm.删除页面.Checked)
         shown.AddRange(Dialogs.Run(Sub() frm.开始分割.PerformClick()))
@@ -110,7 +104,7 @@ Public Class Issue6Tests
     End Sub
 
     Private Function MergeForm(ParamArray files As String()) As PDF合并工具
-        Dim frm = Open(Of PDF合并工具)("Button2")
+        Dim frm = Opened(Of PDF合并工具)("Button2")
         For Each f In files
             Dim i As Integer = frm.DataGridView1.Rows.Add()
             frm.DataGridView1.Rows(i).Cells(0).Value = f
@@ -160,7 +154,7 @@ Public Class Issue6Tests
         IO.Directory.CreateDirectory(IO.Path.Combine(windir, "Fonts"))
         IO.File.Copy("/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf", IO.Path.Combine(windir, "Fonts", "DejaVuSans.ttf"))
         Environment.SetEnvironmentVariable("windir", windir)
-        Dim frm = Open(Of PDF加页码0)("加页码")
+        Dim frm = Opened(Of PDF加页码0)("加页码")
         Assert.Contains("DejaVu Sans", frm.字体名称.Items.Cast(Of String)())
         frm.字体名称.Text = "DejaVu Sans"
         frm.PDF选择文本框.Text = MakePdf("in.pdf", 4)
@@ -178,7 +172,7 @@ Public Class Issue6Tests
     <Fact>
     Public Sub PicturesBecomeOnePdfAPagePerPicture()
         WordToolkit.登录状态 = True
-        Dim frm = Open(Of 图片转PDF)("图片转PDF")
+        Dim frm = Opened(Of 图片转PDF)("图片转PDF")
         For Each size In {New Drawing.Size(100, 200), New Drawing.Size(300, 100)}
             Dim path As String = IO.Path.Combine(Dir, size.Width & ".png")
             Using bmp As New Drawing.Bitmap(size.Width, size.Height)

@@ -15,19 +15,6 @@ Public Class Issue8Tests
         Return path
     End Function
 
-    Private Shared Sub Descend(ByVal c As Control, ByVal found As List(Of Control))
-        For Each child As Control In c.Controls
-            found.Add(child)
-            Descend(child, found)
-        Next
-    End Sub
-
-    Private Shared Function ControlsOf(ByVal f As Form) As List(Of Control)
-        Dim found As New List(Of Control)
-        Descend(f, found)
-        Return found
-    End Function
-
     ''' <summary>Answers an InputBox with text.</summary>
     Private Shared Function Typing(ByVal text As String) As Action(Of Form)
         Return Sub(f) ControlsOf(f).OfType(Of TextBox)().First().Text = text
@@ -157,7 +144,8 @@ Public Class Issue8Tests
         Host.Click("软件注册", Sub(f)
                                  If f.Name <> "软件注册" Then Exit Sub
                                  code = ControlsOf(f).First(Function(c) c.Name = "机器码").Text
-                                 ControlsOf(f).First(Function(c) c.Name = "注册码").Text = "wrong"
+                                 ' An empty key: in VB "" = Nothing, so it must not match the key that can't be computed.
+                                 ControlsOf(f).First(Function(c) c.Name = "注册码").Text = ""
                                  shown = Dialogs.Run(Sub() ControlsOf(f).OfType(Of Button)().First(Function(b) b.Name = "注册").PerformClick())
                              End Sub)
         Assert.NotEmpty(code)

@@ -27,6 +27,17 @@ Public Module Host
         Return Session.Application.Documents.Open(path)
     End Function
 
+    ''' <summary>Clicks the ribbon control and returns the form it opened.</summary>
+    Public Function Opened(Of T As Form)(ByVal control As String) As T
+        Click(control)
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Every control inside c, at any depth.</summary>
+    Public Function ControlsOf(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(ControlsOf(x)))
+    End Function
+
     Public Function NewFolder() As String
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "wordtests", Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
