@@ -486,15 +486,15 @@ Public Class PDF合并工具
 
                             If rotation = 90 Then
                                 If _inputFiles(intCount, 5) <> "" Then
-                                    ' The shift at index 5 moves the turned page: "90" on an
-                                    ' 842-high page translates by 842 - 90 = 752.
-                                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, CSng(reader.GetPageSizeWithRotation(str).Height - CDbl(_inputFiles(intCount, 5))))
+                                    ' The turned page's own size places the content, and the shift at
+                                    ' index 5 moves it: "90" on a turned A4 page translates by 595 - 90.
+                                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, CSng(doc.PageSize.Height - CDbl(_inputFiles(intCount, 5))))
                                 ElseIf 页面设置方案2.Checked Then
                                     ' 页面设置方案2 shifts the rotated page down by 200 points when the
                                     ' row gives no rotation.
                                     cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(str).Height - 200)
                                 Else
-                                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(str).Height)
+                                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, doc.PageSize.Height)
                                 End If
                             ElseIf rotation = 180 Then
                                 ' The matrix (-1,0,0,-1,w,h) flips both axes and moves the result
@@ -502,11 +502,11 @@ Public Class PDF合并工具
                                 cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, reader.GetPageSizeWithRotation(str).Width, reader.GetPageSizeWithRotation(str).Height)
                             ElseIf rotation = 270 Then
                                 If _inputFiles(intCount, 5) <> "" Then
-                                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, CSng(reader.GetPageSizeWithRotation(str).Width + CDbl(_inputFiles(intCount, 5))), 0)
+                                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, CSng(doc.PageSize.Width + CDbl(_inputFiles(intCount, 5))), 0)
                                 ElseIf 页面设置方案2.Checked Then
                                     cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(str).Width + 250, -30)
                                 Else
-                                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(str).Width, 0)
+                                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, doc.PageSize.Width, 0)
                                 End If
 
                             Else

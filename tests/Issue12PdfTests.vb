@@ -20,12 +20,12 @@ Public Class Issue12PdfTests
         Return path
     End Function
 
-    ''' <summary>The pages' sizes as shown, a page drawn turned marked so: "201x500,500x202 turned". The
-    ''' file must be whole (read without repair).</summary>
+    ''' <summary>The pages' sizes as shown, a page drawn turned onto it (moved up by its height) marked so:
+    ''' "201x500,500x202 turned". The file must be whole (read without repair).</summary>
     Private Shared Function Sizes(ByVal path As String) As String
         Dim r As New PdfReader(path)
         Assert.False(r.IsRebuilt())
-        Sizes = String.Join(",", Enumerable.Range(1, r.NumberOfPages).Select(Function(n) r.GetPageSizeWithRotation(n).Width & "x" & r.GetPageSizeWithRotation(n).Height & If(Text.Encoding.ASCII.GetString(r.GetPageContent(n)).Contains("0 -1 1 0 "), " turned", "")))
+        Sizes = String.Join(",", Enumerable.Range(1, r.NumberOfPages).Select(Function(n) r.GetPageSizeWithRotation(n).Width & "x" & r.GetPageSizeWithRotation(n).Height & If(Text.Encoding.ASCII.GetString(r.GetPageContent(n)).Contains("0 -1 1 0 0 " & r.GetPageSizeWithRotation(n).Height & " cm"), " turned", "")))
         r.Close()
     End Function
 
