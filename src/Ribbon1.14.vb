@@ -126,7 +126,8 @@ Partial Public Class Ribbon1
         re2.Global = True '全文本查找
         re2.ignorecase = True '忽略大小写
         re2.MultiLine = True '$匹配行的结尾
-        re2.Pattern = "77777"
+        ' An option's label, with the space or tab before it, splits one line's options apart.
+        re2.Pattern = "\s*[A-Z][.、．]"
 
         With _wordApp.ActiveDocument.Range.Find
             .ClearFormatting()
@@ -138,7 +139,9 @@ Partial Public Class Ribbon1
 
                 rng = .Parent.Paragraphs(1).Next.Range
 
-                Do Until rng.Text Like "quad*"
+                ' Back from the options to the numbered stem, at most ten paragraphs.
+                i = 0
+                Do Until rng.Text Like "#*"
                     Application.DoEvents()
 
                     rng.MoveStart(Word.WdUnits.wdParagraph, -1)
@@ -150,19 +153,23 @@ Partial Public Class Ribbon1
 
                 Dim words As String
 
-                ' The first space-separated token of that paragraph is what the report lists for
-                ' this question.
-                words = Split(rng.Text)(0)
+                ' The first space-separated token of the stem is what the report lists for this
+                ' question.
+                words = Split(Replace(rng.Text, vbCr, " "))(0)
 
-                ' Unit 1 is a character: extends the found range by two characters.
-                .Parent.MoveEnd(1, 2)
+                ' The found range takes in every option line that follows.
+                Do
+                    .Parent.MoveEnd(Word.WdUnits.wdParagraph, 1)
+                Loop While .Parent.Next(Word.WdUnits.wdParagraph) IsNot Nothing AndAlso 是选项(.Parent.Next(Word.WdUnits.wdParagraph).Text)
 
                 Dim aArr As Object
 
                 aArr = Split(re2.Replace(Replace(.Parent.Text, " ", vbNullString), Chr(13)), Chr(13))
                 Dim k As Integer
                 For k = LBound(aArr) To UBound(aArr)
-                    If re.Exists(aArr(k)) Then
+                    If aArr(k) = vbNullString Then
+                        ' The part before an option's label is no option.
+                    ElseIf re.Exists(aArr(k)) Then
                         strError = strError & words & vbCrLf
                         ' A question is listed once, however many of its options repeat.
                         Exit For

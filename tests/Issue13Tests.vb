@@ -40,8 +40,10 @@ Public Class Issue13Tests
     End Sub
 
     <Fact>
-    Public Sub DuplicateOptionsCheckOnDottedQuestionNumbers()
-        Host.OpenDocument("1.下列哪个是水果", "A.苹果", "B.白菜")
+    Public Sub DuplicateOptionsCheckListsOnlyTheQuestionWithARepeatedOption()
+        Host.OpenDocument("1.题目一", "A.甲", "B.乙", "2.题目二", "A.丙", "B.丁")
         Assert.Contains("没有发现重复选项", Click("重复选项检查").Single())
+        Host.OpenDocument("1.题目一", "A.甲 B.乙", "2.题目二", "A.丙" & vbTab & "B．丙")
+        Assert.Equal("Word: 2.题目二" & vbCrLf & " | OK", Click("重复选项检查").Single())
     End Sub
 End Class
