@@ -160,7 +160,7 @@ Partial Public Class Ribbon1
                 ' The found range takes in every option line that follows.
                 Do
                     .Parent.MoveEnd(Word.WdUnits.wdParagraph, 1)
-                Loop While .Parent.Next(Word.WdUnits.wdParagraph) IsNot Nothing AndAlso 是选项(.Parent.Next(Word.WdUnits.wdParagraph).Text)
+                Loop While 是选项(.Parent.Next(Word.WdUnits.wdParagraph)?.Text)
 
                 Dim aArr As Object
 
