@@ -191,26 +191,15 @@ Namespace Microsoft.Office.Interop.Word
 
     ''' <summary>The tables of contents: the TOC fields; a TOC's range is its result.</summary>
     Partial Public Class TablesOfContents
+        Inherits WordCollection(Of TableOfContents)
         Private ReadOnly _doc As Document
         Friend Sub New(ByVal doc As Document)
             _doc = doc
         End Sub
 
-        Private Function All() As List(Of Field)
-            Return _doc.Fields.Cast(Of Field)().Where(Function(f) f.Code.Text.Trim().StartsWith("TOC", StringComparison.OrdinalIgnoreCase)).ToList()
+        Friend Overrides Function All() As List(Of TableOfContents)
+            Return _doc.Fields.Cast(Of Field)().Where(Function(f) f.Code.Text.Trim().StartsWith("TOC", StringComparison.OrdinalIgnoreCase)).Select(Function(f) New TableOfContents(f)).ToList()
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All().Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As TableOfContents
-            Get
-                Return New TableOfContents(All()(Index - 1))
-            End Get
-        End Property
     End Class
 
     Partial Public Class TableOfContents

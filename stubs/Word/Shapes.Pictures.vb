@@ -29,7 +29,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class InlineShapes
-        Implements IEnumerable
+        Inherits WordCollection(Of InlineShape)
         Private ReadOnly _doc As Document
         Private ReadOnly _start As Integer
         Private ReadOnly _end As Integer
@@ -41,21 +41,9 @@ Namespace Microsoft.Office.Interop.Word
         End Sub
 
         ''' <summary>The inline pictures whose character lies in [start, end).</summary>
-        Private Function All() As List(Of InlineShape)
+        Friend Overrides Function All() As List(Of InlineShape)
             Return _doc.Chars.Skip(_start).Take(Math.Max(0, Math.Min(_end, _doc.Chars.Count) - _start)).Select(Function(c) TryCast(c.Anchor, InlineShape)).Where(Function(s) s IsNot Nothing).ToList()
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All().Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As InlineShape
-            Get
-                Return All()(index - 1)
-            End Get
-        End Property
 
         Public Function AddPicture(ByVal FileName As String, Optional ByVal LinkToFile As Object = Nothing, Optional ByVal SaveWithDocument As Object = Nothing, Optional ByVal Range As Object = Nothing) As InlineShape
             Dim at As Integer = If(Range Is Nothing, _start, CType(Range, Range).Start)
@@ -66,10 +54,6 @@ Namespace Microsoft.Office.Interop.Word
             ' Added at the selection (no Range given), the picture leaves the cursor after it, as typing does.
             If atSelection Then _doc.Selection.SetRange(at + 1, at + 1)
             Return shape
-        End Function
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return All().GetEnumerator()
         End Function
     End Class
 
@@ -82,10 +66,9 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New(ByVal doc As Document, ByVal path As String)
             _doc = doc
             SourcePath = path
-            Using img = Pictures.ImageOf(path)
-                Width = img.Width * 72.0F / 96.0F
-                Height = img.Height * 72.0F / 96.0F
-            End Using
+            Dim size = Pictures.SizeOf(path)
+            Width = size.Width
+            Height = size.Height
         End Sub
 
         Public ReadOnly Property Type As WdInlineShapeType
@@ -108,7 +91,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Partial Public Class Shapes
-        Implements IEnumerable
+        Inherits WordCollection(Of Shape)
         Private ReadOnly _doc As Document
         Private ReadOnly _list As List(Of Shape)
 
@@ -118,17 +101,9 @@ Namespace Microsoft.Office.Interop.Word
             _list = If(list, doc.FloatingShapes)
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _list.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Object) As Shape
-            Get
-                Return _list(CInt(index) - 1)
-            End Get
-        End Property
+        Friend Overrides Function All() As List(Of Shape)
+            Return _list.ToList()
+        End Function
 
         Public Function AddPicture(ByVal FileName As String, Optional ByVal LinkToFile As Object = Nothing, Optional ByVal SaveWithDocument As Object = Nothing, Optional ByVal Left As Object = Nothing, Optional ByVal Top As Object = Nothing, Optional ByVal Width As Object = Nothing, Optional ByVal Height As Object = Nothing, Optional ByVal Anchor As Object = Nothing) As Shape
             Dim shape As New Shape(_doc, System.IO.Path.GetFullPath(FileName))
@@ -136,10 +111,6 @@ Namespace Microsoft.Office.Interop.Word
             If Height IsNot Nothing Then shape.Height = CSng(Height)
             _doc.FloatingShapes.Add(shape)
             Return shape
-        End Function
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _list.ToList().GetEnumerator()
         End Function
     End Class
 
@@ -152,10 +123,9 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New(ByVal doc As Document, ByVal path As String)
             _doc = doc
             SourcePath = path
-            Using img = Pictures.ImageOf(path)
-                Width = img.Width * 72.0F / 96.0F
-                Height = img.Height * 72.0F / 96.0F
-            End Using
+            Dim size = Pictures.SizeOf(path)
+            Width = size.Width
+            Height = size.Height
         End Sub
 
         Public Sub Delete()
@@ -183,6 +153,13 @@ Namespace Microsoft.Office.Interop.Word
     Friend Module Pictures
         Function IsPdf(ByVal path As String) As Boolean
             Return path.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase)
+        End Function
+
+        ''' <summary>The size in points (at 96 dpi) of the picture a file shows.</summary>
+        Function SizeOf(ByVal path As String) As System.Drawing.SizeF
+            Using img = ImageOf(path)
+                Return New System.Drawing.SizeF(img.Width * 72.0F / 96.0F, img.Height * 72.0F / 96.0F)
+            End Using
         End Function
 
         ''' <summary>The picture a file shows: the image itself, or a PDF's first page blank at 96 dpi.</summary>

@@ -200,23 +200,13 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class ChartItems(Of T)
-        Implements IEnumerable
+        Inherits WordCollection(Of T)
         Private ReadOnly _items As List(Of T)
         Friend Sub New(ByVal items As List(Of T))
             _items = items
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _items.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(ByVal Index As Object) As T
-            Get
-                Return _items(CInt(Index) - 1)
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _items.GetEnumerator()
+        Friend Overrides Function All() As List(Of T)
+            Return _items
         End Function
     End Class
 
