@@ -260,10 +260,11 @@ Public Class PDF分割器
 
             Next
 
-            源文档.Close()
             导出文档.Close()
 
         Next
+
+        源文档.Close()
 
 
         If Err.Number Then
@@ -307,13 +308,14 @@ Public Class PDF分割器
 
         Dim 导出文档 As New iTextSharp.text.Document(源文档.GetPageSizeWithRotation(1))
 
-        Dim 导出文档写 As New iTextSharp.text.pdf.PdfCopy(导出文档, New System.IO.FileStream(保存, System.IO.FileMode.Create))
+        Dim 输出流 As New System.IO.FileStream(保存, System.IO.FileMode.Create)
+        Dim 导出文档写 As New iTextSharp.text.pdf.PdfCopy(导出文档, 输出流)
         导出文档.Open()
 
         Dim 页码数 As Integer = 0 _
             , 序号 As Integer = 0 _
             , 成功页 As String _
-            , 连续页码() As String
+            , 连续页码() As String = {}
 
         ' Any "eval(0&,@page! format=x:y)" token, in any case, is replaced by the page count
         ' before the rule is parsed.
@@ -322,22 +324,25 @@ Public Class PDF分割器
         分割范围 = 正则表达式.Replace(分割范围, 源文档页数)
 
 
-        正则表达式 = New System.Text.RegularExpressions.Regex("[\\\/\,:*?""<>|]")
+        正则表达式 = New System.Text.RegularExpressions.Regex("[\\\/:*?"">|]")
 
 
         分割范围 = 正则表达式.Replace(分割范围, "")
 
 
-        ' The delete rule, as left by the line above (no "," or "<"): keep 1 to $1 and $2 to the end.
-        正则表达式 = New System.Text.RegularExpressions.Regex("eval\(0&\!\((\d+)=@page&&(\d+)=@page\)\)")
+        ' The delete rule: keep 1 to $1 and $2 to the end.
+        正则表达式 = New System.Text.RegularExpressions.Regex("eval\(0&,\!\((\d+)<=@page&&(\d+)<=@page\)\)")
 
 
         分割范围 = 正则表达式.Replace(分割范围, "1-$1<=@page&&$2-" & 源文档页数)
 
+        ' Pages and ranges typed apart by commas are tokens as well.
+        分割范围 = 分割范围.Replace(",", "<=@page&&")
+
 
         正则表达式 = New System.Text.RegularExpressions.Regex("\d+\-\d+")
 
-        ' Tokens are split on "<=@page&&". With no such separator, the whole rule is one token.
+        ' Tokens are split on "<=@page&&". With no such separator or comma, the whole rule is one token.
         Dim 分割范围数组 As String() = Split(分割范围, "<=@page&&")
 
 
@@ -400,8 +405,17 @@ Public Class PDF分割器
 
         Next
 
-        导出文档.Close()
-        源文档.Close()
+        ' With no page copied the document cannot be written: the split has failed. The copy leaves
+        ' its stream open, so it is closed here either way.
+        Try
+            导出文档.Close()
+        Catch ex As Exception
+            分割信息.Text = "线程结束，文档分割失败"
+            Exit Sub
+        Finally
+            输出流.Close()
+            源文档.Close()
+        End Try
 
         Dim 如果 = MsgBox("文档分割成功！" & vbCrLf & "点击确定打开保存文件夹", MsgBoxStyle.YesNo, Nothing)
 
@@ -432,14 +446,14 @@ Public Class PDF分割器
             , 序号 As Integer = 0
 
 
-        Dim 正则表达式 As New System.Text.RegularExpressions.Regex("[\\\/\,:*?""<>|]")
+        Dim 正则表达式 As New System.Text.RegularExpressions.Regex("[\\\/:*?"">|]")
 
         来源 = 正则表达式.Replace(来源, "")
 
 
         正则表达式 = New System.Text.RegularExpressions.Regex("eval\(0&,\!\((\d+)<=@page&&(\d+)<=@page\)\)")
 
-        来源 = 正则表达式.Replace(来源, "<=@page&&")
+        来源 = 正则表达式.Replace(来源, "<=@page&&").Replace(",", "<=@page&&")
 
 
         正则表达式 = New System.Text.RegularExpressions.Regex("\d+\-\d+")

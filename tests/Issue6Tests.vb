@@ -7,6 +7,7 @@ Imports Word实用工具箱
 ' here; the files written are read back with iTextSharp.
 Public Class Issue6Tests
     Private ReadOnly Dir As String = Host.NewFolder()
+    Private Shown As List(Of String)
     Private Shared ReadOnly No As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.No
 
     ''' <summary>A PDF of the given pages, each page holding the text "Page n".</summary>
@@ -54,7 +55,7 @@ Public Class Issue6Tests
         frm.分割后PDF保存路径.Text = IO.Path.Combine(Dir, "分割")
         mode(frm).Checked = True
         fill(frm)
-        Dialogs.Run(Sub() frm.开始分割.PerformClick(), No)
+        Shown = Dialogs.Run(Sub() frm.开始分割.PerformClick(), No)
         frm.Close()
         Return frm
     End Function
@@ -72,6 +73,25 @@ Public Class Issue6Tests
     Public Sub SplitByFreeRuleRunsToTheLastPage()
         RunSplit(Function(f) f.自由保留, Sub(f) f.自由保留Text.Text = "6-eval(0&,@page! format=a:b)")
         Assert.Equal("6,7,8", PagesOf(IO.Path.Combine(Dir, "分割")))
+    End Sub
+
+    <Fact>
+    Public Sub SplitByFreeRuleTakesPagesAndRangesApartByCommas()
+        RunSplit(Function(f) f.自由保留, Sub(f) f.自由保留Text.Text = "1,3,5-6")
+        Assert.Equal("1,3,5,6", PagesOf(IO.Path.Combine(Dir, "分割")))
+    End Sub
+
+    ' A kept range that runs backwards copies no page: the split says it failed, shows no success and
+    ' leaves its file free.
+    <Fact>
+    Public Sub SplitThatCopiesNoPageFailsAndFreesItsFile()
+        Dim frm = RunSplit(Function(f) f.保留页面, Sub(f)
+                                                   f.保留页开始.Text = "5"
+                                                   f.保留页结束.Text = "3"
+                                               End Sub)
+        Assert.Equal("线程结束，文档分割失败", frm.分割信息.Text)
+        Assert.Empty(Shown)
+        IO.File.Open(IO.Path.Combine(Dir, "分割"), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
     End Sub
 
     <Fact>
