@@ -31,9 +31,8 @@ Public Class PDF加页码0
         Dim 选择结果1 As Boolean = (输入浏览.ShowDialog() = Windows.Forms.DialogResult.OK)
         If 选择结果1 Then
             PDF选择文本框.Text = 输入浏览.FileName
-            ' The box gets the input's folder with a trailing separator, and every "\" becomes
-            ' "//".
-            PDF保存文本框.Text = IO.Directory.GetParent(PDF选择文本框.Text).ToString + "\"
+            ' The box gets "PDF加页码.pdf" in the input's folder, and every "\" becomes "//".
+            PDF保存文本框.Text = IO.Directory.GetParent(PDF选择文本框.Text).ToString + "\PDF加页码.pdf"
             PDF保存文本框.Text = PDF保存文本框.Text.Replace("\", "//")
         End If
 
@@ -83,14 +82,15 @@ Public Class PDF加页码0
     End Sub
     ''' <summary>
     ''' Returns the file name, not the path, of the first file whose family name matches. Returns ""
-    ''' when none matches, and the caller treats "" as not found. Only .ttf files can match.
+    ''' when none matches or the name is empty, and the caller treats "" as not found. Only .ttf
+    ''' files can match.
     ''' </summary>
     Public Function getFontFileName(ByVal fontName As String)
         Dim fontDir As String = System.Environment.GetEnvironmentVariable("windir") & "\Fonts\"
         Dim di As New System.IO.DirectoryInfo(fontDir)
         For Each fi As System.IO.FileInfo In di.GetFiles
             If fi.Exists Then
-                If fontName = 获取字体内部名称(fi.FullName) Then
+                If fontName <> "" And fontName = 获取字体内部名称(fi.FullName) Then
                     Return fi.Name
                 End If
             End If
@@ -122,12 +122,13 @@ Public Class PDF加页码0
     ''' </summary>
     Public Sub PDF加页码(inFile As String, outFile As String, StartPage As Integer, FONT As String)
         Dim fs As FileStream = Nothing
+        Dim reader As PdfReader = Nothing
         Dim doc As New Document()
 
         Try
             Dim pageNumber As Integer = 1
             Dim rotation As Integer = 0
-            Dim reader As New PdfReader(inFile)
+            reader = New PdfReader(inFile)
             Dim rect = reader.GetPageSizeWithRotation(1)
             doc = New Document(rect)
 
@@ -189,8 +190,17 @@ Public Class PDF加页码0
                 Dim page As PdfImportedPage = writer.GetImportedPage(reader, index)
 
                 rotation = reader.GetPageRotation(index)
-
-                cb.AddTemplate(page, 0, 0)
+                ' The new page takes the turn too, so a turned page is drawn turned back onto its
+                ' shown size (w x h): (x,y) goes to (y, h-x) for 90, (w-y, x) for 270, (w-x, h-y) for 180.
+                If rotation = 90 Then
+                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(index).Height)
+                ElseIf rotation = 270 Then
+                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(index).Width, 0)
+                ElseIf rotation = 180 Then
+                    cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, reader.GetPageSizeWithRotation(index).Width, reader.GetPageSizeWithRotation(index).Height)
+                Else
+                    cb.AddTemplate(page, 0, 0)
+                End If
                 '真正能开始处理页码的
                 If pageNumber >= StartPage Then
                     '这个是当前已经处理的页码
@@ -215,7 +225,7 @@ Public Class PDF加页码0
 
         Finally
             ' Flushed before doc.Close, which closes the writer; the package's writer leaves the
-            ' stream open, so it is closed after.
+            ' stream open, so it is closed after, and the reader, which the writer reads until then.
             If Not fs Is Nothing Then
                 fs.Flush()
             End If
@@ -223,6 +233,7 @@ Public Class PDF加页码0
                 doc.Close()
             End If
             If Not fs Is Nothing Then fs.Close()
+            If Not reader Is Nothing Then reader.Close()
         End Try
 
     End Sub
@@ -272,7 +283,7 @@ Public Class PDF加页码0
         Dim 字体路径 As RegistryKey
         字体路径 = Registry.LocalMachine
 
-        Dim 字体文件名 As RegistryKey = 字体路径.OpenSubKey("SOFTWARE\Microsoft\windows NT\CurrentVersion\Fonts", True)
+        Dim 字体文件名 As RegistryKey = 字体路径.OpenSubKey("SOFTWARE\Microsoft\windows NT\CurrentVersion\Fonts")
         Dim FN As String     '遍历时的字体名
         Dim FV As String    '遍历时的字体文件名
         For Each tFontPath In 字体文件名.GetValueNames()
@@ -332,7 +343,7 @@ Public Class PDF加页码0
             MsgBox("你拖入的文件类型不符合，请拖入PDF文件", vbOKOnly + vbCritical, Nothing)
             Exit Sub
         End If
-        PDF保存文本框.Text = IO.Directory.GetParent(PDF选择文本框.Text).ToString + "\"
+        PDF保存文本框.Text = IO.Directory.GetParent(PDF选择文本框.Text).ToString + "\PDF加页码.pdf"
         PDF保存文本框.Text = PDF保存文本框.Text.Replace("\", "//")
     End Sub
 

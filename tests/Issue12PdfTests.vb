@@ -7,12 +7,12 @@ Public Class Issue12PdfTests
     Private ReadOnly Dir As String = Host.NewFolder()
 
     ''' <summary>A PDF whose page n is 200 + n points wide and 500 high, so each page is known by its size.</summary>
-    Private Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
+    Private Function MakePdf(ByVal name As String, ByVal pages As Integer, Optional ByVal turned As Integer = 0) As String
         Dim path As String = IO.Path.Combine(Dir, name)
         Dim doc As New Document()
         PdfWriter.GetInstance(doc, New FileStream(path, FileMode.Create))
         For i = 1 To pages
-            doc.SetPageSize(New Rectangle(200 + i, 500))
+            doc.SetPageSize(If(i = turned, New Rectangle(200 + i, 500).Rotate(), New Rectangle(200 + i, 500)))
             If i = 1 Then doc.Open() Else doc.NewPage()
             doc.Add(New Paragraph("Page " & i))
         Next
@@ -47,6 +47,20 @@ Public Class Issue12PdfTests
         Dialogs.Run(Sub() frm.输出PDF.PerformClick(), Choose(output, "Save"))
         frm.Close()
         Assert.Equal(output, frm.PDF保存文本框.Text)
+    End Sub
+
+    ' With only the input chosen, the numbered copy is written beside it; a page turned by 90 is drawn
+    ' turned back onto its turned size.
+    <Fact>
+    Public Sub PageNumbersGoBesideTheChosenInputAndKeepATurnedPageUpright()
+        WordToolkit.登录状态 = True
+        Environment.SetEnvironmentVariable("windir", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "windows"))
+        Dim frm = Opened(Of PDF加页码0)("加页码")
+        Dialogs.Run(Sub() frm.输入PDF.PerformClick(), Choose(MakePdf("in.pdf", 2, turned:=2), "Open"))
+        frm.字体名称.Text = "DejaVu Sans"
+        Dialogs.Run(Sub() frm.开始处理.PerformClick(), Sub(f) f.DialogResult = DialogResult.No)
+        frm.Close()
+        Assert.Equal("201x500,500x202 turned", Sizes(IO.Path.Combine(Dir, "PDF加页码.pdf")))
     End Sub
 
     <Fact>

@@ -173,13 +173,17 @@ Public Class Issue6Tests
         Dim windir As String = Host.NewFolder()
         IO.Directory.CreateDirectory(IO.Path.Combine(windir, "Fonts"))
         IO.File.Copy("/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf", IO.Path.Combine(windir, "Fonts", "DejaVuSans.ttf"))
+        IO.File.WriteAllText(IO.Path.Combine(windir, "Fonts", "desktop.ini"), "")
         Environment.SetEnvironmentVariable("windir", windir)
         Dim frm = Opened(Of PDF加页码0)("加页码")
         Assert.Contains("DejaVu Sans", frm.字体名称.Items.Cast(Of String)())
-        frm.字体名称.Text = "DejaVu Sans"
         frm.PDF选择文本框.Text = MakePdf("in.pdf", 4)
         frm.PDF保存文本框.Text = IO.Path.Combine(Dir, "out.pdf")
         frm.从第几页开始.Text = "3"
+        ' the font name cleared: no file matches, not even one that holds no font
+        frm.字体名称.Text = ""
+        Assert.Contains("没有找到选定的字体", Dialogs.Run(Sub() frm.开始处理.PerformClick()).Single())
+        frm.字体名称.Text = "DejaVu Sans"
         Dialogs.Run(Sub() frm.开始处理.PerformClick(), No)
         frm.Close()
         Dim pages = Contents(IO.Path.Combine(Dir, "out.pdf"))
