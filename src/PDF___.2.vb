@@ -117,8 +117,8 @@ Public Class PDF加页码
             ' FileMode.Create overwrites an existing target file.
             fs = New FileStream(newFile, FileMode.Create, FileAccess.Write)
             writter = PdfWriter.GetInstance(document, fs)
-            basefont = iTextSharp.text.pdf.BaseFont.CreateFont("C:\WINDOWS\Fonts\arial.ttf", iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED)
-            font = New iTextSharp.text.Font(basefont, 字体大小框.Text)
+            basefont = iTextSharp.text.pdf.BaseFont.CreateFont(System.Environment.GetEnvironmentVariable("windir") & "\Fonts\" + 字体文件名, iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED)
+            font = New iTextSharp.text.Font(basefont, 字体大小框.Text, iTextSharp.text.Font.NORMAL, New iTextSharp.text.BaseColor(CInt(color.BackColor.R), CInt(color.BackColor.G), CInt(color.BackColor.B)))
             document.Open()
 
 
@@ -144,7 +144,17 @@ Public Class PDF加页码
                 page = writter.GetImportedPage(reader, i)
 
                 rotation = reader.GetPageRotation(i)
-                cb.AddTemplate(page, 0, 0)
+                ' The new page takes the turn too, so a turned page is drawn turned back onto its
+                ' shown size (w x h): (x,y) goes to (y, h-x) for 90, (w-y, x) for 270, (w-x, h-y) for 180.
+                If rotation = 90 Then
+                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(i).Height)
+                ElseIf rotation = 270 Then
+                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(i).Width, 0)
+                ElseIf rotation = 180 Then
+                    cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, reader.GetPageSizeWithRotation(i).Width, reader.GetPageSizeWithRotation(i).Height)
+                Else
+                    cb.AddTemplate(page, 0, 0)
+                End If
 
                 ' Pages before the start page get no number. A start of 1 or less numbers every
                 ' page.
@@ -166,6 +176,9 @@ Public Class PDF加页码
 
 
             End If
+            ' The writer leaves the stream open, and the reader is read until the document closes.
+            If fs IsNot Nothing Then fs.Close()
+            If reader IsNot Nothing Then reader.Close()
 
         End Try
 
@@ -193,7 +206,7 @@ Public Class PDF加页码
         Dim keys As String()
         Dim DomainRegKey As RegistryKey
         DomainRegKey = Registry.LocalMachine
-        regkey = DomainRegKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Fonts", True)
+        regkey = DomainRegKey.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Fonts")
         keys = regkey.GetValueNames
         For Each Name In keys
             strvalue = regkey.GetValue(Name).ToString()
