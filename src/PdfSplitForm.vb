@@ -109,7 +109,7 @@ Public Class PdfSplitForm
         'fs：输出文件名
         'fp：要分离的页 1,3,7-9,15,20-end
 
-        Dim MyPageRange() As String
+        Dim MyPageRange() As String = {}
 
         If Me.SourcePathBox.Text = "" Then
             MsgBox(Texts.StringLookup.abp(4152))
@@ -121,7 +121,8 @@ Public Class PdfSplitForm
         ' The document needs a page size before Open, and the first page's size (with rotation) is
         ' used.
         Dim pdfDocument As New Document(reader.GetPageSizeWithRotation(1))
-        Dim copier As New PdfCopy(pdfDocument, New FileStream(fs, FileMode.Create))
+        Dim output As New FileStream(fs, FileMode.Create)
+        Dim copier As New PdfCopy(pdfDocument, output)
         pdfDocument.Open()
         Dim page As PdfImportedPage
         Dim startpage, endpage As Integer
@@ -179,9 +180,17 @@ Public Class PdfSplitForm
         Next
 
         ' Close the document before the reader, since the copier still reads page content from it
-        ' while writing out.
-        pdfDocument.Close()
-        reader.Close()
+        ' while writing out. With no page copied the document cannot be written: the split has
+        ' failed. The copier leaves its stream open, so it is closed here either way.
+        Try
+            pdfDocument.Close()
+        Catch ex As Exception
+            分割信息.Text = Texts.StringLookup.abp(4264)
+            Exit Sub
+        Finally
+            output.Close()
+            reader.Close()
+        End Try
 
         If MsgBox(Texts.StringLookup.abp(4302), 4) = MsgBoxResult.Yes Then
             ' The folder shown is taken from the output box, not from the renamed file.
