@@ -23,6 +23,11 @@ Public Class ZL文件批量重命名
         If IsRestored = False Then
             If Join(Garr, "") <> "" Then
                 For i As Integer = 0 To n
+                    ' Rows added after the snapshot was taken join it with their own names.
+                    If i > UBound(Garr) Then
+                        ReDim Preserve Garr(i)
+                        Garr(i) = DataGridView1.Rows(i).Cells(1).Value
+                    End If
                     DataGridView1.Rows(i).Cells(1).Value = Garr(i)
                 Next
             Else
@@ -160,6 +165,7 @@ Public Class ZL文件批量重命名
     '清空
     Private Sub 清空_Click(sender As Object, e As EventArgs) Handles 清空.Click
         DataGridView1.Rows.Clear()
+        Garr = Nothing
     End Sub
     '撤销
     Private Sub 撤销_Click(sender As Object, e As EventArgs) Handles 撤销.Click
@@ -319,10 +325,6 @@ Public Class ZL文件批量重命名
                     pos = 0
                 End If
             Next i
-            ' Stores this pass's results as the snapshot that the next 恢复初始状态 call writes back.
-            For i = 0 To j - 1
-                Garr(i) = DataGridView1.Rows(i).Cells(1).Value
-            Next
         End If
     End Sub
     Private Sub 正数第几结果_TextChanged(sender As Object, e As EventArgs) Handles 正数第几结果.TextChanged

@@ -165,14 +165,19 @@ Public Class Issue8Tests
         End Try
         Dim f = Application.OpenForms.OfType(Of ZL文件批量重命名)().Last()
         dir = Host.NewFolder()
-        Dim files = {IO.Path.Combine(dir, "a.b.txt"), IO.Path.Combine(dir, "c.d.txt")}
+        Drop(f, dir, "a.b.txt", "c.d.txt")
+        Return f
+    End Function
+
+    ''' <summary>Makes the files in dir and drops them on the rename dialog's list.</summary>
+    Private Shared Sub Drop(ByVal f As ZL文件批量重命名, ByVal dir As String, ParamArray names As String())
+        Dim files = names.Select(Function(n) IO.Path.Combine(dir, n)).ToArray()
         For Each p In files
             IO.File.WriteAllText(p, "")
         Next
         Dim data As New DataObject(DataFormats.FileDrop, files)
         f.GetType().GetMethod("DataGridView1_DragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
-        Return f
-    End Function
+    End Sub
 
     Private Shared Function Previews(ByVal f As ZL文件批量重命名) As String()
         Return Enumerable.Range(0, f.DataGridView1.Rows.Count - 1).Select(Function(i) CStr(f.DataGridView1.Rows(i).Cells(1).Value)).ToArray()
@@ -241,6 +246,8 @@ Public Class Issue8Tests
             f.正数第几结果.Text = "-"
             f.正数第几字符.Text = "."
             Assert.Equal({"a-b.txt", "c-d.txt"}, Previews(f))
+            f.正数第几结果.Text = "--" ' each keystroke starts again from the snapshot
+            Assert.Equal({"a--b.txt", "c--d.txt"}, Previews(f))
             Reset(f)
             f.替换倒数.Checked = True
             f.倒数第几结果.Text = "B"
@@ -288,6 +295,26 @@ Public Class Issue8Tests
             ' back to the original names
             Reset(f)
             Assert.Equal({"a.b.txt", "c.d.txt"}, Previews(f))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RenamePreviewFollowsTheListAfterFilesAreAddedOrCleared()
+        Dim dir As String = Nothing
+        Dim f = RenameDialog(dir)
+        Try
+            f.替换.Checked = True
+            f.查找.Text = "."
+            f.替换为.Text = "_"
+            Drop(f, dir, "e.f.txt")
+            f.替换为.Text = "-"
+            Assert.Equal({"a-b.txt", "c-d.txt", "e-f.txt"}, Previews(f))
+            f.清空.PerformClick()
+            Drop(f, dir, "g.h.txt")
+            f.替换为.Text = "+"
+            Assert.Equal({"g+h.txt"}, Previews(f))
         Finally
             f.Close()
         End Try
