@@ -173,13 +173,23 @@ Public Class ZL文件批量重命名
         ' Count - 1 leaves out the empty new row.
         n = DataGridView1.Rows.Count - 1
         i = n - 1
+        Dim 未完成 As String = ""
         For j As Integer = 0 To i
             ' Undo expects column 1 to hold the names now on disk and column 0 the names before
-            ' 执行. Changing the preview after executing changes which files it looks for.
-            Rename(DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(1).Value, DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(0).Value)
+            ' 执行. Changing the preview after executing changes which files it looks for. As in
+            ' 执行, unchanged names are skipped and a file that can't be renamed is listed.
+            Try
+                If DataGridView1.Rows(j).Cells(1).Value <> DataGridView1.Rows(j).Cells(0).Value Then Rename(DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(1).Value, DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(0).Value)
+            Catch ex As Exception
+                未完成 = 未完成 & vbCrLf & DataGridView1.Rows(j).Cells(1).Value & "：" & ex.Message
+            End Try
         Next
         Dim MsgBoxResult As MsgBoxResult
-        MsgBoxResult = MsgBox("已撤销至原始文件名。")
+        If 未完成 = "" Then
+            MsgBoxResult = MsgBox("已撤销至原始文件名。")
+        Else
+            MsgBoxResult = MsgBox("以下文件未能撤销：" & 未完成)
+        End If
     End Sub
     '执行
     Private Sub 执行_Click(sender As Object, e As EventArgs) Handles 执行.Click
@@ -192,11 +202,22 @@ Public Class ZL文件批量重命名
             ' Count - 1 leaves out the empty new row.
             Y = DataGridView1.Rows.Count - 1
             inum = Y - 1
+            Dim 未完成 As String = ""
             For j As Integer = 0 To inum
-                ' Column 2 ends with a backslash, so plain concatenation gives the full path.
-                Rename(DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(0).Value, DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(1).Value)
+                ' Column 2 ends with a backslash, so plain concatenation gives the full path. A name
+                ' left as it was is skipped; a file that can't be renamed (its new name taken, or
+                ' the file gone) is listed, and the batch goes on.
+                Try
+                    If DataGridView1.Rows(j).Cells(0).Value <> DataGridView1.Rows(j).Cells(1).Value Then Rename(DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(0).Value, DataGridView1.Rows(j).Cells(2).Value & DataGridView1.Rows(j).Cells(1).Value)
+                Catch ex As Exception
+                    未完成 = 未完成 & vbCrLf & DataGridView1.Rows(j).Cells(0).Value & "：" & ex.Message
+                End Try
             Next
-            MsgBox("已完成重命名。")
+            If 未完成 = "" Then
+                MsgBox("已完成重命名。")
+            Else
+                MsgBox("以下文件未能重命名：" & 未完成)
+            End If
         End If
     End Sub
     '二值替换数据计算

@@ -203,12 +203,17 @@ Public Class Issue8Tests
             Assert.Contains(shown, Function(s) s.Contains("当前软件未激活"))
             Assert.True(IO.File.Exists(IO.Path.Combine(dir, "a.b.txt")))
             WordToolkit.登录状态 = True
-            Dialogs.Run(Sub() f.执行.PerformClick())
+            ' c_d.txt is taken: that file is listed and the others are still renamed, and undone.
+            IO.File.WriteAllText(IO.Path.Combine(dir, "c_d.txt"), "taken")
+            Assert.Contains("c.d.txt：", Dialogs.Run(Sub() f.执行.PerformClick()).Single())
             Assert.True(IO.File.Exists(IO.Path.Combine(dir, "a_b.txt")))
             Assert.False(IO.File.Exists(IO.Path.Combine(dir, "a.b.txt")))
-            Dialogs.Run(Sub() f.撤销.PerformClick())
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "e_f.txt")))
+            Assert.Contains("c_d.txt：", Dialogs.Run(Sub() f.撤销.PerformClick()).Single())
             Assert.True(IO.File.Exists(IO.Path.Combine(dir, "a.b.txt")))
             Assert.False(IO.File.Exists(IO.Path.Combine(dir, "a_b.txt")))
+            Assert.True(IO.File.Exists(IO.Path.Combine(dir, "e.f.txt")))
+            Assert.Equal("taken", IO.File.ReadAllText(IO.Path.Combine(dir, "c_d.txt")))
         Finally
             WordToolkit.登录状态 = False
             f.Close()
