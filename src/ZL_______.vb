@@ -548,7 +548,7 @@ Public Class ZL文件批量重命名
         恢复初始状态()
         Dim n As Integer = CInt(开头第几个删除.Value)
         Dim c As Integer = CInt(开头删除字符数.Value)
-        If c = 0 And n = 0 Then
+        If c = 0 Or n = 0 Then
             Exit Sub
         End If
         Dim i As Integer, j As Integer, pos As Integer
@@ -600,7 +600,7 @@ Public Class ZL文件批量重命名
         恢复初始状态()
         Dim n As Integer = CInt(末尾第几个删除.Value)
         Dim c As Integer = CInt(末尾删除字符数.Value)
-        If c = 0 And n = 0 Then
+        If c = 0 Or n = 0 Then
             Exit Sub
         End If
         Dim i As Integer, j As Integer, pos As Integer
@@ -677,11 +677,10 @@ Public Class ZL文件批量重命名
                 End If
                 Try
                     MyN(0) = ""
-                    ' Bright green means the marker is removed too. Only one character past the
-                    ' match start is skipped, so "ab_cd" with "_" gives "cd" when green and "_cd"
-                    ' otherwise.
+                    ' Bright green means the marker is removed too, so "ab_cd" with "_" gives "cd"
+                    ' when green and "_cd" otherwise.
                     If 是否包含当前字符.BackColor = Color.FromArgb(0, 255, 0) Then
-                        MyN(1) = Mid(FileN2, InStr(FileN2, s) + 1)
+                        MyN(1) = Mid(FileN2, InStr(FileN2, s) + Len(s))
                     Else
                         MyN(1) = Mid(FileN2, InStr(FileN2, s))
                     End If
@@ -731,7 +730,7 @@ Public Class ZL文件批量重命名
                     If 是否包含当前字符.BackColor = Color.FromArgb(0, 255, 0) Then
                         MyN(0) = Strings.Left(FileN2, (InStrRev(FileN2, s) - 1))
                     Else
-                        MyN(0) = Strings.Left(FileN2, (InStrRev(FileN2, s)))
+                        MyN(0) = Strings.Left(FileN2, (InStrRev(FileN2, s) + Len(s) - 1))
                     End If
                     MyN(1) = ""
                 Catch ex As Exception

@@ -272,10 +272,14 @@ Public Class Issue8Tests
             f.删除开头.Checked = True
             f.开头删除字符数.Value = 2
             Assert.Equal({"b.txt", "d.txt"}, Previews(f))
+            f.开头第几个删除.Value = 0 ' no position: the names stay
+            Assert.Equal({"a.b.txt", "c.d.txt"}, Previews(f))
             Reset(f)
             f.删除末尾.Checked = True
             f.末尾删除字符数.Value = 2
             Assert.Equal({"a.txt", "c.txt"}, Previews(f))
+            f.末尾第几个删除.Value = 0
+            Assert.Equal({"a.b.txt", "c.d.txt"}, Previews(f))
             ' delete up to a marker, without and with the marker itself
             Reset(f)
             f.删除开头到标志.Checked = True
@@ -283,10 +287,14 @@ Public Class Issue8Tests
             Assert.Equal({".b.txt", ".d.txt"}, Previews(f))
             f.GetType().GetMethod("判断是否包含当前字符改变_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.是否包含当前字符, EventArgs.Empty})
             Assert.Equal({"b.txt", "d.txt"}, Previews(f))
+            f.开头到标志字符.Text = "a." ' the whole marker goes; c.d lacks it and ends the pass
+            Assert.Equal({"b.txt", "c.d.txt"}, Previews(f))
             Reset(f)
             f.删除末尾到标志.Checked = True
             f.末尾到标志字符.Text = "."
             Assert.Equal({"a..txt", "c..txt"}, Previews(f))
+            f.末尾到标志字符.Text = "a." ' the whole marker stays
+            Assert.Equal({"a..txt", "c.d.txt"}, Previews(f))
             ' numbering in front / behind
             Reset(f)
             f.开头编号.Checked = True
