@@ -156,8 +156,8 @@ Public Class ZL文件批量重命名
                 DataGridView1.Rows(n + i).Cells(0).Value = Path.GetFileName(d)
                 DataGridView1.Rows(n + i).Cells(1).Value = Path.GetFileName(d)
                 ' Stores the directory with a trailing backslash. A root parent such as "C:\"
-                ' would end in "\\", which is folded back to one backslash.
-                DataGridView1.Rows(n + i).Cells(2).Value = Replace(Directory.GetParent(d).ToString + "\", "\\", "\")
+                ' already ends in one, so it is not doubled.
+                DataGridView1.Rows(n + i).Cells(2).Value = Directory.GetParent(d).ToString.TrimEnd("\"c) + "\"
                 n += 1
             Next d
         End If
@@ -897,8 +897,8 @@ Public Class ZL文件批量重命名
             DataGridView1.Rows.Add()
             DataGridView1.Rows(n + i).Cells(0).Value = Path.GetFileName(d)
             DataGridView1.Rows(n + i).Cells(1).Value = Path.GetFileName(d)
-            ' Same trailing-backslash rule as for added files, with a root "C:\" folded from "\\".
-            DataGridView1.Rows(n + i).Cells(2).Value = Replace(Directory.GetParent(d).ToString + "\", "\\", "\")
+            ' Same trailing-backslash rule as for added files, with a root "C:\" not doubled.
+            DataGridView1.Rows(n + i).Cells(2).Value = Directory.GetParent(d).ToString.TrimEnd("\"c) + "\"
             n += 1
         Next d
     End Sub
