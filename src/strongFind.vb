@@ -200,7 +200,7 @@ Partial Public Class strongFind
                 ' added.
                 If (CounterNumber > 50) And (dialog = False) Then
                     IsStart = MsgBox("搜索到大量内容，程序可能运行较慢，是否继续?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
-                    If (IsStart = True) Then
+                    If (IsStart = False) Then
                         Exit For
                     Else
                         dialog = True
