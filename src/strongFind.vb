@@ -251,9 +251,9 @@ Partial Public Class strongFind
         s = GlobalState.WordApplication.ActiveDocument.Content.Text
 
         Dim re_match As VBPCRE2.Matches
-        re_match = re.Execute(s)
         Dim re3 As Regex
         Try
+            re_match = re.Execute(s)
             GlobalState.WordApplication.ScreenUpdating = False
             ' Removes any run of a whitespace, nine dots, digits and whitespace from the user
             ' pattern. For example, "abc .........12 def" becomes "abcdef". The full-document
@@ -278,7 +278,8 @@ Partial Public Class strongFind
             wnd = FindWindow(AppName, vbNullString)
             SetForegroundWindow(wnd)
         Catch ex As Exception
-
+            GlobalState.WordApplication.ScreenUpdating = True
+            Label6.Text = "表达式错误，请检查括号匹配"
         End Try
 
     End Sub
@@ -302,8 +303,8 @@ Partial Public Class strongFind
         Dim s As String
         s = GlobalState.WordApplication.ActiveDocument.Content.Text
         Dim re_match As Object
-        re_match = re.Execute(s)
         Try
+            re_match = re.Execute(s)
             GlobalState.WordApplication.ScreenUpdating = False
             ' Backward order keeps earlier match offsets valid after each replacement.
             For i = re_match.Count - 1 To 0 Step -1
@@ -318,7 +319,8 @@ Partial Public Class strongFind
             wnd = FindWindow(AppName, vbNullString)
             SetForegroundWindow(wnd)
         Catch ex As Exception
-
+            GlobalState.WordApplication.ScreenUpdating = True
+            Label6.Text = "表达式错误，请检查括号匹配"
         End Try
 
     End Sub
@@ -387,7 +389,8 @@ Partial Public Class strongFind
             wnd = FindWindow(AppName, vbNullString)
             SetForegroundWindow(wnd)
         Catch ex As Exception
-
+            GlobalState.WordApplication.ScreenUpdating = True
+            Label6.Text = "表达式错误，请检查括号匹配"
         End Try
     End Sub
     ''' <summary>

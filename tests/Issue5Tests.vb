@@ -77,6 +77,9 @@ Public Class Issue5Tests
         f.TextBox2.Text = "#"
         f.Button2.PerformClick()
         Assert.Equal("ab#cd#" & vbCr & "ef#" & vbCr, doc.Content.Text)
+        f.TextBox1.Text = "(x" ' a bad pattern is reported, not thrown
+        f.Button2.PerformClick()
+        Assert.True(Host.Session.Application.ScreenUpdating)
         f.Close()
     End Sub
 
@@ -94,6 +97,12 @@ Public Class Issue5Tests
             f.TextBox2.Text = "$2$1"
             f.Button2.PerformClick()
             Assert.Equal("1a 2b" & vbCr, doc.Content.Text)
+            ' A pattern that stops being one when its " .........1 " run is cut is reported.
+            f.TextBox1.Text = "b|x\ .........1 "
+            Assert.Equal("b", Selected())
+            f.Button2.PerformClick()
+            Assert.Equal("表达式错误，请检查括号匹配", f.Label6.Text)
+            Assert.True(Host.Session.Application.ScreenUpdating)
         Finally
             Word实用工具箱.WordToolkit.登录状态 = False
             f.Close()
@@ -115,6 +124,9 @@ Public Class Issue5Tests
         Try
             f.Button3.PerformClick()
             Assert.Equal("x x" & vbCr & "x" & vbCr, doc.Content.Text)
+            f.TextBox3.Text = "(x"
+            f.Button3.PerformClick()
+            Assert.True(Host.Session.Application.ScreenUpdating)
         Finally
             Word实用工具箱.WordToolkit.登录状态 = False
             f.Close()
