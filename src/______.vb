@@ -170,12 +170,13 @@ Public Class 批量查找替换
                     Do While str.Find.Execute(关键字(t), , , 格式)
                         '粘贴方式
                         If 格式 = 0 Then
-                            ' This shortens the caller's range and happens again on every match
-                            ' while its text still contains "x".
-                            If InStr(批注区域(t).Text, "x") > 0 Then
-                                批注区域(t).End = 批注区域(t).End - 1
+                            ' A marker "x" at the very end of the replacement is left out of the
+                            ' paste; the list's own range stays whole for the next match.
+                            Dim 粘贴区域 As Word.Range = 批注区域(t).Duplicate
+                            If Strings.Right(粘贴区域.Text, 1) = "x" Then
+                                粘贴区域.End = 粘贴区域.End - 1
                             End If
-                            str.FormattedText = 批注区域(t).FormattedText
+                            str.FormattedText = 粘贴区域.FormattedText
                             批注数量 = 批注数量 + 1
                             i = i + 1
                         Else

@@ -210,13 +210,14 @@ Public Class Issue5Tests
     Public Sub BatchPictureModePastesTheListTextAtEachMatch()
         OpenAtStart("x")
         Dim dir = Host.NewFolder()
-        Dim f = OpenBatch(dir, "apple" & vbTab & "kiwi" & vbLf)
+        ' The x ending the replacement is a marker and is not pasted; the x inside stays at every match.
+        Dim f = OpenBatch(dir, "apple" & vbTab & "taxix" & vbLf)
         RunUnlocked(Sub()
                         f.图片模式.Checked = True
                         f.开始执行.PerformClick()
                     End Sub)
-        Assert.Equal("one kiwi|two kiwis|", ReadDoc(dir, "a.docx"))
-        Assert.Equal("kiwi pie 2024|", ReadDoc(dir, "b.docx"))
+        Assert.Equal("one taxi|two taxis|", ReadDoc(dir, "a.docx"))
+        Assert.Equal("taxi pie 2024|", ReadDoc(dir, "b.docx"))
         f.Close()
     End Sub
 
