@@ -275,7 +275,7 @@ Partial Public Class strongFind
             Dim AppName As String
             AppName = "Microsoft Word"
             Dim wnd As Integer
-            wnd = FindWindow(AppName, vbNullString)
+            wnd = GlobalState.NativeMethods.FindWindow(AppName, vbNullString)
             SetForegroundWindow(wnd)
         Catch ex As Exception
             GlobalState.WordApplication.ScreenUpdating = True
@@ -316,7 +316,7 @@ Partial Public Class strongFind
             Dim AppName As String
             AppName = "Microsoft Word"
             Dim wnd As Integer
-            wnd = FindWindow(AppName, vbNullString)
+            wnd = GlobalState.NativeMethods.FindWindow(AppName, vbNullString)
             SetForegroundWindow(wnd)
         Catch ex As Exception
             GlobalState.WordApplication.ScreenUpdating = True
@@ -386,7 +386,7 @@ Partial Public Class strongFind
             Dim AppName As String
             AppName = "Microsoft Word"
             Dim wnd As Integer
-            wnd = FindWindow(AppName, vbNullString)
+            wnd = GlobalState.NativeMethods.FindWindow(AppName, vbNullString)
             SetForegroundWindow(wnd)
         Catch ex As Exception
             GlobalState.WordApplication.ScreenUpdating = True

@@ -77,6 +77,7 @@ Public Class Issue5Tests
         f.TextBox2.Text = "#"
         f.Button2.PerformClick()
         Assert.Equal("ab#cd#" & vbCr & "ef#" & vbCr, doc.Content.Text)
+        Assert.Equal("搜索到3处匹配,第一处为12", f.Label6.Text) ' a replace that worked reports no error
         f.TextBox1.Text = "(x" ' a bad pattern is reported, not thrown
         f.Button2.PerformClick()
         Assert.True(Host.Session.Application.ScreenUpdating)
