@@ -86,6 +86,9 @@ Public Class 按Txt列表读取word文档
         For Each path As String In paths
             '过滤掉字符串中的所有换行符
             path = Reg.Replace(path, "")
+            If (Not System.IO.File.Exists(path)) Then
+                Continue For
+            End If
             Dim temp As String = IO.Path.GetExtension(path)
             Dim fi As IO.FileInfo = New IO.FileInfo(path)
             Dim col As ListViewItem = ListView1.Items.Add(path)
@@ -128,6 +131,9 @@ Public Class 按Txt列表读取word文档
                 For Each path As String In paths2
                     '过滤掉字符串中的所有换行符
                     path = Reg.Replace(path, "")
+                    If (Not System.IO.File.Exists(path)) Then
+                        Continue For
+                    End If
                     Dim temp As String = IO.Path.GetExtension(path)
                     Dim fi As IO.FileInfo = New IO.FileInfo(path)
                     Dim col As ListViewItem = ListView1.Items.Add(path)

@@ -134,13 +134,15 @@ Public Class Issue7Tests
     Public Sub TxtList_OpensTheListedDocumentsAndTheNextFormReloadsTheListFromTheIni()
         Dim dir = Host.NewFolder()
         Dim list = IO.Path.Combine(dir, "list.txt")
-        IO.File.WriteAllLines(list, {WriteDoc(dir, "a.docx", "A"), WriteDoc(dir, "b.docx", "B")})
+        ' A blank line and a file that is gone are skipped, when chosen and when reloaded.
+        IO.File.WriteAllLines(list, {WriteDoc(dir, "a.docx", "A"), "", IO.Path.Combine(dir, "gone.docx"), WriteDoc(dir, "b.docx", "B")})
         Dim form As New 按Txt列表读取word文档
         form.Show()
         form.选择文本框.Text = list
         form.ListView1.Items.Clear()
-        form.ListView1.Items.Add(IO.Path.Combine(dir, "a.docx"))
-        form.ListView1.Items.Add(IO.Path.Combine(dir, "b.docx"))
+        ' The file dialog is cancelled: the list named in the box is read.
+        Dialogs.Run(Sub() form.选择文件路径.PerformClick(), Sub(f) f.DialogResult = DialogResult.Cancel)
+        Assert.Equal(2, form.ListView1.Items.Count)
         Dim shown = Dialogs.Run(Sub() form.批量打开.PerformClick())
         form.Close()
         Assert.Contains(shown, Function(s) s.Contains("2个文档打开完毕"))
