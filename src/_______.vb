@@ -70,9 +70,9 @@ Public Class 文档内图片提取
         Dim ttt As String
         ttt = GlobalState.WordApplication.ActiveDocument.FullName '获取全部路径信息
         图片保存路径.Text = name
-        ' Only a name containing "docx" anywhere in the full path has its extension stripped; any
-        ' other name, including a .doc path, is used whole as the image name.
-        If InStr(ttt, "docx") <> 0 Then '判断是否保存过，名称是否包含文件后缀名，作为条件
+        ' A saved document (it has a folder) gives its file name without the extension, whatever the
+        ' extension; an unsaved one's name has none and is used whole.
+        If name <> "" Then '判断是否保存过，名称是否包含文件后缀名，作为条件
             图片名.Text = Path.GetFileNameWithoutExtension(ttt) '如果已保存，从FullName中取出不带后缀的文件名作为图片名
         Else
             图片名.Text = ttt '如果未保存，直接使用文档名称作为图片名

@@ -182,6 +182,12 @@ Public Class Issue7Tests
         form.Close()
         Assert.Equal({"doc1.jpg"}, IO.Directory.GetFiles(form.图片保存路径.Text).Select(Function(p) IO.Path.GetFileName(p)).ToArray())
         Assert.Contains(shown, Function(s) s.Contains("1 张"))
+        ' A saved .doc document's pictures are named by its file name as well.
+        Host.Session.Application.Documents.Open(WriteDoc(Host.NewFolder(), "old.doc", "text"))
+        Dim other As New 文档内图片提取
+        other.Show()
+        other.Close()
+        Assert.Equal("old", other.图片名.Text)
     End Sub
 
     ' ---- Word文档图片删除 ----
