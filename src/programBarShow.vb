@@ -63,7 +63,7 @@ Public Class programBarShow
         ' Counts finished stages as stepNo - 1 and ignores sofarmax, so this can differ from the
         ' window's figure.
         WordAddIn.Support.GlobalState.WordApplication.StatusBar = "进度:  " + Format(((value / max / times) + ((stepNo - 1) / times)) * 100, "0") + "% ..."
-        If value = max Or (sofarmax + stepNo = times) Then
+        If value = max And (sofarmax + stepNo = times) Then
             Me.Hide()
             Exit Function
         End If

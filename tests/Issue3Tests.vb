@@ -459,6 +459,8 @@ Public Class Issue3Tests
         Assert.Equal("进度:  25%  job", form.Text)
         form.进度条("a\job", 4, 2, 0, 1, 1)
         Assert.Equal("50%  job", form.Label1.Text)
+        ' The window stays up until the last step of the last stage.
+        Assert.True(form.Visible)
         form.Close()
     End Sub
 
