@@ -42,6 +42,7 @@ Partial Class programBarShow
         Me.tmp_lab.Name = "tmp_lab"
         Me.tmp_lab.Size = New System.Drawing.Size(718, 46)
         Me.tmp_lab.TabIndex = 0
+        Me.tmp_lab.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'Label1
         '

@@ -1,13 +1,15 @@
 Public Class programBarShow
     Private Sub frmProgressBar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '将Label1的父控件嵌套过来
-        Label1.Parent = tmp_lab
+        Label1.Parent = lblProgress
         ' Transparent only paints the parent's background, which is why Label1 is re-parented onto
-        ' tmp_lab first.
+        ' the bar, which lies over tmp_lab: the part of the text over the bar is Label1's, the rest
+        ' is the same text that tmp_lab shows at the same place below it.
         Label1.BackColor = Color.Transparent
+        AddHandler Label1.TextChanged, Sub() tmp_lab.Text = Label1.Text
         '将Label1放置到最前面
         Label1.BringToFront()
-        ' Coordinates are now relative to tmp_lab, so this is its top-left corner.
+        ' Coordinates are now relative to the bar, which starts where tmp_lab does.
         Label1.Location = New Point(0, 0)
     End Sub
 

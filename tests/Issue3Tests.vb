@@ -461,6 +461,15 @@ Public Class Issue3Tests
         Assert.Equal("50%  job", form.Label1.Text)
         ' The window stays up until the last step of the last stage.
         Assert.True(form.Visible)
+        ' At 99% the text lies over the bar and is seen there (read back from the screen).
+        tk.进度条(form, "job", 100, 99, 0, 1, 1)
+        Application.DoEvents()
+        Using b As New Drawing.Bitmap(form.lblProgress.Width, form.lblProgress.Height)
+            Using g = Drawing.Graphics.FromImage(b)
+                g.CopyFromScreen(form.lblProgress.PointToScreen(Drawing.Point.Empty), Drawing.Point.Empty, b.Size)
+            End Using
+            Assert.Contains(Enumerable.Range(0, b.Width), Function(x) b.GetPixel(x, b.Height \ 2).GetBrightness() < 0.3)
+        End Using
         form.Close()
     End Sub
 
