@@ -31,7 +31,7 @@ Public Class WordToolkit
         Dim result As New List(Of String)
         GetPrivateProfileSection(section, buffer, 32766, iniFile)
         '以下句子简洁语法
-        result = Replace(Replace(Left(buffer, InStr(buffer, Chr(0))), Chr(13), Chr(10), 1, -1, vbBinaryCompare), Chr(10), "", 1, -1, vbBinaryCompare).Split(Chr(13)).ToList()
+        result = Replace(Replace(Left(buffer, InStr(buffer, Chr(0) & Chr(0)) - 1), Chr(0), Chr(13), 1, -1, vbBinaryCompare), Chr(10), "", 1, -1, vbBinaryCompare).Split(Chr(13)).ToList()
         Return result
     End Function
 

@@ -153,6 +153,9 @@ Public Class Issue7Tests
         Assert.Equal(2, again.ListView1.Items.Count)
         again.Close()
         Assert.Equal("1", WordToolkit.INIRead("批量打开", "没有这个键", IO.Path.Combine(dir, "none.ini")))
+        ' A section is read whole: each of its entries.
+        IO.File.WriteAllText(IO.Path.Combine(dir, "two.ini"), "[s]" & vbCrLf & "a=1" & vbCrLf & "b=2" & vbCrLf & "[t]" & vbCrLf & "c=3" & vbCrLf)
+        Assert.Equal({"a=1", "b=2"}, WordToolkit.GetvalueFromSection("s", IO.Path.Combine(dir, "two.ini")))
     End Sub
 
     ' ---- 文档内图片提取 ----

@@ -1,5 +1,5 @@
 /* Stand-in for the Win32 kernel32.dll INI functions the add-in declares (GetPrivateProfileStringA,
- * WritePrivateProfileStringA), built as libkernel32.so so Mono's Declare finds it. It really reads and
+ * GetPrivateProfileSectionA, WritePrivateProfileStringA), built as libkernel32.so so Mono's Declare finds it. It really reads and
  * writes the INI file: "[section]" lines, "key=value" lines, names compared without case.
  * VB's Declare passes ByVal strings as copies that Mono converts back by their length in characters,
  * which fails on multi-byte (UTF-8) text; the callee's copies of the in-strings are blanked after use
@@ -68,6 +68,27 @@ int GetPrivateProfileStringA(const char *sec, const char *key, const char *def, 
     free(text);
     blank(sec); blank(key); blank(def); blank(file);
     return (int)strlen(buf);
+}
+
+/* Each "key=value" line of the section, each ending in a NUL, and one more NUL after the last. */
+long GetPrivateProfileSectionA(const char *sec, char *buf, int size, const char *file) {
+    if (!buf || size < 2) return 0;
+    char *text = read_all(file), line[4096]; const char *p = text; int in = 0; long n = 0;
+    while (p && *p) {
+        const char *q = strchr(p, '\n'); size_t len = q ? (size_t)(q - p) : strlen(p);
+        size_t l = len < sizeof line - 1 ? len : sizeof line - 1;
+        memcpy(line, p, l); line[l] = 0; trim(line, &l);
+        if (line[0] == '[') {
+            char *close = strchr(line, ']');
+            if (close) *close = 0;
+            in = close && sec && strcasecmp(line + 1, sec) == 0;
+        } else if (in && l && n + (long)l + 2 <= size) { memcpy(buf + n, line, l + 1); n += l + 1; }
+        p = q ? q + 1 : p + len;
+    }
+    buf[n] = 0; buf[n + 1] = 0;
+    free(text);
+    blank(sec); blank(file);
+    return n;
 }
 
 int WritePrivateProfileStringA(const char *sec, const char *key, const char *val, const char *file) {
