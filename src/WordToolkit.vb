@@ -62,6 +62,7 @@ Public Class WordToolkit
     Sub 查找替换() '写分析器的时候用到
 
         GlobalState.DefaultLevel = GlobalState.DefaultLevel + 1
+        errorDictionary.Clear()
         errorDictionary.Add(1, "word版本不对")
         errorDictionary.Add(2, "gyZZZ发现啦")
         errorDictionary.Add(3, "gyZZZ发现啦")

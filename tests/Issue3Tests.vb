@@ -474,6 +474,14 @@ Public Class Issue3Tests
     End Sub
 
     <Fact>
+    Public Sub ToolkitFindCheckRunsAgainOnTheSameToolkit()
+        Host.OpenDocument("a")
+        Dim tk As New WordToolkit()
+        Dialogs.Run(Sub() tk.查找替换())
+        Assert.Contains(Dialogs.Run(Sub() tk.查找替换()), Function(s) s.Contains("gyZZZ发现啦"))
+    End Sub
+
+    <Fact>
     Public Sub HeaderLinkFollowsSectionsAndTablesSurviveSaving()
         Dim d = TwoSections()
         Header(d, 2).Range.Text = "shared"
