@@ -190,10 +190,10 @@ Public Class WordToolkit
             rootKey = Registry.CurrentConfig
         End If
 
-        If rootKey.OpenSubKey(subKeyPath, True) IsNot Nothing Then '如果有这个文件
-            If rootKey.OpenSubKey(subKeyPath, True).GetValue(valueName) <> "" Then '如果有默认值
+        If rootKey.OpenSubKey(subKeyPath) IsNot Nothing Then '如果有这个文件
+            If rootKey.OpenSubKey(subKeyPath).GetValue(valueName) <> "" Then '如果有默认值
 
-                Return rootKey.OpenSubKey(subKeyPath, True).GetValue(valueName).ToString
+                Return rootKey.OpenSubKey(subKeyPath).GetValue(valueName).ToString
 
             Else
                 Return "" '没有这个值，那么返回空
