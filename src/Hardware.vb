@@ -6,7 +6,7 @@ Public Class Hardware
 		Dim rkHKLM As RegistryKey = Registry.LocalMachine
 		'硬盘信息是存在于注册表中的
 		Dim rk As RegistryKey = rkHKLM.OpenSubKey(Resources2.StringTable.awr(13122))
-		Return rk.GetValue(Resources2.StringTable.awr(13278))
+		Return rk?.GetValue(Resources2.StringTable.awr(13278))
 	End Function
 
 	''' <summary>

@@ -482,6 +482,11 @@ Public Class Issue3Tests
     End Sub
 
     <Fact>
+    Public Sub DiskIdIsNothingWhereItsRegistryKeyIsAbsent()
+        Assert.Null(New Hardware().硬盘id注册表())
+    End Sub
+
+    <Fact>
     Public Sub HeaderLinkFollowsSectionsAndTablesSurviveSaving()
         Dim d = TwoSections()
         Header(d, 2).Range.Text = "shared"
