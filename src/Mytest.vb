@@ -1,8 +1,8 @@
 Public Class Mytest
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' An empty box makes SetText throw, so nothing is copied then.
-        Clipboard.SetText(TextBox1.Text)
+        ' SetText refuses empty text: an empty box copies nothing.
+        If TextBox1.Text <> "" Then Clipboard.SetText(TextBox1.Text)
     End Sub
 
 End Class

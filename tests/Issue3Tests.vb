@@ -487,6 +487,17 @@ Public Class Issue3Tests
     End Sub
 
     <Fact>
+    Public Sub CopyFormCopiesItsBoxAndNothingWhenEmpty()
+        Dim f As New Mytest()
+        f.Show()
+        f.Button1.PerformClick()
+        f.TextBox1.Text = "copied"
+        f.Button1.PerformClick()
+        f.Close()
+        Assert.Equal("copied", Clipboard.GetText())
+    End Sub
+
+    <Fact>
     Public Sub HeaderLinkFollowsSectionsAndTablesSurviveSaving()
         Dim d = TwoSections()
         Header(d, 2).Range.Text = "shared"
