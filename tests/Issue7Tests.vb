@@ -254,6 +254,10 @@ Public Class Issue7Tests
         form.ComboBox2.Text = open.FullName
         form.ComboBox1.Text = WriteDoc(dir, "c.docx", "1. 丁题")
         Assert.Contains(Dialogs.Run(Sub() form.开始比较.PerformClick()), Function(s) s.Contains("没有重复题目"))
+        ' Choosing a paper in one box lists the open documents in the other as well.
+        form.ComboBox1.Items.Add(open.FullName)
+        form.ComboBox1.SelectedIndex = 0
+        Assert.Contains(open.FullName, form.ComboBox2.Items.Cast(Of String)())
         form.Close()
     End Sub
 End Class
