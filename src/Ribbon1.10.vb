@@ -55,7 +55,7 @@ Partial Public Class Ribbon1
 
         mySelectRange.Find.Execute(FindText:="_x000a_", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
 
-        mySelectRange.Find.Execute(FindText:="^p", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
+        mySelectRange.Find.Execute(FindText:="^13", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
 
         mySelectRange.Find.Execute(FindText:="", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
 

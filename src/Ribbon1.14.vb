@@ -76,16 +76,16 @@ Partial Public Class Ribbon1
         Dim 测试文本 As String
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
 
-        _wordApp.ActiveDocument.Content.Find.Execute(FindText:="^p[A-Za-z][.、．]", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="^&     ", Replace:=Word.WdReplace.wdReplaceAll)
+        _wordApp.ActiveDocument.Content.Find.Execute(FindText:="^13[A-Za-z][.、．]", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="^&     ", Replace:=Word.WdReplace.wdReplaceAll)
 
-        查找内容 = "([^p])udl"
+        查找内容 = "([^13])udl"
         _wordApp.ActiveDocument.Content.Find.Execute(FindText:=查找内容, Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="\1 udl", Replace:=Word.WdReplace.wdReplaceAll)
 
-        测试文本 = "udl([^p])"
+        测试文本 = "udl([^13])"
         _wordApp.ActiveDocument.Content.Find.Execute(FindText:=测试文本, Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="udl \1", Replace:=Word.WdReplace.wdReplaceAll)
         ' Must run after the previous replacement, which adds a second space where one already
         ' followed udl.
-        _wordApp.ActiveDocument.Content.Find.Execute(FindText:="udl  ([^p])", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="udl \1", Replace:=Word.WdReplace.wdReplaceAll)
+        _wordApp.ActiveDocument.Content.Find.Execute(FindText:="udl  ([^13])", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="udl \1", Replace:=Word.WdReplace.wdReplaceAll)
 
     End Sub
 
@@ -133,7 +133,7 @@ Partial Public Class Ribbon1
             .ClearFormatting()
             ' Each hit is a paragraph mark followed by "A" and a separator, i.e. the start of a
             ' question's options.
-            Do While .Execute(FindText:="^pA[.、．]", MatchWildcards:=True, ReplaceWith:="^&")
+            Do While .Execute(FindText:="^13A[.、．]", MatchWildcards:=True, ReplaceWith:="^&")
                 Application.DoEvents()
                 Dim rng As Word.Range
 

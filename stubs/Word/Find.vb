@@ -182,6 +182,8 @@ Namespace Microsoft.Office.Interop.Word
         Public Function ToRegex(ByVal pattern As String, ByVal wildcards As Boolean, ByVal matchCase As Boolean, ByVal wholeWord As Boolean) As Regex
             Dim sb As New StringBuilder()
             Dim s As String = If(pattern, "")
+            ' With wildcards Word takes a paragraph mark as ^13 only.
+            If wildcards AndAlso s.Contains("^p") Then Throw New System.Runtime.InteropServices.COMException("^p is not a valid special character for the Find What box or is not supported when the Use Wildcards check box is selected.")
             Dim i As Integer = 0
             Do While i < s.Length
                 Dim c As Char = s(i)
