@@ -63,16 +63,15 @@ Partial Public Class Ribbon1
                     Exit While
                 End If
 
-                ' This widens the match two characters to the left so the replacement overwrites
-                ' them too.
+                ' This widens the match two characters to the left so they take the font too.
                 .Parent.Start = .Parent.Start - 2
 
-                ' Since a starts at 1, the first match gets 隶书 plus a tab stop, and the texts
+                ' Since a starts at 1, the first match gets 隶书 plus a tab stop, and the fonts
                 ' alternate after that.
                 If ((a / 2 = Int(a / 2))) Then
-                    .Parent.Text = "汉仪楷体简"
+                    .Parent.Font.Name = "汉仪楷体简"
                 Else
-                    .Parent.Text = "隶书"
+                    .Parent.Font.Name = "隶书"
 
                     With Me._wordApp.Selection.ParagraphFormat.TabStops
                         .Add(Me._wordApp.CentimetersToPoints(e * 15 / 39))
