@@ -229,9 +229,10 @@ Partial Public Class Ribbon1
         End If
 
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        ' Only Yes clears every section. No and Cancel both fall through to clearing only the
-        ' header of the current section.
-        If MsgBox("本功能主要用于删除页眉中的页眉线。Sections默认从第二节开始删，如果第一节没删除，可以手动删除。确定要删除页眉线吗？", MsgBoxStyle.Question + vbYesNoCancel, "友情提示") = vbYes Then
+        ' Only Yes clears every section. No falls through to clearing only the header of the
+        ' current section; Cancel clears nothing.
+        Dim 回答 As MsgBoxResult = MsgBox("本功能主要用于删除页眉中的页眉线。Sections默认从第二节开始删，如果第一节没删除，可以手动删除。确定要删除页眉线吗？", MsgBoxStyle.Question + vbYesNoCancel, "友情提示")
+        If 回答 = vbYes Then
             For 循环 As Integer = 1 To _wordApp.ActiveDocument.Sections.Count
                 Dim rng As Word.Range = (_wordApp.ActiveDocument.Sections(循环).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range)
 
@@ -243,6 +244,7 @@ Partial Public Class Ribbon1
             Exit Sub
 
         End If
+        If 回答 = vbCancel Then Exit Sub
         Dim aa As Word.Range = (_wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range)
 
         aa.Delete()
