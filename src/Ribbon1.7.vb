@@ -228,10 +228,9 @@ Partial Public Class Ribbon1
 
     Private Sub SetCharacterSpacing(sender As Object, e As RibbonControlEventArgs) Handles Button6.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        ' An empty reply, including Cancel, exits. Text that is not a number makes CDbl raise an
-        ' exception.
+        ' An empty reply, including Cancel, or text that is not a number exits.
         Dim 输入间距 As String = InputBox("重新设置间距", "亲,自己输入间距数值即可", 1)
-        If 输入间距 = "" Then Exit Sub
+        If Not IsNumeric(输入间距) Then Exit Sub
         Dim My间距 As Double = CDbl(输入间距)
         _wordApp.Selection.Font.Spacing = My间距
     End Sub
@@ -241,8 +240,8 @@ Partial Public Class Ribbon1
         Dim My行距 As Double
         With _wordApp.Selection.ParagraphFormat
             ' The current spacing is offered as the default, so pressing OK unchanged reapplies it
-            ' as an exact value. Entering 0 exits without a change.
-            My行距 = InputBox("重新设置间距", "亲,自己输入间距数值即可", .LineSpacing)
+            ' as an exact value. Entering 0, nothing or no number (Cancel too) exits without a change.
+            My行距 = Val(InputBox("重新设置间距", "亲,自己输入间距数值即可", .LineSpacing))
             If My行距 = 0 Then Exit Sub
             ' The rule is set before the value so that the number is taken as exact points.
             .LineSpacingRule = Word.WdLineSpacing.wdLineSpaceExactly
@@ -325,7 +324,8 @@ Partial Public Class Ribbon1
         ' link to the previous section.
         _wordApp.Selection.Sections.Item(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).LinkToPrevious = False
         _wordApp.Selection.Sections.Item(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).LinkToPrevious = False
-        If str页眉内容 = "" Then
+        ' A blank header still holds its paragraph mark.
+        If Replace(str页眉内容, vbCr, "") = "" Then
             With _wordApp.Selection
                 .Sections.Item(1).Headers(Microsoft.Office.Interop.Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders.Enable = False
             End With

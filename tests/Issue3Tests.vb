@@ -83,6 +83,7 @@ Public Class Issue3Tests
         Assert.Equal(0.0!, d.Range(2, 3).Font.Spacing)
         ' Cancel (an empty reply) changes nothing.
         Click("Button6", Typed(""))
+        Click("Button6", Typed("abc"))
         Assert.Equal(2.9!, d.Range(0, 2).Font.Spacing, 3)
     End Sub
 
@@ -103,6 +104,7 @@ Public Class Issue3Tests
         Assert.Equal(20.0!, d.Paragraphs(1).Format.LineSpacing)
         Assert.Equal(Word.WdLineSpacing.wdLineSpaceExactly, d.Paragraphs(1).Format.LineSpacingRule)
         Click("自定义间距", Typed("0"))
+        Click("自定义间距", Typed(""))
         Assert.Equal(20.0!, d.Paragraphs(1).Format.LineSpacing)
     End Sub
 
@@ -231,6 +233,14 @@ Public Class Issue3Tests
         Header(d, 2).Range.Text = "H2"
         Assert.Equal("H1" & vbCr, Header(d, 1).Range.Text)
         Assert.Equal("F1" & vbCr, Footer(d, 2).Range.Text)
+        ' A blank header shown by the section loses its line.
+        d = TwoSections()
+        Header(d, 1).Range.Text = ""
+        Header(d, 1).Range.Borders(Word.WdBorderType.wdBorderBottom).LineStyle = Word.WdLineStyle.wdLineStyleSingle
+        WordToolkit.登录状态 = True
+        Click("断开页眉页码联系")
+        Assert.Equal(Word.WdLineStyle.wdLineStyleNone, Header(d, 2).Range.Borders(Word.WdBorderType.wdBorderBottom).LineStyle)
+        Assert.Equal(Word.WdLineStyle.wdLineStyleSingle, Header(d, 1).Range.Borders(Word.WdBorderType.wdBorderBottom).LineStyle)
     End Sub
 
     <Fact>
@@ -297,11 +307,13 @@ Public Class Issue3Tests
     End Sub
 
     <Fact>
-    Public Sub DeleteAllHeaders_YesClearsEverySection()
+    Public Sub DeleteAllHeaders_CancelKeepsThem_YesClearsEverySection()
         Dim d = TwoSections()
         Header(d, 2).LinkToPrevious = False
         Header(d, 2).Range.Text = "H2"
         WordToolkit.登录状态 = True
+        Click("删除页眉页脚", Sub(f) f.DialogResult = DialogResult.Cancel)
+        Assert.Equal("H2" & vbCr, Header(d, 2).Range.Text)
         Dim shown = Click("删除页眉页脚", Sub(f) f.DialogResult = DialogResult.Yes)
         Assert.Single(shown)
         Assert.Equal(vbCr, Header(d, 1).Range.Text)
