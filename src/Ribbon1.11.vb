@@ -30,9 +30,9 @@ Partial Public Class Ribbon1
 
 
         For Each part In sk
-            ' Every ASCII space is removed from kept lines too, not only from blank ones. Tabs and
+            ' Kept lines keep their spaces; a line of ASCII spaces alone is blank. Tabs and
             ' full-width spaces count as text, so such lines are kept.
-            tt = Replace(part, " ", "")
+            tt = part
             tt = LTrim(tt)
 
             Dim ssr = Replace(tt, " ", "")

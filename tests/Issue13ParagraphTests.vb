@@ -21,7 +21,7 @@ Public Class Issue13ParagraphTests
         Assert.Equal("x" & vbCr, doc.Content.Text)
         WordToolkit.登录状态 = True
         Host.Click("无格式粘贴及删除空行")
-        Assert.Equal("xab" & vbCr & "c" & vbCr, doc.Content.Text)
+        Assert.Equal("xa b" & vbCr & "c" & vbCr, doc.Content.Text)
     End Sub
 
     <Fact>
