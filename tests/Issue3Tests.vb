@@ -332,12 +332,13 @@ Public Class Issue3Tests
 
     <Fact>
     Public Sub TocLevelOneEntriesBold()
-        Dim d = Doc("x")
+        Dim d = Doc("", "正文目标")
         Dim toc = d.Fields.Add(d.Range(0, 0), , "TOC \o")
-        toc.Result.Text = "第一章目录" & vbTab & "1" & vbCr & "1.1 节" & vbTab & "2" & vbCr
+        toc.Result.Text = "第一章目录" & vbTab & "1" & vbCr & "1.1 节" & vbTab & "2" & vbCr & "第二章" & vbTab & "3" & vbCr
         d.Paragraphs(1).Format.Style = "目录 1"
         d.Paragraphs(2).Format.Style = "目录 2"
-        d.Content.Font.Bold = 1
+        d.Paragraphs(3).Format.Style = "目录 1"
+        d.Range(0, d.Paragraphs(3).Range.End).Font.Bold = 1
         d.Range(0, 0).Select()
         Dim shown = Click("一级目录加粗")
         Assert.Contains(shown, Function(s) s.Contains("一级目录加粗完毕"))
@@ -346,6 +347,8 @@ Public Class Issue3Tests
         Assert.Equal(1, d.Range(at - 3, at).Font.Bold)
         Assert.Equal(0, d.Range(at, d.Paragraphs(1).Range.End).Font.Bold)
         Assert.Equal(0, d.Paragraphs(2).Range.Font.Bold)
+        ' A level-1 entry without either character bolds nothing past its paragraph.
+        Assert.Equal(0, d.Paragraphs(5).Range.Font.Bold)
     End Sub
 
     <Fact>
