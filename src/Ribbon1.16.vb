@@ -24,14 +24,16 @@ Partial Public Class Ribbon1
                 m = 0
                 If CBool(CallByName(objShape, Resources2.StringTable.awr(31764), CallType.Get)) Then
                     ' The matches are read once, before any text of this shape is changed
-                    ' inside the loop.
+                    ' inside the loop, so each later match is moved by the text inserted so far.
+                    Dim inserted As Integer = 0
                     Dim matches = CallByName(PPTapp, Resources2.StringTable.awr(29558), CallType.Get, CallByName(CallByName(CallByName(objShape, Resources2.StringTable.awr(27780), CallType.Get), Resources2.StringTable.awr(27802), CallType.Get), Resources2.StringTable.awr(4078), CallType.Get))
                     For Each objMatch As Object In matches
                         objShapeRange = CallByName(CallByName(objShape, Resources2.StringTable.awr(27780), CallType.Get), Resources2.StringTable.awr(27802), CallType.Get)
-                        CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get) + 1, CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get)), Resources2.StringTable.awr(25378), CallType.Method)
-                        Dim matchText As String = CStr(CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get), CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get) + 1), Resources2.StringTable.awr(4078), CallType.Get))
-                        CallByName(CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get), CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get) + 2), Resources2.StringTable.awr(12314), CallType.Get, 2), Resources2.StringTable.awr(12370), CallType.Method, Resources2.StringTable.awr(31808))
-                        Dim followText As String = CStr(CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get), CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get) + 2 + 3), Resources2.StringTable.awr(4078), CallType.Get))
+                        CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get) + inserted + 1, CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get)), Resources2.StringTable.awr(25378), CallType.Method)
+                        Dim matchText As String = CStr(CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get) + inserted, CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get) + 1), Resources2.StringTable.awr(4078), CallType.Get))
+                        CallByName(CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get) + inserted, CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get) + 2), Resources2.StringTable.awr(12314), CallType.Get, 2), Resources2.StringTable.awr(12370), CallType.Method, Resources2.StringTable.awr(31808))
+                        Dim followText As String = CStr(CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get) + inserted, CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get) + 2 + 3), Resources2.StringTable.awr(4078), CallType.Get))
+                        inserted += Len(Resources2.StringTable.awr(31808))
                         ' This replaces the For Each variable. The rest of this pass works on
                         ' the slide taken here, while the outer loop still moves on to its own
                         ' next slide.
@@ -106,10 +108,9 @@ Partial Public Class Ribbon1
                     GoTo Line12      '结束该段，进入下一个循环
                 End If
 
-                ' The second operand is an Integer. Any nonzero length counts as true, so the
-                ' second test only needs a non-empty remainder from the marker on.
+                ' Both the part before the marker and the remainder from it must fit the limit.
                 If Len(Replace(Left(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) < myNumField _
-                    And Len(Replace(Mid(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) Then
+                    And Len(Replace(Mid(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) < myNumField Then
                     分2行()
                     GoTo Line12      '结束该段，进入下一个循环
                 End If
