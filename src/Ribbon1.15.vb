@@ -30,8 +30,8 @@ Partial Public Class Ribbon1
                 End With
             ElseIf ssaq在.Range.Text Like (Resources2.StringTable.awr(31280)) Or ssaq在.Range.Text Like (Resources2.StringTable.awr(31298)) Then
                 ' A paragraph matching the stem patterns is indented only when the paragraph after
-                ' it matches the pattern handled by the third branch.
-                If ssaq在.Next.Range.Text Like (Resources2.StringTable.awr(30610)) Then
+                ' it matches the pattern handled by the third branch; the last one has none.
+                If ssaq在.Next?.Range.Text Like (Resources2.StringTable.awr(30610)) Then
                     With ssaq在.Range.ParagraphFormat
                         .LeftIndent = 0
                         .CharacterUnitLeftIndent = 0
