@@ -54,9 +54,12 @@ Partial Public Class Ribbon1
                     Next
                 Next
                 ' Axes 1 and 2 are the category and value axes. MinimumScale 0 sets the lower
-                ' bound of each to zero.
+                ' bound of a value axis to zero; a category axis has no scale and refuses it.
                 For k = 1 To 2
-                    element.Chart.Axes(k).MinimumScale = 0
+                    Try
+                        element.Chart.Axes(k).MinimumScale = 0
+                    Catch ex As Exception
+                    End Try
                     ' 2 is xlTickMarkInside, which puts the major tick marks inside the plot area.
                     element.Chart.Axes(k).MajorTickMark = 2
                     With element.Chart.Axes(k).Format.Line
@@ -118,7 +121,10 @@ Partial Public Class Ribbon1
                     Next
                 Next
                 For k = 1 To 2
-                    element.Chart.Axes(k).MinimumScale = 0
+                    Try
+                        element.Chart.Axes(k).MinimumScale = 0
+                    Catch ex As Exception
+                    End Try
                     element.Chart.Axes(k).MajorTickMark = 2
                     With element.Chart.Axes(k).Format.Line
                         .Visible = -1

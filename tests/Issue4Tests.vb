@@ -125,6 +125,7 @@ Public Class Issue4Tests
         Assert.Contains("图表坐标轴加粗完成", Click("选区坐标轴黑粗").Single())
         Dim first = doc.InlineShapes(1).Chart, second = doc.InlineShapes(2).Chart
         Assert.Equal(1.5!, first.Axes(2).Format.Line.Weight)
+        Assert.Equal(0, first.Axes(2).MinimumScale)
         Assert.False(first.Axes(1).HasMajorGridlines)
         Assert.Equal(0, first.SeriesCollection(1).MarkerForegroundColor)
         Assert.Equal(1, first.SeriesCollection(1).Points(2).Format.Line.DashStyle)

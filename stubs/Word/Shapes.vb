@@ -214,7 +214,17 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Property Type As Integer
         Public Property HasMajorGridlines As Boolean = True
         Public Property HasMinorGridlines As Boolean
+        Private _minimum As Object
+        ''' <summary>A value axis's lower bound; a category axis has no scale, and Word refuses it.</summary>
         Public Property MinimumScale As Object
+            Get
+                Return _minimum
+            End Get
+            Set(ByVal value As Object)
+                If Type = 1 Then Throw New System.Runtime.InteropServices.COMException("Unable to set the MinimumScale property of the Axis class")
+                _minimum = value
+            End Set
+        End Property
         Public Property MajorTickMark As Integer = 3
         Public ReadOnly Property Format As New ChartFormat()
         Public ReadOnly Property TickLabels As New TickLabels()
