@@ -50,8 +50,8 @@ KKK1:
 
         '获取插入文字起始位置
         Dim startloc As Integer
-        ' If every source line is blank, kongline stays empty, and Left with a length of -1 below
-        ' throws before any text is inserted.
+        ' If every source line is blank, kongline stays empty and nothing is inserted.
+        If kongline = "" Then Exit Function
         startloc = _wordApp.Selection.Start
 
         '直接插入文字

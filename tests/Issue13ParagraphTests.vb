@@ -22,6 +22,9 @@ Public Class Issue13ParagraphTests
         WordToolkit.登录状态 = True
         Host.Click("无格式粘贴及删除空行")
         Assert.Equal("xa b" & vbCr & "c" & vbCr, doc.Content.Text)
+        Clipboard.SetText(" " & vbCrLf & vbCrLf)
+        Host.Click("无格式粘贴及删除空行")
+        Assert.Equal("xa b" & vbCr & "c" & vbCr, doc.Content.Text)
     End Sub
 
     <Fact>
