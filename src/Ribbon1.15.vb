@@ -65,9 +65,9 @@ Partial Public Class Ribbon1
 
     Sub 当前位置插入目录函数()
         Dim i As Integer
-        ' The reply is converted to Integer, so an empty or non-numeric reply throws here before
-        ' any field is added.
-        i = InputBox(Resources2.StringTable.awr(31344), Resources2.StringTable.awr(9936), 3)
+        ' An empty, zero or non-numeric reply (Cancel too) exits before any field is added.
+        i = Val(InputBox(Resources2.StringTable.awr(31344), Resources2.StringTable.awr(9936), 3))
+        If i = 0 Then Exit Sub
         ' With the field type omitted, the text is taken as the field code, with the entered
         ' number placed between the two fixed parts.
         _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, , Resources2.StringTable.awr(31374) & i & Resources2.StringTable.awr(31398))

@@ -321,6 +321,16 @@ Public Class Issue3Tests
     End Sub
 
     <Fact>
+    Public Sub TocInsertedAtTheCaret_CancelInsertsNone()
+        Dim d = Sel(Doc("a"), 0, 0)
+        WordToolkit.登录状态 = True
+        Click("当前位置插入目录", Typed(""))
+        Assert.Equal(0, d.Fields.Count)
+        Click("当前位置插入目录", Typed("2"))
+        Assert.EndsWith("2" & Resources2.StringTable.awr(31398), d.Fields(1).Code.Text)
+    End Sub
+
+    <Fact>
     Public Sub FindTocPutsCaretAtItsCode()
         Dim d = Doc("a", "b")
         d.Fields.Add(d.Range(2, 2), , "TOC \o ""1-3""")
