@@ -128,11 +128,12 @@ Partial Public Class Ribbon1
 
     Private Sub AdjustPictureBrightnessContrast(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 图片亮度对比度调整.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        ' Both values run from 0 to 1, and 0.5 is the picture as it came. An empty reply exits.
+        ' Both values run from 0 to 1, and 0.5 is the picture as it came. An empty or non-numeric
+        ' reply exits.
         Dim 亮度 As String = InputBox("请输入亮度(0-1)", "图片亮度对比度调整", 0.5)
-        If 亮度 = "" Then Exit Sub
+        If Not IsNumeric(亮度) Then Exit Sub
         Dim 对比度 As String = InputBox("请输入对比度(0-1)", "图片亮度对比度调整", 0.5)
-        If 对比度 = "" Then Exit Sub
+        If Not IsNumeric(对比度) Then Exit Sub
         For Each ils As Word.InlineShape In _wordApp.Selection.InlineShapes
             ils.PictureFormat.Brightness = CSng(亮度)
             ils.PictureFormat.Contrast = CSng(对比度)
