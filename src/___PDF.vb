@@ -83,7 +83,7 @@ Public Class 图片转PDF
             LVI.SubItems.Add(Math.Round(FI.Length / 1000000, 2) & "Mb")
         Next
 
-        保存目录.Text = 重名检测(Directory.GetParent(AL(0)).ToString & "\图片转PDF.pdf")
+        If AL.Count > 0 Then 保存目录.Text = 重名检测(Directory.GetParent(AL(0)).ToString & "\图片转PDF.pdf")
     End Sub
 
     Public Sub 获取目录文件(ByVal 目录 As String, ByVal 包含子目录 As Boolean, ByVal 类型 As String, ByRef 数组 As ArrayList)
@@ -201,8 +201,9 @@ Public Class 图片转PDF
 
 #Region "合并处理"
     ''' <summary>
-    ''' Each picture is first written to its own temporary PDF in the output file's folder, then all
-    ''' of them are merged into the output file, and the temporary files are deleted afterwards.
+    ''' Each picture is first written to its own temporary PDF in the temp folder, then all of them
+    ''' are merged into the output file, and the temporary files are deleted afterwards. A picture
+    ''' that can't be read, or a merge that fails, is reported instead of success.
     ''' </summary>
     Private Sub 开始合并_Click(sender As Object, e As EventArgs) Handles 开始合并.Click
         If WordToolkit.登录状态 = False Then
@@ -215,8 +216,8 @@ Public Class 图片转PDF
             Exit Sub
         End If
 
-        If 左右边缘.Text = "" Or 上下边缘.Text = "" Then
-            MsgBox("页边距不能留空，你可以输入0")
+        If Not IsNumeric(左右边缘.Text) Or Not IsNumeric(上下边缘.Text) Then
+            MsgBox("页边距须填数字，不能留空，你可以输入0")
             Exit Sub
         End If
 
@@ -234,30 +235,36 @@ Public Class 图片转PDF
         Dim 索引 As Integer
         For Each 文件列表项 In ListView1.Items
             索引 += 1
-            ' Temporary names come from the 1-based position. For example, the third item becomes
-            ' 003.pdf beside the output file.
-            Dim 临时PDF = Directory.GetParent(PF).ToString & "\" & 索引.ToString.PadLeft(3, "0") & ".pdf"
+            ' Each item gets a new file of its own in the temp folder, so no file of the user's is
+            ' written over or deleted.
+            Dim 临时PDF = Path.GetTempFileName()
             转换结果(索引 - 1) = 临时PDF
-            每个图片转换为一个PDF(文件列表项.Text, 临时PDF)  '逐个转换为PDF
+            Try
+                每个图片转换为一个PDF(文件列表项.Text, 临时PDF)  '逐个转换为PDF
+            Catch ex As Exception
+                bo = False : MsgBox("无法转换为PDF：" & 文件列表项.Text) : Exit For
+            End Try
             Probar.PerformStep()
             ' The loop runs on the UI thread, so this lets the progress bar repaint between
             ' pictures.
             Application.DoEvents()
         Next
 
-        PDF合并(转换结果, PF)  '集中合并
+        If bo AndAlso Not PDF合并(转换结果, PF) Then bo = False : MsgBox("合并失败！")  '集中合并
 
         For Each PDF As String In 转换结果  '清理临时文件
-            File.Delete(PDF)
+            If PDF IsNot Nothing Then File.Delete(PDF)
         Next
 
-        If MsgBox("转换成功！是否立即查看？", vbYesNo) = vbYes Then
+        If bo AndAlso MsgBox("转换成功！是否立即查看？", vbYesNo) = vbYes Then
             ' This opens the folder that holds the output, not the PDF itself.
             Process.Start(Directory.GetParent(保存目录.Text).FullName)
         End If
     End Sub
 
     Public Sub 每个图片转换为一个PDF(ByVal DF As String, ByVal DST As String)
+        ' The picture is read before the output is opened, so one that can't be read leaves no open file.
+        Dim PHOTO As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(DF)
         Dim 文档 As New iTextSharp.text.Document()
         Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(文档, New FileStream(DST, FileMode.Create))
 
@@ -266,8 +273,6 @@ Public Class 图片转PDF
         writer.SetPdfVersion(iTextSharp.text.pdf.PdfWriter.PdfVersion17)
         ' 9 is the strongest zlib compression level.
         writer.CompressionLevel = 9
-
-        Dim PHOTO As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(DF)
 
         '根据图片比例调整PDF方向
         If PHOTO.Height > PHOTO.Width Then
@@ -286,7 +291,7 @@ Public Class 图片转PDF
         文档.Close()
     End Sub
 
-    Public Sub PDF合并(ByVal DF() As String, ByVal DST As String)
+    Public Function PDF合并(ByVal DF() As String, ByVal DST As String) As Boolean
         Dim DOUCD As Boolean = False
         Dim filecount As Integer = 0
         Dim frpl As iTextSharp.text.pdf.PdfReader = Nothing
@@ -306,7 +311,7 @@ Public Class 图片转PDF
                 ' The output starts with the first page's size, and each page sets its own size
                 ' before NewPage, so mixed portrait and landscape pages keep their shapes.
                 outpdf = New iTextSharp.text.Document(frpl.GetPageSizeWithRotation(1))
-                wposPDF = iTextSharp.text.pdf.PdfWriter.GetInstance(outpdf, New FileStream(DST, FileMode.OpenOrCreate))
+                wposPDF = iTextSharp.text.pdf.PdfWriter.GetInstance(outpdf, New FileStream(DST, FileMode.Create))
                 With outpdf
                     .Open()
                 End With
@@ -341,12 +346,13 @@ Public Class 图片转PDF
                     End If
                 End While
                 outpdf.Close()
+                PDF合并 = True
             End If
         Catch ex As Exception
-            Exit Sub
+            Exit Function
         End Try
 
-    End Sub
+    End Function
 #End Region
 
     Private Sub Form1_DragEnter(sender As Object, e As DragEventArgs) Handles ListView1.DragEnter
@@ -361,6 +367,8 @@ Public Class 图片转PDF
         Dim file() As String = e.Data.GetData(DataFormats.FileDrop)
 
         For Each A As String In file
+            ' A dropped folder is not a picture and has no length: it is skipped.
+            If Directory.Exists(A) Then Continue For
             Dim FI As New FileInfo(A)
             Dim LVI As ListViewItem = ListView1.Items.Add(A)
             LVI.SubItems.Add(Math.Round(FI.Length / 1000000, 2) & "Mb")

@@ -14,13 +14,15 @@ Public Class Issue6Tests
     Private Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
         Dim path As String = IO.Path.Combine(Dir, name)
         Dim doc As New Document(PageSize.A4)
-        PdfWriter.GetInstance(doc, New FileStream(path, FileMode.Create))
-        doc.Open()
-        For i = 1 To pages
-            doc.NewPage()
-            doc.Add(New Paragraph("Page " & i))
-        Next
-        doc.Close()
+        Using fs As New FileStream(path, FileMode.Create)
+            PdfWriter.GetInstance(doc, fs)
+            doc.Open()
+            For i = 1 To pages
+                doc.NewPage()
+                doc.Add(New Paragraph("Page " & i))
+            Next
+            doc.Close()
+        End Using
         Return path
     End Function
 
@@ -196,6 +198,9 @@ Public Class Issue6Tests
     <Fact>
     Public Sub PicturesBecomeOnePdfAPagePerPicture()
         WordToolkit.登录状态 = True
+        ' the user's own 001.pdf beside the output, and a larger earlier output that is written over
+        IO.File.WriteAllText(IO.Path.Combine(Dir, "001.pdf"), "mine")
+        MakePdf("图片转PDF.pdf", 40)
         Dim frm = Opened(Of 图片转PDF)("图片转PDF")
         For Each size In {New Drawing.Size(100, 200), New Drawing.Size(300, 100)}
             Dim path As String = IO.Path.Combine(Dir, size.Width & ".png")
@@ -208,11 +213,59 @@ Public Class Issue6Tests
         Dialogs.Run(Sub() frm.开始合并.PerformClick(), No)
         frm.Close()
         Dim r As New PdfReader(IO.Path.Combine(Dir, "图片转PDF.pdf"))
+        Assert.False(r.IsRebuilt())
         Assert.Equal(2, r.NumberOfPages)
         ' the tall picture on an upright A4 page, the wide one on a turned page
         Assert.True(r.GetPageSizeWithRotation(1).Height > r.GetPageSizeWithRotation(1).Width)
         Assert.True(r.GetPageSizeWithRotation(2).Width > r.GetPageSizeWithRotation(2).Height)
         r.Close()
-        Assert.Equal({"图片转PDF.pdf", "100.png", "300.png"}.OrderBy(Function(s) s), IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
+        Assert.Equal({"001.pdf", "图片转PDF.pdf", "100.png", "300.png"}.OrderBy(Function(s) s), IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
+        Assert.Equal("mine", IO.File.ReadAllText(IO.Path.Combine(Dir, "001.pdf")))
+    End Sub
+
+    ''' <summary>Answers Mono's folder dialog: its tree opened from My Computer down to the folder, that
+    ''' node selected, then OK.</summary>
+    Private Shared Function ChooseFolder(ByVal folder As String) As Action(Of Form)
+        Return Sub(d)
+                   Dim tree = ControlsOf(d).OfType(Of TreeView)().Single()
+                   Dim real = Function(n As TreeNode) CStr(n.GetType().GetProperty("RealPath").GetValue(n))
+                   Dim node As TreeNode = tree.Nodes(0).Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "My Computer")
+                   While real(node) <> folder
+                       node.Expand()
+                       node = node.Nodes.Cast(Of TreeNode)().First(Function(n) (folder & "/").StartsWith(real(n).TrimEnd("/"c) & "/"))
+                   End While
+                   tree.SelectedNode = node
+                   ControlsOf(d).OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub PicturesToPdfReportsWhatItCannotDo()
+        WordToolkit.登录状态 = True
+        Dim frm = Opened(Of 图片转PDF)("图片转PDF")
+        Dim drop = Sub(path As String) frm.GetType().GetMethod("Form1_DragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {frm.ListView1, New DragEventArgs(New DataObject(DataFormats.FileDrop, {path}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
+        ' a folder without pictures chosen in folder mode, and a dropped folder, add nothing
+        Dim empty As String = Host.NewFolder()
+        Dialogs.Run(Sub() frm.目录选择模式.PerformClick(), ChooseFolder(empty))
+        drop(empty)
+        Assert.Equal(0, frm.ListView1.Items.Count)
+        Dim notes As String = IO.Path.Combine(Dir, "notes.txt")
+        IO.File.WriteAllText(notes, "not a picture")
+        drop(notes)
+        frm.左右边缘.Text = "a"
+        Assert.Contains("页边距须填数字", Dialogs.Run(Sub() frm.开始合并.PerformClick()).Single())
+        frm.左右边缘.Text = "0"
+        Assert.Contains("无法转换为PDF：" & notes, Dialogs.Run(Sub() frm.开始合并.PerformClick()).Single())
+        ' a picture, saved to a path that is a folder: the merge fails and says so
+        frm.ListView1.Items.Clear()
+        Dim png As String = IO.Path.Combine(Dir, "p.png")
+        Using bmp As New Drawing.Bitmap(10, 20)
+            bmp.Save(png, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        drop(png)
+        frm.保存目录.Text = empty
+        Assert.Contains("合并失败", Dialogs.Run(Sub() frm.开始合并.PerformClick()).Single())
+        frm.Close()
+        Assert.Equal({"notes.txt", "p.png"}, IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
     End Sub
 End Class
