@@ -114,8 +114,9 @@ Public Class PDF合并工具
             Exit Sub
         Else
             cur_row = DataGridView1.SelectedRows(0).Index
-            ' Count - 2 is the last data row, because the placeholder row sits below it.
-            If cur_row = DataGridView1.Rows.Count - 2 Then Exit Sub
+            ' Count - 2 is the last data row, because the placeholder row sits below it: neither
+            ' has a row below it to swap with.
+            If cur_row >= DataGridView1.Rows.Count - 2 Then Exit Sub
             Dim tmpValue As New List(Of String)
             For cur_col = 0 To DataGridView1.Columns.Count - 1
                 If DataGridView1.SelectedRows(0).Cells(cur_col).Value IsNot Nothing Then
@@ -227,6 +228,7 @@ Public Class PDF合并工具
             MsgBox("此功能仅对VIP用户开放")
             Exit Sub
         Else
+            If DataGridView1.Rows.Count < 2 Then MsgBox("没有文件可加密！") : Exit Sub
             Dim rowcount = DataGridView1.Rows.Count
             Dim utf8 As New System.Text.UTF8Encoding()
             ' The upper bound is rowcount - 2, so there is one slot per data row and none for the
@@ -242,15 +244,18 @@ Public Class PDF合并工具
                     ' PdfCopy keeps each imported page's own size, so page 1's size here only
                     ' seeds the document.
                     Dim doc As New Document(reader.GetPageSizeWithRotation(1))
-                    Dim copy As New pdf.PdfCopy(doc, New FileStream(pdfpath_c, FileMode.OpenOrCreate))
-                    ' Both passwords are passed to iText as UTF-8 bytes.
+                    Dim copy As New pdf.PdfCopy(doc, New FileStream(pdfpath_c, FileMode.Create))
+                    ' Both passwords are passed to iText as UTF-8 bytes. Every right is granted but
+                    ' the ones ticked as forbidden, and the copy is encrypted whatever is ticked.
                     Dim userPassword As Byte() = utf8.GetBytes(打开密码.Text)
                     Dim ownerPassword As Byte() = utf8.GetBytes(编辑密码.Text)
-                    If 禁止编辑.CheckState Then copy.SetEncryption(userPassword, ownerPassword, PdfWriter.ALLOW_MODIFY_CONTENTS, True)
-                    If 禁止打印.CheckState Then copy.SetEncryption(userPassword, ownerPassword, PdfWriter.ALLOW_PRINTING, True)
-                    If 禁止复制.CheckState Then copy.SetEncryption(userPassword, ownerPassword, PdfWriter.ALLOW_COPY, True)
-                    If 禁止修改注释.CheckState Then copy.SetEncryption(userPassword, ownerPassword, PdfWriter.ALLOW_MODIFY_ANNOTATIONS, True)
-                    If 禁止表格填写.CheckState Then copy.SetEncryption(userPassword, ownerPassword, PdfWriter.ALLOW_FILL_IN, True)
+                    Dim 权限 As Integer = PdfWriter.ALLOW_PRINTING Or PdfWriter.ALLOW_MODIFY_CONTENTS Or PdfWriter.ALLOW_COPY Or PdfWriter.ALLOW_MODIFY_ANNOTATIONS Or PdfWriter.ALLOW_FILL_IN Or PdfWriter.ALLOW_SCREENREADERS Or PdfWriter.ALLOW_ASSEMBLY
+                    If 禁止编辑.CheckState Then 权限 = 权限 And Not PdfWriter.ALLOW_MODIFY_CONTENTS
+                    If 禁止打印.CheckState Then 权限 = 权限 And Not PdfWriter.ALLOW_PRINTING
+                    If 禁止复制.CheckState Then 权限 = 权限 And Not PdfWriter.ALLOW_COPY
+                    If 禁止修改注释.CheckState Then 权限 = 权限 And Not PdfWriter.ALLOW_MODIFY_ANNOTATIONS
+                    If 禁止表格填写.CheckState Then 权限 = 权限 And Not PdfWriter.ALLOW_FILL_IN
+                    copy.SetEncryption(userPassword, ownerPassword, 权限, True)
                     Dim pagecount As Integer = reader.NumberOfPages
                     doc.Open()
                     For p = 1 To pagecount

@@ -158,15 +158,21 @@ Public Class Issue6Tests
     <Fact>
     Public Sub EncryptWritesAPasswordProtectedCopyOfEachRow()
         WordToolkit.登录状态 = True
-        Dim frm = MergeForm(MakePdf("a.pdf", 2))
+        Dim path As String = MakePdf("a-加密.pdf", 40) ' a larger output of an earlier run
+        Dim frm = MergeForm()
+        Assert.Contains("没有文件可加密", Dialogs.Run(Sub() frm.PDF加密.PerformClick()).Single())
+        frm.DataGridView1.Rows(frm.DataGridView1.Rows.Add()).Cells(0).Value = MakePdf("a.pdf", 2)
         frm.打开密码.Text = "open"
         frm.编辑密码.Text = "owner"
-        frm.禁止打印.Checked = True
         Dialogs.Run(Sub() frm.PDF加密.PerformClick(), No)
-        frm.Close()
-        Dim path As String = IO.Path.Combine(Dir, "a-加密.pdf")
         Assert.ThrowsAny(Of Exception)(Function() New PdfReader(path))
         Assert.Equal("1,2", PagesOf(path, "open"))
+        ' the five forbid boxes (hidden, ticked) each take away their own right
+        Dim r As New PdfReader(path, Text.Encoding.UTF8.GetBytes("open"))
+        Assert.False(r.IsRebuilt())
+        Assert.Equal(0, r.Permissions And (PdfWriter.ALLOW_PRINTING Or PdfWriter.ALLOW_MODIFY_CONTENTS Or PdfWriter.ALLOW_COPY Or PdfWriter.ALLOW_MODIFY_ANNOTATIONS Or PdfWriter.ALLOW_FILL_IN))
+        r.Close()
+        frm.Close()
     End Sub
 
     <Fact>
