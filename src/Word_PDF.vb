@@ -37,14 +37,17 @@ Public Class Word转PDF
         If 合并成一个PDF.Checked Then
             ' Smart padding takes the full merge (page sizes and rotation kept); otherwise the simple
             ' merge with the manual even-page option.
+            ' A merge that fails (the box names a folder, say) is reported instead of "done".
+            Dim 合并成功 As Boolean
             If 智能添加偶数页.Checked Then
-                PDF合并(pdfs, True, 保存目录.Text)
+                合并成功 = PDF合并(pdfs, True, 保存目录.Text)
             Else
-                PDF简单合并(pdfs, PDF偶数页.Checked, 保存目录.Text)
+                合并成功 = PDF简单合并(pdfs, PDF偶数页.Checked, 保存目录.Text)
             End If
             For Each f In pdfs
                 IO.File.Delete(f)
             Next
+            If Not 合并成功 Then MsgBox("合并失败！") : Exit Sub
         End If
         进度条文件名.Text = "完成"
         MsgBox("处理完成！")
@@ -65,7 +68,7 @@ Public Class Word转PDF
             If 处理Excel文件.CheckState Then
                 .Filter = "可执行文件(*.doc,*.docx,*.xls,*.xlsx,*.pdf;,*.odt)|*.docx?;*.xlsx?;,*.pdf;,*.odt"
             Else
-                .Filter = "txt类型 (*.txt;)|*.txt"
+                .Filter = "Office文件(*.doc;*.docx;*.xls;*.xlsx;*.odt)|*.doc;*.docx;*.xls;*.xlsx;*.odt"
             End If
             If .ShowDialog = DialogResult.OK Then
                 filename = .FileNames
@@ -317,7 +320,7 @@ Public Class Word转PDF
     End Function
 
 
-    Public Sub PDF合并(ByVal 文件组 As List(Of String), ByVal 是否添加偶数页 As Boolean, ByVal filename As String)
+    Public Function PDF合并(ByVal 文件组 As List(Of String), ByVal 是否添加偶数页 As Boolean, ByVal filename As String) As Boolean
         Dim file_count As Integer = 0
         Dim t As Integer = 0
         Dim ff As String
@@ -355,13 +358,15 @@ Public Class Word转PDF
                         document.NewPage()
                         page = writer.GetImportedPage(pdfreader, j)
                         rotate = pdfreader.GetPageRotation(j)
-                        ' A page whose /Rotate is 90 is imported unrotated, so the transform turns
-                        ' it back upright and shifts it up by the rotated height. Unrotated pages
-                        ' are placed 1:1 at the origin.
+                        ' A page whose /Rotate is 90, 180 or 270 is imported unrotated, so the
+                        ' transform turns it back upright and shifts it onto the page by the rotated
+                        ' height, width or both. Unrotated pages are placed 1:1 at the origin.
                         If rotate = 90 Then
                             cb.AddTemplate(page, 0, -1, 1, 0, 0, pdfreader.GetPageSizeWithRotation(j).Height)
+                        ElseIf rotate = 180 Then
+                            cb.AddTemplate(page, -1, 0, 0, -1, pdfreader.GetPageSizeWithRotation(j).Width, pdfreader.GetPageSizeWithRotation(j).Height)
                         ElseIf rotate = 270 Then
-                            cb.AddTemplate(page, 0, 1, -1, 0, pdfreader.GetPageSizeWithRotation(j).Width + 60, -30)
+                            cb.AddTemplate(page, 0, 1, -1, 0, pdfreader.GetPageSizeWithRotation(j).Width, 0)
                         Else
                             cb.AddTemplate(page, 1, 0, 0, 1, 0, 0)
                         End If
@@ -387,43 +392,47 @@ Public Class Word转PDF
                 Loop
                 document.Close()
                 fs.Close()
+                PDF合并 = True
             End If
         Catch ex As System.Exception
         End Try
-    End Sub
+    End Function
 
     Public Shared Function PDF简单合并(ByVal 文件组 As List(Of String), ByVal 是否添加偶数页 As Boolean, ByVal filename As String) As Boolean
-
-        ' The first file is opened here only to size the document; it is read again inside the
-        ' loop.
-        Dim reader As New iTextSharp.text.pdf.PdfReader(文件组(0))
-        Dim pageSize As New iTextSharp.text.Rectangle(reader.GetPageSizeWithRotation(1))
-        Dim document As New iTextSharp.text.Document(pageSize)
-        Dim fs As New FileStream(filename, FileMode.Create)
-        Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(document, fs)
-        document.Open()
-        Dim cb As iTextSharp.text.pdf.PdfContentByte = writer.DirectContent
-        Dim page As iTextSharp.text.pdf.PdfImportedPage
-        Dim page_count As Integer
-        For i = 0 To 文件组.Count - 1
-            reader = New iTextSharp.text.pdf.PdfReader(文件组(i))
-            page_count = reader.NumberOfPages
-            ' SetPageSize is never called here, so every output page keeps the size of page 1 of
-            ' the first file. Pages are placed at 0,0 with no rotation handling.
-            For j = 1 To page_count
-                document.NewPage()
-                page = writer.GetImportedPage(reader, j)
-                cb.AddTemplate(page, 0, 0)
-            Next
-            If 是否添加偶数页 Then
-                If page_count Mod 2 = 1 Then
-                    Dim b = document.NewPage
-                    document.Add(New iTextSharp.text.Table(1))
+        Try
+            ' The first file is opened here only to size the document; it is read again inside the
+            ' loop.
+            Dim reader As New iTextSharp.text.pdf.PdfReader(文件组(0))
+            Dim pageSize As New iTextSharp.text.Rectangle(reader.GetPageSizeWithRotation(1))
+            Dim document As New iTextSharp.text.Document(pageSize)
+            Dim fs As New FileStream(filename, FileMode.Create)
+            Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(document, fs)
+            document.Open()
+            Dim cb As iTextSharp.text.pdf.PdfContentByte = writer.DirectContent
+            Dim page As iTextSharp.text.pdf.PdfImportedPage
+            Dim page_count As Integer
+            For i = 0 To 文件组.Count - 1
+                reader = New iTextSharp.text.pdf.PdfReader(文件组(i))
+                page_count = reader.NumberOfPages
+                ' SetPageSize is never called here, so every output page keeps the size of page 1 of
+                ' the first file. Pages are placed at 0,0 with no rotation handling.
+                For j = 1 To page_count
+                    document.NewPage()
+                    page = writer.GetImportedPage(reader, j)
+                    cb.AddTemplate(page, 0, 0)
+                Next
+                If 是否添加偶数页 Then
+                    If page_count Mod 2 = 1 Then
+                        Dim b = document.NewPage
+                        document.Add(New iTextSharp.text.Table(1))
+                    End If
                 End If
-            End If
-        Next
-        document.Close()
-        fs.Close()
+            Next
+            document.Close()
+            fs.Close()
+            PDF简单合并 = True
+        Catch ex As System.Exception
+        End Try
     End Function
 
     Public Sub 删除目录下所有PDF(ByVal mDir As String)

@@ -83,6 +83,30 @@ Public Class Issue12PdfTests
     End Sub
 
     <Fact>
+    Public Sub WordToPdfFileDialogListsTheFilesTheListTakes()
+        Dim frm = Opened(Of Word转PDF)("Word转PDF")
+        frm.处理PDF.Checked = True
+        For Each name In {"a.docx", "b.xlsx", "c.txt"}
+            IO.File.WriteAllText(IO.Path.Combine(Dir, name), name & vbLf)
+        Next
+        Dim listed As String() = Nothing
+        Dialogs.Run(Sub() frm.文件选择模式.PerformClick(), Sub(d)
+                                                             Choose(Dir, "Open")(d)
+                                                             Dim view = ControlsOf(d).OfType(Of ListView)().Single()
+                                                             For i = 1 To 40 ' Mono fills the view as its messages run
+                                                                 If view.Items.Count > 0 Then Exit For
+                                                                 Application.DoEvents()
+                                                                 Threading.Thread.Sleep(50)
+                                                             Next
+                                                             listed = view.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+                                                             Choose("a.docx", "Open")(d)
+                                                         End Sub)
+        frm.Close()
+        Assert.Equal({"a.docx", "b.xlsx"}, listed)
+        Assert.Equal(IO.Path.Combine(Dir, "a.docx"), frm.ListView1.Items.Cast(Of ListViewItem)().Single().Text)
+    End Sub
+
+    <Fact>
     Public Sub WordToPdfMergesIntoTheFirstFilesNameAndAgain()
         Dim frm = Opened(Of Word转PDF)("Word转PDF")
         For Each name In {"a.docx", "b.docx"}
@@ -101,6 +125,12 @@ Public Class Issue12PdfTests
         run(4)
         frm.ListView1.Items.RemoveAt(1)
         run(2)
+        ' a folder in the box: either merge says it failed
+        frm.保存目录.Text = Dir
+        For Each smart In {True, False}
+            frm.智能添加偶数页.Checked = smart
+            Assert.Contains("合并失败", Dialogs.Run(Sub() frm.开始处理.PerformClick()).Single())
+        Next
         frm.Close()
         Assert.Equal({"a.docx", "a.pdf", "b.docx"}, IO.Directory.GetFiles(Dir).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(s) s))
     End Sub
