@@ -140,12 +140,16 @@ Public Class 文档转图片
         ' The output folder already ends with "\", so the doubled separator is collapsed back to
         ' one.
         ConvertPdfToImage(PdfTempFile, Replace(文档输出路径.Text + "\", "\\", "\"), 图片名.Text, 起始页码, 结束页码, 图格式设置, 清晰度.Text)
-        '删除缓存文件
-        If Regex.IsMatch(IO.Path.GetExtension(文档输入.Text), ".doc[x]{0,1}$", RegexOptions.IgnoreCase) Then IO.File.Delete(PdfTempFile)
         If MsgBox("转换成功，是否打开文件夹？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim Addv1 As String = 文档输出路径.Text
             System.Diagnostics.Process.Start(Addv1)
         End If
+    End Sub
+
+    ''' <summary>删除缓存文件: a Word file's temporary PDF serves each conversion while the form is open,
+    ''' so it goes when the form closes.</summary>
+    Private Sub 文档转图片_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If Regex.IsMatch(IO.Path.GetExtension(文档输入.Text), ".doc[x]{0,1}$", RegexOptions.IgnoreCase) Then IO.File.Delete(Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf")
     End Sub
 
     Private Sub 页码范围_CheckedChanged(sender As Object, e As EventArgs) Handles 页码范围.CheckedChanged

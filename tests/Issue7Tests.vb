@@ -76,6 +76,8 @@ Public Class Issue7Tests
         Assert.Contains(Dialogs.Run(Sub() Ctl(Of Button)(form, "开始转换").PerformClick()), Function(s) s.Contains("请先登录"))
         WordToolkit.登录状态 = True
         Try
+            ' twice: the second conversion still finds the document's temporary PDF
+            Dialogs.Run(Sub() Ctl(Of Button)(form, "开始转换").PerformClick(), Sub(f) f.DialogResult = DialogResult.No)
             Dialogs.Run(Sub() Ctl(Of Button)(form, "开始转换").PerformClick(), Sub(f) f.DialogResult = DialogResult.No)
         Finally
             WordToolkit.登录状态 = False
