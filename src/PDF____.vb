@@ -316,7 +316,7 @@ Public Class PDF合并工具
                 ' fixed positions.
                 doc = New Document(reader.GetPageSizeWithRotation(1), 18, 18, 18, 18)
 
-                writer = PdfWriter.GetInstance(doc, New FileStream(SaveFile, FileMode.OpenOrCreate))
+                writer = PdfWriter.GetInstance(doc, New FileStream(SaveFile, FileMode.Create))
                 doc.Open()
                 cb = writer.DirectContent
 
@@ -336,9 +336,10 @@ Public Class PDF合并工具
                             ' at (0,595).
                             cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(p).Height)
                         ElseIf rotation = 270 Then
-                            ' The matrix maps (x,y) to (w+60-y, x-30); the +60 and -30 shift the
-                            ' content beyond a plain 270° turn.
-                            cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(p).Width + 60, -30)
+                            ' The matrix maps (x,y) to (w-y, x), a plain 270° turn.
+                            cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(p).Width, 0)
+                        ElseIf rotation = 180 Then
+                            cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, reader.GetPageSizeWithRotation(p).Width, reader.GetPageSizeWithRotation(p).Height)
                         Else
                             cb.AddTemplate(page, 1.0F, 0, 0, 1.0F, 0, 0)
                         End If
