@@ -26,15 +26,20 @@ static void trim(char *s, size_t *len) {           /* trims spaces and CR at bot
     memmove(s, s + b, e - b); s[e - b] = 0; *len = e - b;
 }
 
+static const char *read_line(const char *p, char line[4096], size_t *l) { /* p's line, trimmed; returns the next */
+    const char *q = strchr(p, '\n'); size_t len = q ? (size_t)(q - p) : strlen(p);
+    *l = len < 4095 ? len : 4095;
+    memcpy(line, p, *l); line[*l] = 0; trim(line, l);
+    return q ? q + 1 : p + len;
+}
+
 /* Finds key in section; on success copies the value into out (size n) and returns 1. Also gives the
  * offsets where the key's line starts/ends and where the section ends (for writing). */
 static int find(const char *text, const char *sec, const char *key, char *out, size_t n,
                 long *line_start, long *line_end, long *sec_end, int *sec_found) {
     char line[4096]; const char *p = text; int in = 0; *sec_found = 0; *sec_end = -1;
     while (*p) {
-        const char *q = strchr(p, '\n'); size_t len = q ? (size_t)(q - p) : strlen(p);
-        size_t l = len < sizeof line - 1 ? len : sizeof line - 1;
-        memcpy(line, p, l); line[l] = 0; trim(line, &l);
+        size_t l; const char *next = read_line(p, line, &l);
         if (line[0] == '[') {
             if (in) { *sec_end = p - text; in = 0; }
             char *close = strchr(line, ']');
@@ -46,12 +51,12 @@ static int find(const char *text, const char *sec, const char *key, char *out, s
                 *eq = 0; trim(line, &kl); trim(eq + 1, &vl);
                 if (strcasecmp(line, key) == 0) {
                     if (out) { strncpy(out, eq + 1, n - 1); out[n - 1] = 0; }
-                    *line_start = p - text; *line_end = q ? (q - text) + 1 : (long)strlen(text);
+                    *line_start = p - text; *line_end = next - text;
                     return 1;
                 }
             }
         }
-        p = q ? q + 1 : p + len;
+        p = next;
     }
     if (in) *sec_end = (long)strlen(text);
     return 0;
@@ -75,15 +80,12 @@ long GetPrivateProfileSectionA(const char *sec, char *buf, int size, const char 
     if (!buf || size < 2) return 0;
     char *text = read_all(file), line[4096]; const char *p = text; int in = 0; long n = 0;
     while (p && *p) {
-        const char *q = strchr(p, '\n'); size_t len = q ? (size_t)(q - p) : strlen(p);
-        size_t l = len < sizeof line - 1 ? len : sizeof line - 1;
-        memcpy(line, p, l); line[l] = 0; trim(line, &l);
+        size_t l; p = read_line(p, line, &l);
         if (line[0] == '[') {
             char *close = strchr(line, ']');
             if (close) *close = 0;
             in = close && sec && strcasecmp(line + 1, sec) == 0;
         } else if (in && l && n + (long)l + 2 <= size) { memcpy(buf + n, line, l + 1); n += l + 1; }
-        p = q ? q + 1 : p + len;
     }
     buf[n] = 0; buf[n + 1] = 0;
     free(text);
