@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Reflection
 Imports Word实用工具箱
 
 ' Issue 12: faults of the find dialogs and other dialogs, each dialog opened as the ribbon opens it.
@@ -19,7 +18,7 @@ Public Class Issue12Tests
             IO.File.WriteAllText(p, "x" & vbLf)
         Next
         pick(files(0))
-        f.GetType().GetMethod("文件列表_DragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.文件列表, New DragEventArgs(New DataObject(DataFormats.FileDrop, {files(1)}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
+        DropFiles(f, "文件列表_DragDrop", f.文件列表, files(1))
         pick(files(2))
         f.文件列表.SelectedIndex = 2
         f.上移.PerformClick()

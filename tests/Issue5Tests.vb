@@ -139,17 +139,13 @@ Public Class Issue5Tests
         OpenAtStart(String.Join(" ", Enumerable.Repeat("x", 60)))
         Dim f = OpenStrongFind()
         f.TextBox3.Text = "x"
-        Word实用工具箱.WordToolkit.登录状态 = True
-        Try
-            For Each answer In {"Yes", "No"}
-                Dim shown = Dialogs.Run(Sub() f.Button4.PerformClick(), Sub(d) ControlsOf(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick())
-                Assert.Single(shown)
-                Assert.Equal(If(answer = "Yes", 119, 101), Host.Session.Application.Selection.End)
-            Next
-        Finally
-            Word实用工具箱.WordToolkit.登录状态 = False
-            f.Close()
-        End Try
+        For Each answer In {"Yes", "No"}
+            Dim shown As List(Of String) = Nothing
+            RunUnlocked(Sub() shown = Dialogs.Run(Sub() f.Button4.PerformClick(), Sub(d) ControlsOf(d).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()))
+            Assert.Single(shown)
+            Assert.Equal(If(answer = "Yes", 119, 101), Host.Session.Application.Selection.End)
+        Next
+        f.Close()
     End Sub
 
     ' ---- 批量查找替换, opened by Group8's launcher ----

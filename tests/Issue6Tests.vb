@@ -249,7 +249,7 @@ Public Class Issue6Tests
     Public Sub PicturesToPdfReportsWhatItCannotDo()
         WordToolkit.登录状态 = True
         Dim frm = Opened(Of 图片转PDF)("图片转PDF")
-        Dim drop = Sub(path As String) frm.GetType().GetMethod("Form1_DragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {frm.ListView1, New DragEventArgs(New DataObject(DataFormats.FileDrop, {path}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
+        Dim drop = Sub(path As String) DropFiles(frm, "Form1_DragDrop", frm.ListView1, path)
         ' a folder without pictures chosen in folder mode, and a dropped folder, add nothing
         Dim empty As String = Host.NewFolder()
         Dialogs.Run(Sub() frm.目录选择模式.PerformClick(), ChooseFolder(empty))

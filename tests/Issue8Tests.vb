@@ -176,8 +176,7 @@ Public Class Issue8Tests
         For Each p In files
             IO.File.WriteAllText(p, "")
         Next
-        Dim data As New DataObject(DataFormats.FileDrop, files)
-        f.GetType().GetMethod("DataGridView1_DragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {f.DataGridView1, New DragEventArgs(data, 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
+        DropFiles(f, "DataGridView1_DragDrop", f.DataGridView1, files)
     End Sub
 
     Private Shared Function Previews(ByVal f As ZL文件批量重命名) As String()

@@ -38,6 +38,11 @@ Public Module Host
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(ControlsOf(x)))
     End Function
 
+    ''' <summary>Drops the paths on target, through f's own handler for it (a private Sub).</summary>
+    Public Sub DropFiles(ByVal f As Form, ByVal handler As String, ByVal target As Control, ParamArray paths As String())
+        f.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {target, New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.All, DragDropEffects.All)})
+    End Sub
+
     Public Function NewFolder() As String
         Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "wordtests", Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
