@@ -144,17 +144,8 @@ Public Class PDF加页码
                 page = writter.GetImportedPage(reader, i)
 
                 rotation = reader.GetPageRotation(i)
-                ' The new page takes the turn too, so a turned page is drawn turned back onto its
-                ' shown size (w x h): (x,y) goes to (y, h-x) for 90, (w-y, x) for 270, (w-x, h-y) for 180.
-                If rotation = 90 Then
-                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(i).Height)
-                ElseIf rotation = 270 Then
-                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(i).Width, 0)
-                ElseIf rotation = 180 Then
-                    cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, reader.GetPageSizeWithRotation(i).Width, reader.GetPageSizeWithRotation(i).Height)
-                Else
-                    cb.AddTemplate(page, 0, 0)
-                End If
+                ' The new page takes the turn too, so a turned page is drawn turned back onto it.
+                PDF加页码0.转回放置(cb, page, reader.GetPageSizeWithRotation(i), rotation)
 
                 ' Pages before the start page get no number. A start of 1 or less numbers every
                 ' page.

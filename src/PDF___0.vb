@@ -190,17 +190,8 @@ Public Class PDF加页码0
                 Dim page As PdfImportedPage = writer.GetImportedPage(reader, index)
 
                 rotation = reader.GetPageRotation(index)
-                ' The new page takes the turn too, so a turned page is drawn turned back onto its
-                ' shown size (w x h): (x,y) goes to (y, h-x) for 90, (w-y, x) for 270, (w-x, h-y) for 180.
-                If rotation = 90 Then
-                    cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(index).Height)
-                ElseIf rotation = 270 Then
-                    cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(index).Width, 0)
-                ElseIf rotation = 180 Then
-                    cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, reader.GetPageSizeWithRotation(index).Width, reader.GetPageSizeWithRotation(index).Height)
-                Else
-                    cb.AddTemplate(page, 0, 0)
-                End If
+                ' The new page takes the turn too, so a turned page is drawn turned back onto it.
+                转回放置(cb, page, reader.GetPageSizeWithRotation(index), rotation)
                 '真正能开始处理页码的
                 If pageNumber >= StartPage Then
                     '这个是当前已经处理的页码
@@ -237,6 +228,22 @@ Public Class PDF加页码0
         End Try
 
     End Sub
+    ''' <summary>
+    ''' Draws an imported page onto a new page of its shown size (w x h), turned back by the source
+    ''' page's rotation: (x,y) goes to (y, h-x) for 90, (w-y, x) for 270, (w-x, h-y) for 180.
+    ''' </summary>
+    Public Shared Sub 转回放置(cb As PdfContentByte, page As PdfImportedPage, size As Rectangle, rotation As Integer)
+        If rotation = 90 Then
+            cb.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, size.Height)
+        ElseIf rotation = 270 Then
+            cb.AddTemplate(page, 0, 1.0F, -1.0F, 0, size.Width, 0)
+        ElseIf rotation = 180 Then
+            cb.AddTemplate(page, -1.0F, 0, 0, -1.0F, size.Width, size.Height)
+        Else
+            cb.AddTemplate(page, 0, 0)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Returns filename unchanged when it does not exist. Otherwise it tries "(加页码001）", then 002
     ''' and so on, and returns the first unused name.
