@@ -63,7 +63,7 @@ Partial Public Class strongFind
             Dim str As String
             str = GlobalState.WordApplication.ActiveDocument.Content.Text
             If 换行符模式.CheckState Then
-                str = Replace(str, "" & t.换行符标记 & "", Chr(3))
+                str = Replace(str, Marks.换行符标记, Chr(3))
                 uAll.AppendLine(str)
 
                 ' AppendLine adds CR LF and Left drops only the last character, so one CR stays at
@@ -177,7 +177,7 @@ Partial Public Class strongFind
             Stra = GlobalState.WordApplication.ActiveDocument.Content.Text
 
             If 换行符模式.CheckState Then
-                Stra = Replace(Stra, "" & t.换行符标记 & "", Chr(3))
+                Stra = Replace(Stra, Marks.换行符标记, Chr(3))
                 M.AppendLine(Stra)
                 mcol = Regke.Matches(Strings.Left(M.ToString, Len(M.ToString) - 1))
             Else
@@ -355,7 +355,7 @@ Partial Public Class strongFind
 
             Dim mcol As MatchCollection
             If 换行符模式.CheckState Then
-                str = Replace(str, "" & t.换行符标记 & "", Chr(3))
+                str = Replace(str, Marks.换行符标记, Chr(3))
                 uAll.AppendLine(str)
                 mcol = Regke.Matches(Strings.Left(uAll.ToString, Len(uAll.ToString) - 1))
             Else
@@ -509,7 +509,7 @@ Partial Public Class strongFind
         Try
             Dim str As String = GlobalState.WordApplication.ActiveDocument.Content.Text
             If 换行符模式.CheckState Then
-                str = Replace(str, "" & t.换行符标记 & "", Chr(3))
+                str = Replace(str, Marks.换行符标记, Chr(3))
             End If
             Dim Regke As New Regex(TextBox3.Text, SelectOptions())
             Dim mc As Match = Regke.Match(str, GlobalState.WordApplication.Selection.End)
