@@ -36,23 +36,23 @@ Partial Public Class Ribbon1
                         bIsFind = True
                         System.Windows.Forms.Application.DoEvents()
                         CallByName(.Parent, Resources2.StringTable.awr(&H6322), CallType.Method)
-                        ' The form clears IsEnabled when the user decides; DoEvents keeps it
+                        ' The form clears WaitingForChoice when the user decides; DoEvents keeps it
                         ' responsive during the wait.
-                        GlobalState.IsEnabled = True
+                        GlobalState.WaitingForChoice = True
 
                         If Not aaaray.Visible Then
                             With aaaray
                                 .Show()
                             End With
                         End If
-                        GlobalState.SetForegroundWindow(GlobalState.TimeoutSeconds)
+                        GlobalState.SetForegroundWindow(GlobalState.WordWindowHandle)
                         '等待用户选择
-                        While GlobalState.IsEnabled
+                        While GlobalState.WaitingForChoice
                             System.Windows.Forms.Application.DoEvents()
                         End While
-                        ' A zero RetryCount ends the whole check at once, skipping the closing
+                        ' A zero ContinueCheck ends the whole check at once, skipping the closing
                         ' message.
-                        If GlobalState.RetryCount = 0 Then
+                        If GlobalState.ContinueCheck = 0 Then
                             Return
                         Else
                             _wordApp.Selection.EndKey()

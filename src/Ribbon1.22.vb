@@ -97,21 +97,21 @@ Partial Public Class Ribbon1
     Private Sub ShowWildcardFind(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles Group10.DialogLauncherClick
         Dim fwefd As New strongFind
         ' Stores the window handle FindWindow found, or zero when none matches.
-        GlobalState.TimeoutSeconds = GlobalState.NativeMethods.FindWindow("MSWordDoc", Nothing)
+        GlobalState.WordWindowHandle = GlobalState.NativeMethods.FindWindow("MSWordDoc", Nothing)
         ' Ctrl+Shift shows only the message and never opens the form.
         If (Control.ModifierKeys And Keys.Shift) = Keys.Shift And (Control.ModifierKeys And Keys.Control) = Keys.Control Then
             MsgBox(34032)
             Exit Sub
         ElseIf (Control.ModifierKeys And Keys.Control) = Keys.Control Then
-            fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))
+            fwefd.Show(New FormTop(GlobalState.WordWindowHandle))
             Exit Sub
         ElseIf (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then
-            fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))
+            fwefd.Show(New FormTop(GlobalState.WordWindowHandle))
             Exit Sub
-        ElseIf GlobalState.TimeoutSeconds = 0 Then
+        ElseIf GlobalState.WordWindowHandle = 0 Then
             fwefd.Show()
         Else
-            fwefd.Show(New FormTop(GlobalState.TimeoutSeconds))        '将窗体设为Word进程的子窗口
+            fwefd.Show(New FormTop(GlobalState.WordWindowHandle))        '将窗体设为Word进程的子窗口
         End If
     End Sub
 

@@ -61,7 +61,7 @@ Public Class WordToolkit
 
     Sub 查找替换() '写分析器的时候用到
 
-        GlobalState.DefaultLevel = GlobalState.DefaultLevel + 1
+        GlobalState.FindReplaceCalls = GlobalState.FindReplaceCalls + 1
         errorDictionary.Clear()
         errorDictionary.Add(1, "word版本不对")
         errorDictionary.Add(2, "gyZZZ发现啦")
@@ -70,7 +70,7 @@ Public Class WordToolkit
         errorDictionary.Add(4, "gyZZZ发现啦")
 
 
-        MsgBox("gyZZZ发现啦" & GlobalState.DefaultLevel & errorDictionary.Item(2))
+        MsgBox("gyZZZ发现啦" & GlobalState.FindReplaceCalls & errorDictionary.Item(2))
 
     End Sub
 

@@ -2,8 +2,8 @@ Imports WordAddIn.Support
 
 ''' <summary>
 ''' The modeless prompt 选项顺序不规范检测 shows at each hit: "next" goes on to the next hit, "stop" ends
-''' the check. The caller waits while GlobalState.IsEnabled is True and stops when
-''' GlobalState.RetryCount is 0; closing the window counts as stop.
+''' the check. The caller waits while GlobalState.WaitingForChoice is True and stops when
+''' GlobalState.ContinueCheck is 0; closing the window counts as stop.
 ''' </summary>
 Public Class 查找替换选择
     Inherits System.Windows.Forms.Form
@@ -20,20 +20,20 @@ Public Class 查找替换选择
     End Sub
 
     Private Sub OnNext(sender As Object, e As EventArgs) Handles 下一个.Click
-        GlobalState.RetryCount = 1
-        GlobalState.IsEnabled = False
+        GlobalState.ContinueCheck = 1
+        GlobalState.WaitingForChoice = False
     End Sub
 
     Private Sub OnStop(sender As Object, e As EventArgs) Handles 停止.Click
         Hide()
-        GlobalState.RetryCount = 0
-        GlobalState.IsEnabled = False
+        GlobalState.ContinueCheck = 0
+        GlobalState.WaitingForChoice = False
     End Sub
 
     Private Sub OnPromptClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If GlobalState.IsEnabled Then
-            GlobalState.RetryCount = 0
-            GlobalState.IsEnabled = False
+        If GlobalState.WaitingForChoice Then
+            GlobalState.ContinueCheck = 0
+            GlobalState.WaitingForChoice = False
         End If
     End Sub
 End Class

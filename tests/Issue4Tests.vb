@@ -223,7 +223,7 @@ Public Class Issue4Tests
         OpenDocument("x")
         Click("Group10")
         ' No Word window is found here (user32 stand-in), so the form is shown without an owner.
-        Assert.Equal(0, WordAddIn.Support.GlobalState.TimeoutSeconds)
+        Assert.Equal(0, WordAddIn.Support.GlobalState.WordWindowHandle)
         Dim f = Application.OpenForms.OfType(Of Word实用工具箱.strongFind)().Single()
         Assert.True(f.Visible)
         f.Close()

@@ -1,9 +1,9 @@
 Imports Word实用工具箱
 Namespace Global.WordAddIn.Support
     Friend Module GlobalState
-        Public IsEnabled As Boolean
-        Public RetryCount As Integer
-        Public TimeoutSeconds As Integer
+        Public WaitingForChoice As Boolean
+        Public ContinueCheck As Integer
+        Public WordWindowHandle As Integer
 
         Public Declare Ansi Function SetForegroundWindow Lib "user32.dll" (ByVal hwnd As Integer) As Integer
 
@@ -13,7 +13,7 @@ Namespace Global.WordAddIn.Support
             End Function
         End Class
 
-        Public DefaultLevel As Integer = 5
+        Public FindReplaceCalls As Integer = 5
         ''' <summary>
         ''' Read once, when the module is first used, so the add-in's Application object must
         ''' already exist by then.
