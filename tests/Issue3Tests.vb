@@ -1,7 +1,8 @@
 Imports Word实用工具箱
 Imports Word = Microsoft.Office.Interop.Word
 
-' Issue 3: the ribbon commands of Ribbon1.7 - 1.11 and WordToolkit, clicked through the host session on
+' Issue 3: the ribbon commands of Ribbon1.SpacingAndHeaders, .SectionsAndPageNumbers, .UnitSpacingAndHalfWidth,
+' .ReferencesAndContents, .BuiltInCommandsAndForms and WordToolkit, clicked through the host session on
 ' small documents, then the rules they rest on.
 Public Class Issue3Tests
     Private Shared Function Doc(ParamArray lines As String()) As Word.Document
