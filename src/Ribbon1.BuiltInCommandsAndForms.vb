@@ -109,18 +109,18 @@ KKK1:
             tt.Range.Select()
 
             _wordApp.Selection.Collapse()
-            ' -1 is wdFieldEmpty: an empty field whose code is typed in next.
-            _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, -1)
+            ' An empty field, whose code is typed in next.
+            _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, word.WdFieldType.wdFieldEmpty)
             _wordApp.Selection.TypeText("TEST{" + st)
-            ' Unit 1 is characters, so this steps back two characters and the next text lands
-            ' before the last two typed characters.
-            _wordApp.Selection.MoveLeft(1, 2)
+            ' This steps back two characters, so the next text lands before the last two typed
+            ' characters.
+            _wordApp.Selection.MoveLeft(word.WdUnits.wdCharacter, 2)
             _wordApp.Selection.TypeText(" EQ \er}")
             _wordApp.Selection.Fields.Update()
             ' Selecting the field and moving right collapses the cursor just after it, so the "、"
             ' follows the field.
             _wordApp.Selection.NextField.Select()
-            _wordApp.Selection.MoveRight(1, 1)
+            _wordApp.Selection.MoveRight(word.WdUnits.wdCharacter, 1)
             _wordApp.Selection.TypeText("、")
             jilu1.Select()
 
@@ -167,7 +167,7 @@ KKK1:
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         With _wordApp.ActiveDocument.Range().Find
             'Execute常量。执行查找和替换操作。
-            .Execute(FindText:=findText, ReplaceWith:=replaceText, Replace:=2, MatchCase:=matchCase)
+            .Execute(FindText:=findText, ReplaceWith:=replaceText, Replace:=word.WdReplace.wdReplaceAll, MatchCase:=matchCase)
 
         End With
     End Function
@@ -176,7 +176,7 @@ KKK1:
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         With _wordApp.Selection.Range.Find
             'Execute常量。执行查找和替换操作。
-            .Execute(FindText:=findText, ReplaceWith:=replaceText, Replace:=2, MatchCase:=matchCase)
+            .Execute(FindText:=findText, ReplaceWith:=replaceText, Replace:=word.WdReplace.wdReplaceAll, MatchCase:=matchCase)
 
         End With
     End Function
@@ -430,14 +430,14 @@ KKK1:
         Dim oFiedl As Word.Field
         Dim lEnd1 As Integer
 
-        ' -1 is wdFieldEmpty. The code below turns it into an EQ field using the \s switch.
-        oFiedl = _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, -1)
+        ' The code below turns the empty field into an EQ field using the \s switch.
+        oFiedl = _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, word.WdFieldType.wdFieldEmpty)
         oFiedl.Code.Text = "eq \s()"
         oFiedl.Update()
 
         ' lEnd1 is one character before the selection end, so the superscript span starts there.
         lEnd1 = _wordApp.Selection.End - 1
-        _wordApp.Selection.MoveRight(1, 2)
+        _wordApp.Selection.MoveRight(word.WdUnits.wdCharacter, 2)
 
         '自定义字体样式是上标
         If _wordApp.ActiveDocument.Range(lEnd1 - 1, _wordApp.Selection.End).Text = Resources2.StringTable.awr(27152) Then

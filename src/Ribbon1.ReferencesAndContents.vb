@@ -42,22 +42,22 @@ Partial Public Class Ribbon1
             If i > 50 Then Exit Do
 
             If Asc(myFind.Parent.Next.Text) = 13 And Asc(myFind.Parent.Previous.Text) <> 32 Then myFind.Parent.InsertAfter("")
-            ' Collapse(0) moves the found range to its end, so the next Execute searches after
+            ' wdCollapseEnd moves the found range to its end, so the next Execute searches after
             ' this match instead of finding it again.
-            myFind.Parent.Collapse(0)
+            myFind.Parent.Collapse(Microsoft.Office.Interop.Word.WdCollapseDirection.wdCollapseEnd)
 
         Loop
         myFind = Nothing
 
-        mySelectRange.Find.Execute(FindText:="_x000D_", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
+        mySelectRange.Find.Execute(FindText:="_x000D_", MatchWildcards:=1, ReplaceWith:="", Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
-        mySelectRange.Find.Execute(FindText:="^l", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
+        mySelectRange.Find.Execute(FindText:="^l", MatchWildcards:=1, ReplaceWith:="", Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
-        mySelectRange.Find.Execute(FindText:="_x000a_", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
+        mySelectRange.Find.Execute(FindText:="_x000a_", MatchWildcards:=1, ReplaceWith:="", Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
-        mySelectRange.Find.Execute(FindText:="^13", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
+        mySelectRange.Find.Execute(FindText:="^13", MatchWildcards:=1, ReplaceWith:="", Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
-        mySelectRange.Find.Execute(FindText:="", MatchWildcards:=1, ReplaceWith:="", Replace:=2)
+        mySelectRange.Find.Execute(FindText:="", MatchWildcards:=1, ReplaceWith:="", Replace:=Microsoft.Office.Interop.Word.WdReplace.wdReplaceAll)
 
         _wordApp.ScreenUpdating = True
 
@@ -86,7 +86,7 @@ Partial Public Class Ribbon1
             ' Leading paragraph marks are skipped one character at a time, so the first paragraph
             ' read is an entry line.
             While Asc(Left(mySelectRange.Text, 1)) = 13
-                mySelectRange.MoveStart(1, 1)
+                mySelectRange.MoveStart(Microsoft.Office.Interop.Word.WdUnits.wdCharacter, 1)
                 mySelectRange.Select()
             End While
         End If

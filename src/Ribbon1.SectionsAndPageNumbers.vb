@@ -15,7 +15,7 @@ Partial Public Class Ribbon1
             Exit Sub
         End If
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        本节添加页码(_wordApp.Selection.Sections(1), 0)
+        本节添加页码(_wordApp.Selection.Sections(1), Word.WdPageNumberStyle.wdPageNumberStyleArabic)
     End Sub
 
     Private Sub AddSectionRomanPageNumbersClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 罗马格式页码.Click
@@ -103,10 +103,10 @@ Partial Public Class Ribbon1
                 ' three or fewer remain. With 7 digits, 1234567 becomes 1,234,567 and the loop
                 ' stops at i = 6. With 6 digits, 123456 becomes 123,456 and it stops at i = 3.
                 For i = 3 To bbc Step 3
-                    myFind.Parent.MoveEnd(1, -3)
+                    myFind.Parent.MoveEnd(Word.WdUnits.wdCharacter, -3)
                     If i / 3 = Int(i / 3) Then
                         myFind.Parent.InsertAfter(",")
-                        myFind.Parent.MoveEnd(1, -1)
+                        myFind.Parent.MoveEnd(Word.WdUnits.wdCharacter, -1)
                     End If
                     If kong - i <= 3 Then
                         Exit For
@@ -116,7 +116,7 @@ Partial Public Class Ribbon1
                 ' on after it.
                 myFind.Parent.Start = lineRange.End
             End If
-            myFind.Parent.Collapse(0)
+            myFind.Parent.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
         Loop
 
         myFind = Nothing
@@ -205,11 +205,11 @@ Partial Public Class Ribbon1
         _wordApp.Selection.Find.ClearFormatting()
         _wordApp.Selection.Find.Replacement.ClearFormatting()
         With _wordApp.Selection.Find
-            .Execute(FindText:=t1, MatchCase:=False, MatchWildcards:=True, Wrap:=0, ReplaceWith:=t2, Replace:=2)
+            .Execute(FindText:=t1, MatchCase:=False, MatchWildcards:=True, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=t2, Replace:=Word.WdReplace.wdReplaceAll)
         End With
         myrange.Select()
         With _wordApp.Selection.Find
-            .Execute(FindText:=t1, MatchCase:=False, MatchWildcards:=False, Wrap:=0, ReplaceWith:=t2, Replace:=2)
+            .Execute(FindText:=t1, MatchCase:=False, MatchWildcards:=False, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=t2, Replace:=Word.WdReplace.wdReplaceAll)
         End With
 
     End Function
@@ -255,7 +255,7 @@ Partial Public Class Ribbon1
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         With _wordApp.ActiveDocument.Content.Find
             ' Every manual line break (^l) in the whole document becomes a paragraph mark (^p).
-            .Execute(FindText:="^l", Wrap:=0, ReplaceWith:="^p", Replace:=2)
+            .Execute(FindText:="^l", Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:="^p", Replace:=Word.WdReplace.wdReplaceAll)
         End With
 
     End Sub

@@ -20,8 +20,8 @@ Partial Public Class Ribbon1
         ' evaluates both arguments, so both ranges are always read.
         rngThis = IIf(_wordApp.Selection.Type = WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
 
-        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25492), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25500), Replace:=2)
-        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25508), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25544), Replace:=2)
+        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25492), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25500), Replace:=WdReplace.wdReplaceAll)
+        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25508), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25544), Replace:=WdReplace.wdReplaceAll)
         全角转半角(rngThis)
 
         ' Declining here skips only the later steps; the replaces and the width conversion above
@@ -34,10 +34,10 @@ Partial Public Class Ribbon1
         End If
 
 
-        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25642), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=2)
-        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25694), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=2)
-        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25694), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=2)
-        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25720), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=2)
+        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25642), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=WdReplace.wdReplaceAll)
+        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25694), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=WdReplace.wdReplaceAll)
+        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25694), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=WdReplace.wdReplaceAll)
+        rngThis.Find.Execute(FindText:=Resources2.StringTable.awr(25720), MatchWildcards:=1, ReplaceWith:=Resources2.StringTable.awr(25680), Replace:=WdReplace.wdReplaceAll)
         ' A duplicate lets the Find loop below redefine its own range to each match without moving
         ' rngThis.
         Dim SaveRange As Range = rngThis.Duplicate
