@@ -26,7 +26,7 @@ Partial Public Class Ribbon1
 
         ' Declining here skips only the later steps; the replaces and the width conversion above
         ' stay applied.
-        If (MsgBox(Resources2.StringTable.awr(25558), MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Question, Resources2.StringTable.awr(25588))) = _
+        If (MsgBox(Resources2.StringTable.awr(25558), MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Resources2.StringTable.awr(25588))) = _
     MsgBoxResult.Yes Then
         Else
             MsgBox(Resources2.StringTable.awr(25608), MsgBoxStyle.OkOnly)
