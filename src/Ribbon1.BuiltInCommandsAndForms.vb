@@ -35,8 +35,7 @@ Partial Public Class Ribbon1
             tt = part
             tt = LTrim(tt)
 
-            Dim ssr = Replace(tt, " ", "")
-            If ssr = "" Then
+            If Replace(tt, " ", "") = "" Then
                 GoTo KKK1
             End If
 

@@ -96,13 +96,11 @@ Partial Public Class Ribbon1
             If myFind.Parent.Paragraphs(1).Range.Previous(Word.WdUnits.wdParagraph)?.Text.ToString <> Chr(13) And endlen <> 0 Then
                 lineRange = myFind.Parent.Duplicate
                 kong = Len(myFind.Parent.Text) '返回行的长度
-                Dim bbc As Integer
-                bbc = kong '行长度
 
                 ' A comma goes in every three characters from the right, and the loop stops once
                 ' three or fewer remain. With 7 digits, 1234567 becomes 1,234,567 and the loop
                 ' stops at i = 6. With 6 digits, 123456 becomes 123,456 and it stops at i = 3.
-                For i = 3 To bbc Step 3
+                For i = 3 To kong Step 3
                     myFind.Parent.MoveEnd(Word.WdUnits.wdCharacter, -3)
                     If i / 3 = Int(i / 3) Then
                         myFind.Parent.InsertAfter(",")
@@ -167,9 +165,7 @@ Partial Public Class Ribbon1
 
     Private Sub ClearFooterClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 删除页码.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim rng As Word.Range = (_wordApp.Selection.Sections(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range)
-
-        rng.Delete()
+        _wordApp.Selection.Sections(1).Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Delete()
 
 
 
@@ -177,9 +173,7 @@ Partial Public Class Ribbon1
 
     Private Sub ClearHeaderClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 删除页眉.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim rng As Word.Range = (_wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range)
-
-        rng.Delete()
+        _wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Delete()
         ' The header border line is not removed with the text, so it is switched off separately.
         _wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders.Enable = 0
     End Sub
@@ -234,9 +228,7 @@ Partial Public Class Ribbon1
         Dim 回答 As MsgBoxResult = MsgBox("本功能主要用于删除页眉中的页眉线。Sections默认从第二节开始删，如果第一节没删除，可以手动删除。确定要删除页眉线吗？", MsgBoxStyle.Question + vbYesNoCancel, "友情提示")
         If 回答 = vbYes Then
             For 循环 As Integer = 1 To _wordApp.ActiveDocument.Sections.Count
-                Dim rng As Word.Range = (_wordApp.ActiveDocument.Sections(循环).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range)
-
-                rng.Delete()
+                _wordApp.ActiveDocument.Sections(循环).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Delete()
                 ' The bottom border is the line drawn under the header.
                 _wordApp.ActiveDocument.Sections(循环).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders(Word.WdBorderType.wdBorderBottom).LineStyle = Word.WdLineStyle.wdLineStyleNone
 
@@ -245,9 +237,7 @@ Partial Public Class Ribbon1
 
         End If
         If 回答 = vbCancel Then Exit Sub
-        Dim aa As Word.Range = (_wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range)
-
-        aa.Delete()
+        _wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Delete()
         _wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders.Enable = 0
     End Sub
 

@@ -18,7 +18,7 @@ Partial Public Class Ribbon1
         ' The candidate guide paths are tried in order, and the first one that exists is opened.
         ' The last candidate is relative to the add-in's base directory.
         If System.IO.File.Exists(Resources2.StringTable.awr(23986)) Then
-            Dim 说明进程 As Process = Process.Start(Resources2.StringTable.awr(23986))
+            Process.Start(Resources2.StringTable.awr(23986))
             Exit Sub
         End If
         If System.IO.File.Exists(Resources2.StringTable.awr(24094)) Then
@@ -152,8 +152,6 @@ Partial Public Class Ribbon1
         ' An insertion point is widened to its whole paragraph so that the numbering conversion
         ' and the replace below act on the current paragraph instead of an empty range.
         If _wordApp.Selection.Type = Microsoft.Office.Interop.Word.WdSelectionType.wdSelectionIP Then _wordApp.Selection.Expand(Microsoft.Office.Interop.Word.WdUnits.wdParagraph)
-        Dim objRng As Microsoft.Office.Interop.Word.Range
-        objRng = _wordApp.Selection.Range
         '自动编号转为文本
         _wordApp.Selection.Range.ListFormat.ConvertNumbersToText()
         With _wordApp.Selection.Find
@@ -231,8 +229,7 @@ Partial Public Class Ribbon1
         ' An empty reply, including Cancel, or text that is not a number exits.
         Dim 输入间距 As String = InputBox("重新设置间距", "亲,自己输入间距数值即可", 1)
         If Not IsNumeric(输入间距) Then Exit Sub
-        Dim My间距 As Double = CDbl(输入间距)
-        _wordApp.Selection.Font.Spacing = My间距
+        _wordApp.Selection.Font.Spacing = CDbl(输入间距)
     End Sub
 
     Private Sub SetExactLineSpacing(sender As Object, e As RibbonControlEventArgs) Handles 自定义间距.Click

@@ -73,10 +73,8 @@ Partial Public Class Ribbon1
         ' 重置格式 为 英文半角
 
 
-        Dim rngThis As Range
-        rngThis = _wordApp.ActiveDocument.Content
         ' The document body is rebuilt from its own Open XML after a plain string replace.
-        rngThis.InsertXML(Replace(_wordApp.ActiveDocument.Content.WordOpenXML, Resources2.StringTable.awr(25886), TextHelper.azf("")))
+        _wordApp.ActiveDocument.Content.InsertXML(Replace(_wordApp.ActiveDocument.Content.WordOpenXML, Resources2.StringTable.awr(25886), TextHelper.azf("")))
 
         With _wordApp.ActiveDocument.Range.Find
             Do While .Execute(FindText:=Resources2.StringTable.awr(26014), MatchWildcards:=1)
