@@ -19,46 +19,46 @@ Partial Public Class Ribbon1
     Private _editCount As Integer
 
     Function 替换空行(ByVal sourceText)
-        Dim kongline As String
-        Dim tt As Object
+        Dim keptLines As String
+        Dim lineText As Object
 
-        Dim sk As Object
+        Dim lines As Object
 
-        sk = Replace(Replace(sourceText, vbCrLf, vbCr), vbLf, vbCr)
+        lines = Replace(Replace(sourceText, vbCrLf, vbCr), vbLf, vbCr)
         ' Clipboard lines end in CRLF (Windows) or LF (X): as vbCr, splitting gives one element per line.
-        sk = Split(sk, vbCr)
+        lines = Split(lines, vbCr)
 
 
-        For Each part In sk
+        For Each part In lines
             ' Kept lines keep their spaces; a line of ASCII spaces alone is blank. Tabs and
             ' full-width spaces count as text, so such lines are kept.
-            tt = part
-            tt = LTrim(tt)
+            lineText = part
+            lineText = LTrim(lineText)
 
-            If Replace(tt, " ", "") = "" Then
-                GoTo KKK1
+            If Replace(lineText, " ", "") = "" Then
+                GoTo NextPart
             End If
 
             ' Each kept line gets a trailing vbCr, and the last one is cut off when the text is
             ' inserted.
-            kongline = kongline + tt + vbCr
-KKK1:
+            keptLines = keptLines + lineText + vbCr
+NextPart:
 
 
         Next
 
         '获取插入文字起始位置
         Dim startloc As Integer
-        ' If every source line is blank, kongline stays empty and nothing is inserted.
-        If kongline = "" Then Exit Function
+        ' If every source line is blank, keptLines stays empty and nothing is inserted.
+        If keptLines = "" Then Exit Function
         startloc = _wordApp.Selection.Start
 
         '直接插入文字
-        _wordApp.Selection.Range.Text = Left(kongline, Len(kongline) - 1)
+        _wordApp.Selection.Range.Text = Left(keptLines, Len(keptLines) - 1)
 
 
         '选中新插入的文字
-        _wordApp.ActiveDocument.Range(startloc, startloc + Len(kongline)).Select()
+        _wordApp.ActiveDocument.Range(startloc, startloc + Len(keptLines)).Select()
         _editCount += 1
         If _editCount = 10 Then
             '自动保存
@@ -82,35 +82,35 @@ KKK1:
         End If
         _wordApp.ScreenUpdating = False
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim hz = Split("甲、乙、丙、丁、戊、己、庚、辛、壬、子、丑、寅、卯、辰、巳、午、未、申、酉、戌、亥、零、一、二、三、四、五、六、七、八、九", "、")
+        Dim labels = Split("甲、乙、丙、丁、戊、己、庚、辛、壬、子、丑、寅、卯、辰、巳、午、未、申、酉、戌、亥、零、一、二、三、四、五、六、七、八、九", "、")
         ' Int(Rnd() * 25) + 1 gives indexes 1 to 25 of the 31 entries, so labels run from 乙 to 四.
         ' For example, Rnd = 0.99 gives 24 + 1 = 25, which is "四". One label is drawn per click
         ' and shared by every paragraph.
         Dim num As Integer = Int(Rnd() * 25) + 1
 
-        Dim st = hz(num)
+        Dim label = labels(num)
 
         ' This end position is fixed before any field is inserted. The loop stops once the cursor
         ' moves past it.
-        Dim jilu = _wordApp.Selection.End
+        Dim selectionEnd = _wordApp.Selection.End
 
 
         ' The original range is reselected after each paragraph, so every paragraph starts from
         ' the same selection.
-        Dim jilu1 = _wordApp.Selection.Range
+        Dim selectionRange = _wordApp.Selection.Range
 
-        For Each tt In _wordApp.Selection.Paragraphs
-            If _wordApp.Selection.Start > jilu Then
+        For Each para In _wordApp.Selection.Paragraphs
+            If _wordApp.Selection.Start > selectionEnd Then
                 Exit For
             End If
 
 
-            tt.Range.Select()
+            para.Range.Select()
 
             _wordApp.Selection.Collapse()
             ' An empty field, whose code is typed in next.
             _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, word.WdFieldType.wdFieldEmpty)
-            _wordApp.Selection.TypeText("TEST{" + st)
+            _wordApp.Selection.TypeText("TEST{" + label)
             ' This steps back two characters, so the next text lands before the last two typed
             ' characters.
             _wordApp.Selection.MoveLeft(word.WdUnits.wdCharacter, 2)
@@ -121,7 +121,7 @@ KKK1:
             _wordApp.Selection.NextField.Select()
             _wordApp.Selection.MoveRight(word.WdUnits.wdCharacter, 1)
             _wordApp.Selection.TypeText("、")
-            jilu1.Select()
+            selectionRange.Select()
 
         Next
 
@@ -426,13 +426,13 @@ KKK1:
         ' character.
         _wordApp.Selection.MoveLeft(_wordApp.Selection.MoveRight())
 
-        Dim oFiedl As Word.Field
+        Dim oField As Word.Field
         Dim lEnd1 As Integer
 
         ' The code below turns the empty field into an EQ field using the \s switch.
-        oFiedl = _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, word.WdFieldType.wdFieldEmpty)
-        oFiedl.Code.Text = "eq \s()"
-        oFiedl.Update()
+        oField = _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, word.WdFieldType.wdFieldEmpty)
+        oField.Code.Text = "eq \s()"
+        oField.Update()
 
         ' lEnd1 is one character before the selection end, so the superscript span starts there.
         lEnd1 = _wordApp.Selection.End - 1
@@ -489,9 +489,9 @@ KKK1:
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         Dim n As Integer = 0
         ' Each selected paragraph gets the next lower-case letter: "a、", "b、", ...
-        For Each tt As word.Paragraph In _wordApp.Selection.Paragraphs
+        For Each para As word.Paragraph In _wordApp.Selection.Paragraphs
             n += 1
-            tt.Range.InsertBefore(ChrW(AscW("a") + n - 1) & "、")
+            para.Range.InsertBefore(ChrW(AscW("a") + n - 1) & "、")
         Next
     End Sub
 

@@ -143,8 +143,8 @@ Partial Public Class Ribbon1
 
     Private Sub OpenChapterTitleSettings(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 自动设置章节标题.Click
         If WordToolkit.登录状态 = False Then MsgBox("") : Exit Sub
-        Dim te As New 章节标题批量设置
-        te.Show()
+        Dim frm As New 章节标题批量设置
+        frm.Show()
 
     End Sub
 

@@ -28,11 +28,11 @@ Partial Public Class Ribbon1
     End Sub
 
 
-    Function 本节添加页码(ByVal 节 As Word.Section, ByVal lx As Integer)
+    Function 本节添加页码(ByVal 节 As Word.Section, ByVal 页码样式 As Integer)
         Dim 缺省页眉页脚 As Boolean
-        Dim Fl As Word.PageNumbers
+        Dim 页码 As Word.PageNumbers
 
-        Fl = 节.Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).PageNumbers
+        页码 = 节.Footers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).PageNumbers
         缺省页眉页脚 = InStr(Replace(节.Range.Text, vbTab, ""), "Header") Or InStr(Replace(节.Range.Text, vbTab, ""), "Footer")
         ' The flag is set when the section text, with tabs removed, contains "Header" or "Footer";
         ' either position being nonzero makes it True.
@@ -41,33 +41,33 @@ Partial Public Class Ribbon1
                 .LinkToPrevious = True
             End With
         Else
-            Fl.Parent.PageNumberAlignment = False
+            页码.Parent.PageNumberAlignment = False
         End If
         ' A page number is added only when the footer has none, so running this again does not
         ' stack a second number.
-        If Fl.Count = 0 Then
-            Fl.Add(1, 1)
+        If 页码.Count = 0 Then
+            页码.Add(1, 1)
         End If
 
-        With Fl
-            .NumberStyle = lx
+        With 页码
+            .NumberStyle = 页码样式
             .HeadingLevelForChapter = 0
         End With
 
-        With Fl
+        With 页码
             .IncludeChapterNumber = False
             .ChapterPageSeparator = Word.WdSeparatorType.wdSeparatorHyphen
             ' Numbering restarts at 1 in this section instead of continuing from the previous one.
             .RestartNumberingAtSection = True
             .StartingNumber = 1
         End With
-        Fl = Nothing
+        页码 = Nothing
     End Function
 
     Sub 千分位转换高速版()
         Dim myrange As Word.Range, i As Integer, endlen As Integer
         Dim lineRange As Word.Range
-        Dim kong As Integer
+        Dim numberLength As Integer
         Dim myFind As Word.Find
 
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
@@ -95,18 +95,18 @@ Partial Public Class Ribbon1
             ' zeroed above.
             If myFind.Parent.Paragraphs(1).Range.Previous(Word.WdUnits.wdParagraph)?.Text.ToString <> Chr(13) And endlen <> 0 Then
                 lineRange = myFind.Parent.Duplicate
-                kong = Len(myFind.Parent.Text) '返回行的长度
+                numberLength = Len(myFind.Parent.Text) '返回行的长度
 
                 ' A comma goes in every three characters from the right, and the loop stops once
                 ' three or fewer remain. With 7 digits, 1234567 becomes 1,234,567 and the loop
                 ' stops at i = 6. With 6 digits, 123456 becomes 123,456 and it stops at i = 3.
-                For i = 3 To kong Step 3
+                For i = 3 To numberLength Step 3
                     myFind.Parent.MoveEnd(Word.WdUnits.wdCharacter, -3)
                     If i / 3 = Int(i / 3) Then
                         myFind.Parent.InsertAfter(",")
                         myFind.Parent.MoveEnd(Word.WdUnits.wdCharacter, -1)
                     End If
-                    If kong - i <= 3 Then
+                    If numberLength - i <= 3 Then
                         Exit For
                     End If
                 Next
@@ -178,19 +178,19 @@ Partial Public Class Ribbon1
         _wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders.Enable = 0
     End Sub
     ''' <summary>
-    ''' t1 holds several search strings separated by vbCr. Each is replaced by t2 in order, so later
-    ''' strings are searched in text that earlier replacements have already changed.
+    ''' findText holds several search strings separated by vbCr. Each is replaced by replaceText in
+    ''' order, so later strings are searched in text that earlier replacements have already changed.
     ''' </summary>
-    Function DReplace2(ByVal ZFC As String, ByVal t1 As String, ByVal t2 As String)
-        Dim kg() As String
+    Function DReplace2(ByVal text As String, ByVal findText As String, ByVal replaceText As String)
+        Dim findList() As String
         Dim i As Integer
-        kg = Split(t1, vbCr)
-        For i = 0 To UBound(kg)
-            ZFC = Replace(ZFC, kg(i), t2)
+        findList = Split(findText, vbCr)
+        For i = 0 To UBound(findList)
+            text = Replace(text, findList(i), replaceText)
         Next
-        Return ZFC
+        Return text
     End Function
-    Function replace2(ByVal t1, ByVal t2)
+    Function replace2(ByVal findText, ByVal replaceText)
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         Dim myrange As Word.Range = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
         ' The same text is replaced twice, first as a wildcard pattern and then literally. It is
@@ -199,11 +199,11 @@ Partial Public Class Ribbon1
         _wordApp.Selection.Find.ClearFormatting()
         _wordApp.Selection.Find.Replacement.ClearFormatting()
         With _wordApp.Selection.Find
-            .Execute(FindText:=t1, MatchCase:=False, MatchWildcards:=True, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=t2, Replace:=Word.WdReplace.wdReplaceAll)
+            .Execute(FindText:=findText, MatchCase:=False, MatchWildcards:=True, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=replaceText, Replace:=Word.WdReplace.wdReplaceAll)
         End With
         myrange.Select()
         With _wordApp.Selection.Find
-            .Execute(FindText:=t1, MatchCase:=False, MatchWildcards:=False, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=t2, Replace:=Word.WdReplace.wdReplaceAll)
+            .Execute(FindText:=findText, MatchCase:=False, MatchWildcards:=False, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=replaceText, Replace:=Word.WdReplace.wdReplaceAll)
         End With
 
     End Function
@@ -227,10 +227,10 @@ Partial Public Class Ribbon1
         ' current section; Cancel clears nothing.
         Dim 回答 As MsgBoxResult = MsgBox("本功能主要用于删除页眉中的页眉线。Sections默认从第二节开始删，如果第一节没删除，可以手动删除。确定要删除页眉线吗？", MsgBoxStyle.Question + vbYesNoCancel, "友情提示")
         If 回答 = vbYes Then
-            For 循环 As Integer = 1 To _wordApp.ActiveDocument.Sections.Count
-                _wordApp.ActiveDocument.Sections(循环).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Delete()
+            For 节号 As Integer = 1 To _wordApp.ActiveDocument.Sections.Count
+                _wordApp.ActiveDocument.Sections(节号).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Delete()
                 ' The bottom border is the line drawn under the header.
-                _wordApp.ActiveDocument.Sections(循环).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders(Word.WdBorderType.wdBorderBottom).LineStyle = Word.WdLineStyle.wdLineStyleNone
+                _wordApp.ActiveDocument.Sections(节号).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders(Word.WdBorderType.wdBorderBottom).LineStyle = Word.WdLineStyle.wdLineStyleNone
 
             Next
             Exit Sub
@@ -252,18 +252,18 @@ Partial Public Class Ribbon1
 
     Private Sub SelectMatchingFieldsClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 快速定位目录位置.Click
 
-        Dim str As Word.Field
-        Dim strC As Integer
+        Dim fld As Word.Field
+        Dim codeStart As Integer
         ' Any field whose code contains "toc", in any case, counts, and the first one found wins.
         Dim regex As New Regex("toc", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        For msz As Integer = 1 To _wordApp.ActiveDocument.Fields.Count
-            str = _wordApp.ActiveDocument.Fields(msz)
-            If regex.IsMatch(str.Code.Text) Then
-                strC = str.Code.Start
+        For i As Integer = 1 To _wordApp.ActiveDocument.Fields.Count
+            fld = _wordApp.ActiveDocument.Fields(i)
+            If regex.IsMatch(fld.Code.Text) Then
+                codeStart = fld.Code.Start
                 ' A collapsed range puts the caret at the start of the field code instead of
                 ' selecting the whole field.
-                _wordApp.ActiveDocument.Range(strC, strC).Select()
+                _wordApp.ActiveDocument.Range(codeStart, codeStart).Select()
                 Exit Sub
             End If
         Next

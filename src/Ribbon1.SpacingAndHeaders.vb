@@ -295,13 +295,13 @@ Partial Public Class Ribbon1
 
     Private Sub SetHeaderText(sender As Object, e As RibbonControlEventArgs) Handles 页眉设置.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim 中间值 As String = InputBox("请输入页眉名称", "页眉设置", "页眉名称")
-        If 中间值 = "" Then
+        Dim 页眉名称 As String = InputBox("请输入页眉名称", "页眉设置", "页眉名称")
+        If 页眉名称 = "" Then
             Exit Sub
         Else
             ' Only the first section touched by the selection is changed, and its whole primary
             ' header text is replaced.
-            _wordApp.Selection.Sections.Item(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = 中间值
+            _wordApp.Selection.Sections.Item(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Text = 页眉名称
         End If
         ' This is reached only after text was entered, so Cancel or an empty entry leaves the
         ' header as it was.
@@ -347,11 +347,11 @@ Partial Public Class Ribbon1
     Public Sub 页眉横线智能删除(应用对象 As Object)
         ' This loops over every section of the active document, not just the selection. The count
         ' is read from Me._wordApp, so _wordApp must already be assigned, as the caller does.
-        For 折页循环数 As Integer = 1 To Me._wordApp.ActiveDocument.Sections.Count
+        For 节号 As Integer = 1 To Me._wordApp.ActiveDocument.Sections.Count
             ' The method name comes from the string table and is late-bound on each primary header
             ' range, before that header's bottom border is cleared.
-            CallByName(应用对象.ActiveDocument.Sections(折页循环数).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range, Resources2.StringTable.awr(5922), CallType.Method)
-            应用对象.ActiveDocument.Sections(折页循环数).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle = Word.WdLineStyle.wdLineStyleNone
+            CallByName(应用对象.ActiveDocument.Sections(节号).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range, Resources2.StringTable.awr(5922), CallType.Method)
+            应用对象.ActiveDocument.Sections(节号).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders(Microsoft.Office.Interop.Word.WdBorderType.wdBorderBottom).LineStyle = Word.WdLineStyle.wdLineStyleNone
         Next
     End Sub
     '断开页码和节
