@@ -199,7 +199,7 @@ NextPart:
         Form.Show()
     End Sub
 
-    Private Sub ShowAbout2(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button7.Click
+    Private Sub ShowQrCodeToolNotice(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button7.Click
         MsgBox("有独立的图片二维码软件，word中的二维码软件可能-会有兼容问题")
 
     End Sub
@@ -257,19 +257,19 @@ NextPart:
 
     End Sub
 
-    Private Sub ExecuteCommandF(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 清除选定格式.Click
+    Private Sub ExecuteClearFormatting(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 清除选定格式.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("ClearFormatting")
 
     End Sub
 
-    Private Sub ExecuteCommandG(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 页面边框底纹.Click
+    Private Sub ExecuteBorderShadingDialog(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 页面边框底纹.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("BorderShadingDialog")
 
     End Sub
 
-    Private Sub ExecuteCommandH(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入图片.Click
+    Private Sub ExecutePictureInsertFromFile(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入图片.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         ' Any exception from the built-in command is ignored, so a failed insert leaves the click
         ' with no effect.
@@ -282,61 +282,61 @@ NextPart:
 
     End Sub
 
-    Private Sub ExecuteCommandI(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 屏幕截图.Click
+    Private Sub ExecuteScreenClipping(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 屏幕截图.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("ScreenClipping")
 
     End Sub
 
-    Private Sub ExecuteCommandJ(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 绘制表格.Click
+    Private Sub ExecuteTableDrawTable(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 绘制表格.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("TableDrawTable")
 
     End Sub
 
-    Private Sub ExecuteCommandK(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 样式管理器.Click
+    Private Sub ExecuteFormattingMarkManager(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 样式管理器.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("FormattingMarkManager")
 
     End Sub
 
-    Private Sub ExecuteCommandL(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入表格.Click
+    Private Sub ExecuteTableInsertTableMenu(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入表格.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("TableInsertTableMenu")
 
     End Sub
 
-    Private Sub ExecuteCommandM(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入图表.Click
+    Private Sub ExecuteChartInsert(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入图表.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("ChartInsert")
     End Sub
 
-    Private Sub ExecuteCommandN(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入批注.Click
+    Private Sub ExecuteReviewInsertCommentMenu(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入批注.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("ReviewInsertCommentMenu")
     End Sub
 
-    Private Sub ExecuteCommandO(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入书签.Click
+    Private Sub ExecuteBookmarkInsertDialog(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入书签.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("BookmarkInsertDialog")
     End Sub
 
-    Private Sub ExecuteCommandP(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 其他符号.Click
+    Private Sub ExecuteSymbolInsertMoreSymbols(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 其他符号.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("SymbolInsertMoreSymbols")
     End Sub
 
-    Private Sub ExecuteCommandQ(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入对象.Click
+    Private Sub ExecuteObjectInsert(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入对象.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("ObjectInsert")
     End Sub
 
-    Private Sub ExecuteCommandR(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入word文档.Click
+    Private Sub ExecuteTextInsertAttachObjTextWord(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入word文档.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("TextInsertAttachObjTextWord")
     End Sub
 
-    Private Sub ExecuteCommandS(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入编号.Click
+    Private Sub ExecuteListNumbers(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入编号.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("ListNumbers")
     End Sub
@@ -346,52 +346,52 @@ NextPart:
         MsgBox("请使用工具箱的二维码识别工具")
     End Sub
 
-    Private Sub ExecuteCommandU(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 自定义水印.Click
+    Private Sub ExecuteWatermarkInsert(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 自定义水印.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("WatermarkInsert")
     End Sub
 
-    Private Sub ExecuteCommandV(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 目录设置.Click
+    Private Sub ExecuteIndexCompile(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 目录设置.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("IndexCompile")
     End Sub
 
-    Private Sub ExecuteCommandW(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 引文目录.Click
+    Private Sub ExecuteTableOfAuthoritiesLongCitation(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 引文目录.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("TableOfAuthoritiesLongCitation")
     End Sub
 
-    Private Sub ExecuteCommandX(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 表目录.Click
+    Private Sub ExecuteTableInsertTableOfFigures(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 表目录.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("TableInsertTableOfFigures")
     End Sub
 
-    Private Sub ExecuteCommandY(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入索引.Click
+    Private Sub ExecuteIndexMark(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入索引.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("IndexMark")
     End Sub
 
-    Private Sub ExecuteCommandZ(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入交叉引用.Click
+    Private Sub ExecuteInsertCrossReferenceMenu(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入交叉引用.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("InsertCrossReferenceMenu")
     End Sub
 
-    Private Sub ExecuteCommandAa(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Xml映射窗格.Click
+    Private Sub ExecuteXmlInsertText(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Xml映射窗格.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("XmlInsertText")
     End Sub
 
-    Private Sub ExecuteCommandAb(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles VBE编辑器.Click
+    Private Sub ExecuteVisualBasic(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles VBE编辑器.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("VisualBasic")
     End Sub
 
-    Private Sub ExecuteCommandAc(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Word加载项.Click
+    Private Sub ExecuteWordInstallationDialog(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Word加载项.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("WordInstallationDialog")
     End Sub
 
-    Private Sub ExecuteCommandAd(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles COM加载项.Click
+    Private Sub ExecuteAddInsDialog(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles COM加载项.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("AddInsDialog")
     End Sub
@@ -403,7 +403,7 @@ NextPart:
         _wordApp.Selection.Range.CharacterWidth = Microsoft.Office.Interop.Word.WdCharacterWidth.wdWidthHalfWidth
     End Sub
 
-    Private Sub ExecuteCommandAf(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 分栏设置.Click
+    Private Sub ExecutePageSetupColumnsMore(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 分栏设置.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("PageSetupColumnsMore")
     End Sub
@@ -412,7 +412,7 @@ NextPart:
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
     End Sub
 
-    Private Sub ExecuteCommandAh(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入域.Click
+    Private Sub ExecuteFieldInsert(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 插入域.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.CommandBars.ExecuteMso("FieldInsert")
     End Sub

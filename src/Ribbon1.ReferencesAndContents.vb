@@ -67,7 +67,7 @@ Partial Public Class Ribbon1
         MsgBox("参考文献格式整理完毕！", MsgBoxStyle.OkOnly)
     End Sub
 
-    Private Sub FormatHeadingParagraphs(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 一级目录加粗.Click
+    Private Sub BoldFirstLevelContentsEntries(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 一级目录加粗.Click
 
         Dim numpu As Integer
 

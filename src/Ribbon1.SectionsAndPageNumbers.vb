@@ -138,7 +138,7 @@ Partial Public Class Ribbon1
         _wordApp.Selection.InsertBreak(Word.WdBreakType.wdSectionBreakNextPage)
     End Sub
 
-    Private Sub InsertContinuousBreakClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 分页符.Click
+    Private Sub InsertPageBreakClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 分页符.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         _wordApp.Selection.InsertBreak(Word.WdBreakType.wdPageBreak)
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class Ribbon1
         _wordApp.Selection.Sections(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Borders.Enable = 0
     End Sub
 
-    Private Sub FindAndReplaceClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 换行符转为段落标记.Click
+    Private Sub LineBreaksToParagraphMarksClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 换行符转为段落标记.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
         With _wordApp.ActiveDocument.Content.Find
             ' Every manual line break (^l) in the whole document becomes a paragraph mark (^p).
@@ -250,7 +250,7 @@ Partial Public Class Ribbon1
 
     End Sub
 
-    Private Sub SelectMatchingFieldsClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 快速定位目录位置.Click
+    Private Sub GoToTableOfContentsClick(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 快速定位目录位置.Click
 
         Dim fld As Word.Field
         Dim codeStart As Integer

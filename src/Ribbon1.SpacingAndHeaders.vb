@@ -115,7 +115,7 @@ Partial Public Class Ribbon1
         MsgBox("暂无说明", , Nothing)
     End Sub
 
-    Private Sub ShowFeedback(sender As Object, e As RibbonControlEventArgs) Handles SplitButton1.Click
+    Private Sub ShowQuestionToolsAbout(sender As Object, e As RibbonControlEventArgs) Handles SplitButton1.Click
         MsgBox("暂无说明", , Nothing)
     End Sub
 
@@ -308,7 +308,7 @@ Partial Public Class Ribbon1
         _wordApp.Selection.Sections.Item(1).Headers(Word.WdHeaderFooterIndex.wdHeaderFooterPrimary).Range.Font.Size = 9
     End Sub
 
-    Private Sub RemoveHeaderBorder(sender As Object, e As RibbonControlEventArgs) Handles 断开页眉页码联系.Click
+    Private Sub UnlinkHeaderAndFooter(sender As Object, e As RibbonControlEventArgs) Handles 断开页眉页码联系.Click
         If WordToolkit.登录状态 = False Then
             MsgBox("亲，您还没有登录呢,升级为VIP用户可以解锁全部功能,使用软件其它功能不受影响.您可以找客服开通")
             Exit Sub
