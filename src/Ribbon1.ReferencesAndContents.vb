@@ -158,11 +158,11 @@ Partial Public Class Ribbon1
     Private Sub PasteWithoutBlankLines(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 无格式粘贴及删除空行.Click
         If WordToolkit.登录状态 = False Then MsgBox("") : Exit Sub
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim textl As String
+        Dim clipText As String
         Dim clipBoard As IDataObject
         clipBoard = Windows.Forms.Clipboard.GetDataObject
         ' Nothing happens when the clipboard holds no text.
-        If clipBoard.GetDataPresent(DataFormats.Text) Then textl = clipBoard.GetData(DataFormats.Text) : 替换空行(textl)
+        If clipBoard.GetDataPresent(DataFormats.Text) Then clipText = clipBoard.GetData(DataFormats.Text) : 替换空行(clipText)
     End Sub
 
 End Class

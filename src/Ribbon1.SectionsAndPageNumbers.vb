@@ -65,7 +65,7 @@ Partial Public Class Ribbon1
     End Function
 
     Sub 千分位转换高速版()
-        Dim myrange As Word.Range, i As Integer, endlen As Integer
+        Dim myrange As Word.Range, i As Integer, canConvert As Integer
         Dim lineRange As Word.Range
         Dim numberLength As Integer
         Dim myFind As Word.Find
@@ -84,16 +84,16 @@ Partial Public Class Ribbon1
 
         '千分位转换
         Do While myFind.Execute()
-            endlen = 1
+            canConvert = 1
             If Not myFind.Parent.InRange(myrange) Then Exit Do '如果范围搜索到开头结尾
             If myFind.Parent.Start > _wordApp.ActiveDocument.Range().Start Then
                 If myFind.Parent.Paragraphs(1).Range.Text.ToString = "（" Then
-                    endlen = 0
+                    canConvert = 0
                 End If
             End If
-            ' A match is changed only when the previous paragraph is not empty and endlen was not
+            ' A match is changed only when the previous paragraph is not empty and canConvert was not
             ' zeroed above.
-            If myFind.Parent.Paragraphs(1).Range.Previous(Word.WdUnits.wdParagraph)?.Text.ToString <> Chr(13) And endlen <> 0 Then
+            If myFind.Parent.Paragraphs(1).Range.Previous(Word.WdUnits.wdParagraph)?.Text.ToString <> Chr(13) And canConvert <> 0 Then
                 lineRange = myFind.Parent.Duplicate
                 numberLength = Len(myFind.Parent.Text) '返回行的长度
 
