@@ -1,7 +1,7 @@
 Imports Word = Microsoft.Office.Interop.Word
 Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
-' Issue 4: the commands of Ribbon1.12 - 1.22, each through its ribbon click in the host session.
+' Issue 4: the commands of Ribbon1's question, chart, picture and table files, each through its ribbon click in the host session.
 Public Class Issue4Tests
     Private Shared Function Paras(ByVal doc As Word.Document) As String()
         Return doc.Content.Text.TrimEnd(vbCr).Split(vbCr)
