@@ -115,7 +115,7 @@ Partial Public Class Ribbon1
                     If cntEE < 28 Then
                         CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Let, CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Get) - 1)
                         With _wordApp.Selection.Find
-                            .Execute(FindText:=Resources2.StringTable.awr(30850), MatchWildcards:=1, Wrap:=0, ReplaceWith:=Resources2.StringTable.awr(32962), Replace:=2)
+                            .Execute(FindText:=Resources2.StringTable.awr(30850), MatchWildcards:=1, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=Resources2.StringTable.awr(32962), Replace:=Word.WdReplace.wdReplaceAll)
                             ' The spare room out of 35 units is shared between four gaps. A total
                             ' of 20 gives 15 / 4 = 3.75, stored as 4.
                             EASubCount = (35 - cntEE) / 4
@@ -131,7 +131,7 @@ Partial Public Class Ribbon1
                         Console.WriteLine(2)
                         CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Let, CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Get) - 1)
                         With _wordApp.Selection.Find
-                            .Execute(FindText:=Resources2.StringTable.awr(32970), MatchWildcards:=1, Wrap:=0, ReplaceWith:=Resources2.StringTable.awr(28388), Replace:=2)
+                            .Execute(FindText:=Resources2.StringTable.awr(32970), MatchWildcards:=1, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=Resources2.StringTable.awr(28388), Replace:=Word.WdReplace.wdReplaceAll)
                             EBSubCount = (35 - cntFF) / 3
 
                             _wordApp.Selection.Paragraphs(1).Range.ParagraphFormat.TabStops.Add(_wordApp.CentimetersToPoints((2 + c1end + EBSubCount) * 15 / 39))
@@ -150,7 +150,7 @@ Partial Public Class Ribbon1
                         Console.WriteLine(3)
                         CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Let, CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Get) - 1)
                         With _wordApp.Selection.Find
-                            .Execute(FindText:=Resources2.StringTable.awr(32994), MatchWildcards:=1, Wrap:=0, ReplaceWith:=Resources2.StringTable.awr(28388), Replace:=2)
+                            .Execute(FindText:=Resources2.StringTable.awr(32994), MatchWildcards:=1, Wrap:=Word.WdFindWrap.wdFindStop, ReplaceWith:=Resources2.StringTable.awr(28388), Replace:=Word.WdReplace.wdReplaceAll)
                             ECSubCount = (35 - cntBB) / 2
 
                             _wordApp.Selection.Paragraphs(1).Range.ParagraphFormat.TabStops.Add(_wordApp.CentimetersToPoints((2 + c1end + ECSubCount) * 15 / 39))

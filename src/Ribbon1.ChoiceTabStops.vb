@@ -14,9 +14,8 @@ Partial Public Class Ribbon1
     Public Sub FindAndReplace(ByVal aa As String, Optional ByVal [as] As String = "", Optional ByVal by As Integer = 1)
         Dim doc As Word.Document = _wordApp.ActiveDocument
         With doc.Range.Find
-            ' Replace:=2 is wdReplaceAll; by is passed as MatchWildcards, so the default 1 turns
-            ' wildcards on.
-            .Execute(FindText:=aa, MatchWildcards:=by, ReplaceWith:=[as], Replace:=2)
+            ' by is passed as MatchWildcards, so the default 1 turns wildcards on.
+            .Execute(FindText:=aa, MatchWildcards:=by, ReplaceWith:=[as], Replace:=Word.WdReplace.wdReplaceAll)
         End With
     End Sub
     Public Sub 分2行()

@@ -16,12 +16,12 @@ Partial Public Class Ribbon1
 		With myRange.Find
 			' Must run before the general replace below, which keeps the matched text via ^& and
 			' would leave the 、 in place; this pass drops it.
-			.Execute(FindText:=ChrW(12289) & "A." & Chr(13), MatchWildcards:=1, ReplaceWith:=Chr(13) & "A." & Chr(13), Replace:=2)
+			.Execute(FindText:=ChrW(12289) & "A." & Chr(13), MatchWildcards:=1, ReplaceWith:=Chr(13) & "A." & Chr(13), Replace:=WdReplace.wdReplaceAll)
 		End With
 
 		'查找顿号开始的 
 		With myRange.Find
-			.Execute(FindText:=ChrW(12289) & "[A-Z]\.", MatchWildcards:=1, ReplaceWith:=Chr(13) & "^&", Replace:=2)
+			.Execute(FindText:=ChrW(12289) & "[A-Z]\.", MatchWildcards:=1, ReplaceWith:=Chr(13) & "^&", Replace:=WdReplace.wdReplaceAll)
 
 		End With
 	End Sub

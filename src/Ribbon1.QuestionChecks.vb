@@ -77,8 +77,8 @@ Partial Public Class Ribbon1
     Private Sub ExecuteFindInSelection(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 题目之间增加空行.Click
         Dim wordR As Word.Range = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
         With wordR.Find
-            ' The arguments turn on wildcards (1) and replace every match in the range (2).
-            .Execute(Resources2.StringTable.awr(31420), , , 1, , , , , , Resources2.StringTable.awr(31454), 2)
+            ' The arguments turn on wildcards (1) and replace every match in the range.
+            .Execute(Resources2.StringTable.awr(31420), , , 1, , , , , , Resources2.StringTable.awr(31454), Word.WdReplace.wdReplaceAll)
         End With
     End Sub
 

@@ -41,44 +41,44 @@ Partial Public Class Ribbon1
         _wordApp.ActiveDocument.Range.Select()
         _wordApp.Selection.ClearFormatting()
 
-        ' Replace 2 replaces every match in the document, and each pass sees the previous one's
+        ' Each pass replaces every match in the document and sees the previous one's
         ' output, so reordering these passes changes the result.
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="[.。．]\)", ReplaceWith:=". )", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="[.。．]\)", ReplaceWith:=". )", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(ReplaceWith:=").", Replace:=2, MatchWildcards:=True, FindText:="+\)\)")
+            .Execute(ReplaceWith:=").", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True, FindText:="+\)\)")
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="\)\)", ReplaceWith:=").", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="\)\)", ReplaceWith:=").", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="\)", ReplaceWith:=").", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="\)", ReplaceWith:=").", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="\.\)", ReplaceWith:=". )", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="\.\)", ReplaceWith:=". )", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="\)\.", ReplaceWith:=").", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="\)\.", ReplaceWith:=").", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
             ' Full-width brackets are converted only after the ASCII passes, so those passes never
             ' see the new text.
-            .Execute(FindText:="）", ReplaceWith:=").", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="）", ReplaceWith:=").", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="\.\)", ReplaceWith:=").", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="\.\)", ReplaceWith:=").", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With _wordApp.ActiveDocument.Content.Find
-            .Execute(FindText:="（", ReplaceWith:="(", Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="（", ReplaceWith:="(", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         _wordApp.ActiveDocument.Content.InsertAfter("")
@@ -87,7 +87,7 @@ Partial Public Class Ribbon1
         ' This runs only when no ASCII "(" remains in the document text.
         If InStr(_wordApp.ActiveDocument.Range.Text, "(") = False Then
             With _wordApp.ActiveDocument.Content.Find
-                .Execute(FindText:="\. )", ReplaceWith:=".)", Replace:=2, MatchWildcards:=True)
+                .Execute(FindText:="\. )", ReplaceWith:=".)", Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
             End With
         End If
 
@@ -101,12 +101,12 @@ Partial Public Class Ribbon1
         Dim rg As Word.Range = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
         '将2个以上选项空格全部替换为tab
         With rg.Find
-            .Execute(FindText:="( ){2,}", ReplaceWith:=Chr(9), Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="( ){2,}", ReplaceWith:=Chr(9), Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
         With rg.Find
             ' Each run of one or more full-width spaces becomes one tab.
-            .Execute(FindText:="(　){1,}", ReplaceWith:=Chr(9), Replace:=2, MatchWildcards:=True)
+            .Execute(FindText:="(　){1,}", ReplaceWith:=Chr(9), Replace:=Word.WdReplace.wdReplaceAll, MatchWildcards:=True)
         End With
 
     End Sub
