@@ -33,7 +33,7 @@ Partial Public Class Ribbon1
                 e = 39 - e
                 '上下标会导致计算错误
 
-                .Parent.Move(1)
+                .Parent.Move(Word.WdUnits.wdCharacter)
             End If
 
             .Text = "([0-9]+)(．*[ABCD].)"

@@ -32,7 +32,7 @@ Partial Public Class Ribbon1
             If .Execute() = True Then
                 anum = Len(Replace(.Parent.Text, ChrW(9), TextHelper.azf(""))) - 2
                 anum = 39 - anum
-                .Parent.MoveStart(1)
+                .Parent.MoveStart(Word.WdUnits.wdCharacter)
             End If
             .Text = Resources2.StringTable.awr(32638)
             .MatchWildcards = True

@@ -26,9 +26,9 @@ Partial Public Class Ribbon1
 
                     Dim index As Integer = 0
                     Do While Not .Parent.Paragraphs(1).Range.Text Like "【*】"
-                        ' Unit 4 is a paragraph: the found range loses one paragraph from its end
-                        ' until its first paragraph matches the bracket pattern.
-                        .Parent.MoveEnd(4, -1)
+                        ' The found range loses one paragraph from its end until its first
+                        ' paragraph matches the bracket pattern.
+                        .Parent.MoveEnd(Word.WdUnits.wdParagraph, -1)
                         index = index + 1
                         ' Gives up after 21 shrinks so a paragraph that never matches cannot stall
                         ' the loop.
@@ -39,8 +39,8 @@ Partial Public Class Ribbon1
 
                     rngTmp = .Parent.Paragraphs(1).Range
                     With rngTmp
-                        .MoveEndUntil("【", -1073741823)
-                        .MoveStartUntil("】", 1073741823)
+                        .MoveEndUntil("【", Word.WdConstants.wdBackward)
+                        .MoveStartUntil("】", Word.WdConstants.wdForward)
                     End With
 
                     ' A bracket whose text does not match this pattern ends the whole search, not
@@ -56,7 +56,7 @@ Partial Public Class Ribbon1
                     rngTmp.Text = ChrW(12304)
                     ' Collapsing to the end makes the next Execute search on from this match, so
                     ' the same bracket pair is not found again.
-                    .Parent.Collapse(0)
+                    .Parent.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                 Loop
             End With
             objFind = Nothing
@@ -178,7 +178,7 @@ Partial Public Class Ribbon1
                     End If
                 Next
 
-                .Parent.Collapse(0)
+                .Parent.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                 ' Clearing the dictionary limits the duplicate check to one question.
                 re.RemoveAll()
             Loop

@@ -109,7 +109,7 @@ Partial Public Class Ribbon1
 		For i As Integer = 0 To letters.Count - 1
 			Dim restart As String = IIf(letters(i).Text = "A", " \r 1", "")
 			letters(i).Text = ""
-			_wordApp.ActiveDocument.Range.Fields.Add(letters(i), -1, "SEQ 答案 \* ALPHABETIC" & restart, False)
+			_wordApp.ActiveDocument.Range.Fields.Add(letters(i), WdFieldType.wdFieldEmpty, "SEQ 答案 \* ALPHABETIC" & restart, False)
 		Next
 	End Sub
 

@@ -28,9 +28,7 @@ Partial Public Class Ribbon1
                 For Each sAllOption As String In {Resources2.StringTable.awr(&H82EE), Resources2.StringTable.awr(&H830A), Resources2.StringTable.awr(&H8326), Resources2.StringTable.awr(&H8342)}
                     .Text = sAllOption
                     .MatchWildcards = True
-                    ' 6 is wdStory, so the cursor goes to the start of the document before each
-                    ' pattern.
-                    _wordApp.Selection.HomeKey(6)
+                    _wordApp.Selection.HomeKey(Word.WdUnits.wdStory)
                     bIsFind = False
                     While .Execute()
                         bIsFind = True

@@ -178,8 +178,8 @@ Partial Public Class Ribbon1
         Dim nnn6 As String
         nnn6 = Resources2.StringTable.awr(31654)
         当前光标位置 = _wordApp.Selection.End
-        ' Type -1 adds an empty field, and the text typed next becomes its code.
-        _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, -1, , False)
+        ' The text typed into the empty field becomes its code.
+        _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, Word.WdFieldType.wdFieldEmpty, , False)
         _wordApp.Selection.TypeText(Resources2.StringTable.awr(26894) & nnn6)
         _wordApp.Selection.Fields.Update()
         _wordApp.Selection.NextField.Select()
@@ -194,7 +194,7 @@ Partial Public Class Ribbon1
         Dim nnn6 As String
         nnn6 = Resources2.StringTable.awr(31654)
         当前光标位置 = _wordApp.Selection.End
-        _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, -1, , False)
+        _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, Word.WdFieldType.wdFieldEmpty, , False)
         _wordApp.Selection.TypeText(Resources2.StringTable.awr(31660) & nnn6)
         _wordApp.Selection.Fields.Update()
         _wordApp.Selection.NextField.Select()

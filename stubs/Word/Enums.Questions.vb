@@ -4,6 +4,7 @@ Namespace Microsoft.Office.Interop.Word
     Partial Public Module WdConstants
         ''' <summary>Count for "as far as the document goes" (wdForward / wdBackward = -wdForward).</summary>
         Public Const wdForward As Integer = 1073741823
+        Public Const wdBackward As Integer = -1073741823
     End Module
 
     Public Enum WdCompatibility
