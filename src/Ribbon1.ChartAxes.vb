@@ -40,10 +40,10 @@ Partial Public Class Ribbon1
                         ' Catch skips only that point, so the rest of the series is still styled.
                         Try
                             With element.Chart.SeriesCollection(c).Points(c1).Format.Line
-                                ' -1 is msoTrue and DashStyle 1 is msoLineSolid, so each point's
+                                ' DashStyle 1 is msoLineSolid, so each point's
                                 ' line becomes visible, solid, black and 1.5 pt with no
                                 ' transparency.
-                                .Visible = -1
+                                .Visible = Microsoft.Office.Core.MsoTriState.msoTrue
                                 .DashStyle = 1
                                 .ForeColor.RGB = RGB(0, 0, 0)
                                 .Weight = 1.5
@@ -63,7 +63,7 @@ Partial Public Class Ribbon1
                     ' 2 is xlTickMarkInside, which puts the major tick marks inside the plot area.
                     element.Chart.Axes(k).MajorTickMark = 2
                     With element.Chart.Axes(k).Format.Line
-                        .Visible = -1
+                        .Visible = Microsoft.Office.Core.MsoTriState.msoTrue
                         .ForeColor.RGB = RGB(0, 0, 0)
                         .Weight = 1.5
                         .Transparency = 0
@@ -110,7 +110,7 @@ Partial Public Class Ribbon1
                     For c1 = 1 To element.Chart.SeriesCollection(c).Points.Count
                         Try
                             With element.Chart.SeriesCollection(c).Points(c1).Format.Line
-                                .Visible = -1
+                                .Visible = Microsoft.Office.Core.MsoTriState.msoTrue
                                 .DashStyle = 1
                                 .ForeColor.RGB = RGB(0, 0, 0)
                                 .Weight = 1.5
@@ -127,7 +127,7 @@ Partial Public Class Ribbon1
                     End Try
                     element.Chart.Axes(k).MajorTickMark = 2
                     With element.Chart.Axes(k).Format.Line
-                        .Visible = -1
+                        .Visible = Microsoft.Office.Core.MsoTriState.msoTrue
                         .ForeColor.RGB = RGB(0, 0, 0)
                         .Weight = 1.5
                         .Transparency = 0

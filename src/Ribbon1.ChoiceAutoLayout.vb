@@ -46,7 +46,7 @@ Partial Public Class Ribbon1
         ' message box, and no layout is done. Only a real selection reaches the search below.
         If _wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP Then
             _wordApp.Selection.InsertAfter("你需要将光标点在要分行的区域内！")
-            MsgBox("本函数只能对一个选择题进行操作，" & Chr(13) & "请将光标置于需要分行的选择题中后再进行操作。", 0)
+            MsgBox("本函数只能对一个选择题进行操作，" & Chr(13) & "请将光标置于需要分行的选择题中后再进行操作。", MsgBoxStyle.OkOnly)
         Else
             ' Options written as "A、" are turned into "A." first, so the measuring below starts
             ' from one separator form.
