@@ -7,7 +7,7 @@ Partial Public Class Ribbon1
 
     Public Sub 选择题自动分行函数()
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim tm1
+        Dim regex
         Dim tx0 As String
         Dim tx1 As String
         Dim tx2 As String
@@ -51,10 +51,10 @@ Partial Public Class Ribbon1
             ' Options written as "A、" are turned into "A." first, so the measuring below starts
             ' from one separator form.
             FindAndReplace("A、", "A.", 1)
-            tm1 = CreateObject("vbscript.regexp")
-            tm1.IgnoreCase = True
-            tm1.Global = True
-            tm1.Multiline = True
+            regex = CreateObject("vbscript.regexp")
+            regex.IgnoreCase = True
+            regex.Global = True
+            regex.Multiline = True
             With _wordApp.Selection.Find
                 ' This wildcard pattern finds an option letter followed by a period, a full-width
                 ' period or an enumeration comma. wdFindStop ends the loop at the end of the range
@@ -68,41 +68,41 @@ Partial Public Class Ribbon1
                 Do While .Execute()
                     tx0 = _wordApp.Selection.Text
                     stringlen = Len(tx0)
-                    tm1.Pattern = Resources2.StringTable.awr(32752)
-                    c0start = Len(tm1.Replace(tx0, ""))
+                    regex.Pattern = Resources2.StringTable.awr(32752)
+                    c0start = Len(regex.Replace(tx0, ""))
                     ' Characters the pattern removes count as half width. The result is an
                     ' Integer, so halves round to even: 4 kept plus 5 removed gives 4 + 2.5 = 6.
                     c0end = c0start + (stringlen - c0start) / 2
-                    tm1.Pattern = Resources2.StringTable.awr(32790)
-                    tx1 = tm1.Replace(tx0, "")
+                    regex.Pattern = Resources2.StringTable.awr(32790)
+                    tx1 = regex.Replace(tx0, "")
                     len1 = Len(tx1)
-                    tm1.Pattern = Resources2.StringTable.awr(32804)
-                    c1start = Len(tm1.Replace(tx1, ""))
+                    regex.Pattern = Resources2.StringTable.awr(32804)
+                    c1start = Len(regex.Replace(tx1, ""))
                     ' Each option's width uses the same half-weight rule as above.
                     c1end = c1start + (len1 - c1start) / 2
-                    tm1.Pattern = Resources2.StringTable.awr(32830)
-                    tx2 = tm1.Replace(tx0, "")
+                    regex.Pattern = Resources2.StringTable.awr(32830)
+                    tx2 = regex.Replace(tx0, "")
                     len2 = Len(tx2)
-                    tm1.Pattern = Resources2.StringTable.awr(32804)
-                    c2start = Len(tm1.Replace(tx2, ""))
+                    regex.Pattern = Resources2.StringTable.awr(32804)
+                    c2start = Len(regex.Replace(tx2, ""))
                     c2end = c2start + (len2 - c2start) / 2
-                    tm1.Pattern = Resources2.StringTable.awr(32866)
-                    tx3 = tm1.Replace(tx0, "")
+                    regex.Pattern = Resources2.StringTable.awr(32866)
+                    tx3 = regex.Replace(tx0, "")
                     len3 = Len(tx3)
-                    tm1.Pattern = Resources2.StringTable.awr(32804)
-                    c3start = Len(tm1.Replace(tx3, ""))
+                    regex.Pattern = Resources2.StringTable.awr(32804)
+                    c3start = Len(regex.Replace(tx3, ""))
                     c3end = c3start + (len3 - c3start) / 2
-                    tm1.Pattern = Resources2.StringTable.awr(32902)
-                    tx4 = tm1.Replace(tx0, "")
+                    regex.Pattern = Resources2.StringTable.awr(32902)
+                    tx4 = regex.Replace(tx0, "")
                     len4 = Len(tx4)
-                    tm1.Pattern = Resources2.StringTable.awr(32804)
-                    c4start = Len(tm1.Replace(tx4, ""))
+                    regex.Pattern = Resources2.StringTable.awr(32804)
+                    c4start = Len(regex.Replace(tx4, ""))
                     c4end = c4start + (len4 - c4start) / 2
-                    tm1.Pattern = Resources2.StringTable.awr(32938)
-                    tx5 = tm1.Replace(tx0, "")
+                    regex.Pattern = Resources2.StringTable.awr(32938)
+                    tx5 = regex.Replace(tx0, "")
                     len5 = Len(tx5)
-                    tm1.Pattern = Resources2.StringTable.awr(32804)
-                    c5start = Len(tm1.Replace(tx5, ""))
+                    regex.Pattern = Resources2.StringTable.awr(32804)
+                    c5start = Len(regex.Replace(tx5, ""))
                     c5end = c5start + (len5 - c5start) / 2
                     ' These sums decide the layout. All five widths under 28 puts the options on
                     ' one line; otherwise the groups tested below decide two lines or pairs. If no
@@ -169,7 +169,7 @@ Partial Public Class Ribbon1
                     CallByName(.Parent, Resources2.StringTable.awr(10504), CallType.Method, 0)
                 Loop
             End With
-            tm1 = Nothing
+            regex = Nothing
             MsgBox(Resources2.StringTable.awr(33016))
         End If
     End Sub

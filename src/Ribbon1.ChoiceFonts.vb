@@ -12,13 +12,13 @@ Partial Public Class Ribbon1
         选择题自动分行函数()
     End Sub
     Public Sub FormatChoiceQuestions()
-        Dim a As Integer, b As Integer, c As Integer
-        Dim d As Integer, e As Integer
+        Dim matchNumber As Integer, b As Integer, selectionEnd As Integer
+        Dim stemRoom As Integer, tabColumn As Integer
 
-        a = 1 : b = 1
+        matchNumber = 1 : b = 1
         ' The end of the original selection is kept before Find starts moving the selection from
         ' match to match; this is the loop's stop point.
-        c = Me._wordApp.Selection.End
+        selectionEnd = Me._wordApp.Selection.End
 
         With Me._wordApp.Selection.Find
             .ClearFormatting()
@@ -27,10 +27,10 @@ Partial Public Class Ribbon1
             .MatchWildcards = True
 
             If .Execute() = True Then
-                e = Len(.Parent.Text) - 2
+                tabColumn = Len(.Parent.Text) - 2
                 ' The tab width comes from the line length: a 12-character match gives 39 - 10 =
                 ' 29.
-                e = 39 - e
+                tabColumn = 39 - tabColumn
                 '上下标会导致计算错误
 
                 .Parent.Move(Word.WdUnits.wdCharacter)
@@ -39,16 +39,16 @@ Partial Public Class Ribbon1
             .Text = "([0-9]+)(．*[ABCD].)"
             .MatchWildcards = True
             If .Execute() = True Then
-                d = Len(.Parent.Text) - 2
-                d = 39 - d
+                stemRoom = Len(.Parent.Text) - 2
+                stemRoom = 39 - stemRoom
 
                 ' The result is kept below the second measure minus 7 and never above 20, so 20
                 ' gives a tab stop at 20 * 15 / 39 ≈ 7.69 cm.
-                If e > d Then
-                    e = d - 7
+                If tabColumn > stemRoom Then
+                    tabColumn = stemRoom - 7
                 End If
-                If e > 20 Then
-                    e = 20
+                If tabColumn > 20 Then
+                    tabColumn = 20
                 End If
                 .Parent.Select()
             End If
@@ -59,27 +59,27 @@ Partial Public Class Ribbon1
 
             While (.Execute() = True)
 
-                If (.Parent.Start > c) Then
+                If (.Parent.Start > selectionEnd) Then
                     Exit While
                 End If
 
                 ' This widens the match two characters to the left so they take the font too.
                 .Parent.Start = .Parent.Start - 2
 
-                ' Since a starts at 1, the first match gets 隶书 plus a tab stop, and the fonts
+                ' Since matchNumber starts at 1, the first match gets 隶书 plus a tab stop, and the fonts
                 ' alternate after that.
-                If ((a / 2 = Int(a / 2))) Then
+                If ((matchNumber / 2 = Int(matchNumber / 2))) Then
                     .Parent.Font.Name = "汉仪楷体简"
                 Else
                     .Parent.Font.Name = "隶书"
 
                     With Me._wordApp.Selection.ParagraphFormat.TabStops
-                        .Add(Me._wordApp.CentimetersToPoints(e * 15 / 39))
+                        .Add(Me._wordApp.CentimetersToPoints(tabColumn * 15 / 39))
                     End With
                 End If
 
 
-                a = a + 1
+                matchNumber = matchNumber + 1
                 .Parent.Move(0)
                 b = b + 1
             End While
@@ -93,10 +93,10 @@ Partial Public Class Ribbon1
     '############################
 
     Public Sub PrefixParagraphs()
-        Dim a As Integer, b As Integer
+        Dim matchNumber As Integer, selectionEnd As Integer
 
-        b = Me._wordApp.Selection.End
-        a = 1
+        selectionEnd = Me._wordApp.Selection.End
+        matchNumber = 1
         With Me._wordApp.Selection.Find
 
             .ClearFormatting()
@@ -105,18 +105,18 @@ Partial Public Class Ribbon1
 
             While (.Execute() = True)
 
-                If (.Parent.Start > b) Then
+                If (.Parent.Start > selectionEnd) Then
 
                     Exit While
                 End If
 
                 ' The first match is left unchanged; only later ones get the prefix.
-                If a > 1 Then
+                If matchNumber > 1 Then
                     .Parent.Text = "汉仪楷体简" & .Parent.Text
                     .Parent.Move(0)
                 End If
 
-                a = a + 1
+                matchNumber = matchNumber + 1
             End While
 
         End With

@@ -9,20 +9,20 @@ Partial Public Class Ribbon1
     ''' <summary>
     ''' 替换
     ''' </summary>
-    ''' <param name="aa">被替换的</param>
-    ''' <param name="as">替换为</param>
-    Public Sub FindAndReplace(ByVal aa As String, Optional ByVal [as] As String = "", Optional ByVal by As Integer = 1)
+    ''' <param name="findText">被替换的</param>
+    ''' <param name="replaceText">替换为</param>
+    Public Sub FindAndReplace(ByVal findText As String, Optional ByVal replaceText As String = "", Optional ByVal matchWildcards As Integer = 1)
         Dim doc As Word.Document = _wordApp.ActiveDocument
         With doc.Range.Find
-            ' by is passed as MatchWildcards, so the default 1 turns wildcards on.
-            .Execute(FindText:=aa, MatchWildcards:=by, ReplaceWith:=[as], Replace:=Word.WdReplace.wdReplaceAll)
+            ' The default 1 turns wildcards on.
+            .Execute(FindText:=findText, MatchWildcards:=matchWildcards, ReplaceWith:=replaceText, Replace:=Word.WdReplace.wdReplaceAll)
         End With
     End Sub
     Public Sub 分2行()
         Dim anum As Integer
         Dim i As Integer = 1
         Dim k As Integer = 1
-        Dim l As Integer = _wordApp.Selection.End
+        Dim selectionEnd As Integer = _wordApp.Selection.End
         Dim jj, ls As Integer
         With _wordApp.Selection.Find
             .ClearFormatting()
@@ -47,7 +47,7 @@ Partial Public Class Ribbon1
             .Text = "(.)" & Chr(11)
             .MatchWildcards = True
             Do While .Execute() = True
-                If .Parent.End > l Then Exit Sub
+                If .Parent.End > selectionEnd Then Exit Sub
                 ' Drops the last two characters from the selected match, so assigning Text below
                 ' leaves them in place.
                 .Parent.End -= 2
@@ -73,26 +73,27 @@ Partial Public Class Ribbon1
             Loop
         End With
     End Sub
-    Public Sub AddTabStops(ByVal aa As Object)
-        Dim l As Integer = _wordApp.Selection.End
+    Public Sub AddTabStops(ByVal spareWidth As Object)
+        Dim selectionEnd As Integer = _wordApp.Selection.End
         Dim i As Integer = 1
-        Dim aq As Integer
+        Dim tabColumn As Integer
         With _wordApp.Selection.Find
             .ClearFormatting()
             .Text = Resources2.StringTable.awr(32684)
             .MatchWildcards = True
             Do While .Execute() = True
-                ' Execute moves the selection onto each match, so l, taken before searching, keeps
-                ' the loop inside the original selection.
-                If .Parent.End > l Then Exit Sub
+                ' Execute moves the selection onto each match, so selectionEnd, taken before
+                ' searching, keeps the loop inside the original selection.
+                If .Parent.End > selectionEnd Then Exit Sub
                 .Parent.End -= 2
                 .Parent.Text = Resources2.StringTable.awr(26704)
                 ' Distance of the match from its paragraph start in characters, plus a quarter of
-                ' aa for each match so far; the Double result is rounded into Integer aq.
-                aq = (_wordApp.Selection.End - _wordApp.Selection.Paragraphs.Item(1).Range.Start) + aa * i / 4
+                ' spareWidth for each match so far; the Double result is rounded into Integer
+                ' tabColumn.
+                tabColumn = (_wordApp.Selection.End - _wordApp.Selection.Paragraphs.Item(1).Range.Start) + spareWidth * i / 4
                 With _wordApp.Selection.ParagraphFormat.TabStops
-                    ' Converts characters to centimetres at 15/39 cm each, so aq = 26 gives 10 cm.
-                    .Add(_wordApp.CentimetersToPoints(aq * 15 / (39)))
+                    ' Converts characters to centimetres at 15/39 cm each, so tabColumn = 26 gives 10 cm.
+                    .Add(_wordApp.CentimetersToPoints(tabColumn * 15 / (39)))
                 End With
                 .Parent.MoveStart(0)
                 i = i + 1

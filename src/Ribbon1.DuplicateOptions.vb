@@ -119,15 +119,15 @@ Partial Public Class Ribbon1
         Dim i As Integer
         _wordApp.ActiveDocument.Range.Font.NameAscii = "Times New Roman"
 
-        Dim re As Object
-        Dim re2 As Object
-        re = CreateObject("Scripting.Dictionary")
-        re2 = CreateObject("VBScript.RegExp")
-        re2.Global = True '全文本查找
-        re2.ignorecase = True '忽略大小写
-        re2.MultiLine = True '$匹配行的结尾
+        Dim seenOptions As Object
+        Dim labelPattern As Object
+        seenOptions = CreateObject("Scripting.Dictionary")
+        labelPattern = CreateObject("VBScript.RegExp")
+        labelPattern.Global = True '全文本查找
+        labelPattern.ignorecase = True '忽略大小写
+        labelPattern.MultiLine = True '$匹配行的结尾
         ' An option's label, with the space or tab before it, splits one line's options apart.
-        re2.Pattern = "\s*[A-Z][.、．]"
+        labelPattern.Pattern = "\s*[A-Z][.、．]"
 
         With _wordApp.ActiveDocument.Range.Find
             .ClearFormatting()
@@ -151,36 +151,36 @@ Partial Public Class Ribbon1
                     End If
                 Loop
 
-                Dim words As String
+                Dim stemLabel As String
 
                 ' The first space-separated token of the stem is what the report lists for this
                 ' question.
-                words = Split(Replace(rng.Text, vbCr, " "))(0)
+                stemLabel = Split(Replace(rng.Text, vbCr, " "))(0)
 
                 ' The found range takes in every option line that follows.
                 Do
                     .Parent.MoveEnd(Word.WdUnits.wdParagraph, 1)
                 Loop While 是选项(.Parent.Next(Word.WdUnits.wdParagraph)?.Text)
 
-                Dim aArr As Object
+                Dim parts As Object
 
-                aArr = Split(re2.Replace(Replace(.Parent.Text, " ", vbNullString), Chr(13)), Chr(13))
+                parts = Split(labelPattern.Replace(Replace(.Parent.Text, " ", vbNullString), Chr(13)), Chr(13))
                 Dim k As Integer
-                For k = LBound(aArr) To UBound(aArr)
-                    If aArr(k) = vbNullString Then
+                For k = LBound(parts) To UBound(parts)
+                    If parts(k) = vbNullString Then
                         ' The part before an option's label is no option.
-                    ElseIf re.Exists(aArr(k)) Then
-                        strError = strError & words & vbCrLf
+                    ElseIf seenOptions.Exists(parts(k)) Then
+                        strError = strError & stemLabel & vbCrLf
                         ' A question is listed once, however many of its options repeat.
                         Exit For
                     Else
-                        re.Add(aArr(k), 1)
+                        seenOptions.Add(parts(k), 1)
                     End If
                 Next
 
                 .Parent.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                 ' Clearing the dictionary limits the duplicate check to one question.
-                re.RemoveAll()
+                seenOptions.RemoveAll()
             Loop
 
         End With

@@ -5,7 +5,7 @@ Imports Word = Microsoft.Office.Interop.Word
 Partial Public Class Ribbon1
 	Inherits RibbonBase
 
-	Private Sub ReplaceInSelection(aa As Object, [as] As RibbonControlEventArgs) Handles 每个选项单独一行.Click
+	Private Sub ReplaceInSelection(sender As Object, e As RibbonControlEventArgs) Handles 每个选项单独一行.Click
 		_wordApp = CType(AddInHost.AddInContext.ThisAddIn.Application, Word.Application)
 		Dim myRange As Word.Range
 
@@ -27,17 +27,17 @@ Partial Public Class Ribbon1
 	End Sub
 
 
-	Private Sub ConvertBQuestionsToA(aa As Object, [as] As RibbonControlEventArgs) Handles B型题转A型题.Click
+	Private Sub ConvertBQuestionsToA(sender As Object, e As RibbonControlEventArgs) Handles B型题转A型题.Click
 		B型题转A型题函数()
 	End Sub
 
-	Private Sub InsertAnswerSequence(aa As Object, [as] As RibbonControlEventArgs) Handles 自定义答案序列.Click
+	Private Sub InsertAnswerSequence(sender As Object, e As RibbonControlEventArgs) Handles 自定义答案序列.Click
 
 		' Same text the first Find in ReplaceInSelection matches.
 		Dim customAnswer As String = ChrW(12289) & "A." & Chr(13)
 
-		Dim toc As Boolean = _wordApp.Selection.Type = WdSelectionType.wdSelectionIP
-		If toc Then
+		Dim atCaret As Boolean = _wordApp.Selection.Type = WdSelectionType.wdSelectionIP
+		If atCaret Then
 			_wordApp.Selection.InsertAfter(customAnswer)
 			MsgBox("自定义答案序列添加成功")
 			Exit Sub

@@ -9,7 +9,7 @@ Partial Public Class Ribbon1
     '选项的ABCD顺序是否规范
     '--------------------------------------------------
     Public Sub 选项顺序不规范检测()
-        Dim aaaray As New 查找替换选择
+        Dim choiceForm As New 查找替换选择
         Dim bIsFind As Boolean = True
         With _wordApp.ActiveDocument
             .Range().Font.NameAscii = Resources2.StringTable.awr(&H1934)
@@ -38,8 +38,8 @@ Partial Public Class Ribbon1
                         ' responsive during the wait.
                         GlobalState.WaitingForChoice = True
 
-                        If Not aaaray.Visible Then
-                            With aaaray
+                        If Not choiceForm.Visible Then
+                            With choiceForm
                                 .Show()
                             End With
                         End If
@@ -62,7 +62,7 @@ Partial Public Class Ribbon1
                 Next
             End While
         End With
-        aaaray.Close()
+        choiceForm.Close()
         MsgBox(Resources2.StringTable.awr(&H8372))
     End Sub
 

@@ -58,8 +58,8 @@ Partial Public Class Ribbon1
     End Sub
 
     Private Sub ShowTxtListReader(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 按Txt列表读取word文档.Click
-        Dim ad As New 按Txt列表读取word文档
-        ad.Show()
+        Dim frm As New 按Txt列表读取word文档
+        frm.Show()
     End Sub
     ''' <summary>
     ''' A zero end page means one page. With 10 pages, (3) spans page 3 up to the jump to page 4,
@@ -67,12 +67,12 @@ Partial Public Class Ribbon1
     ''' </summary>
     Public Function 选定页内容(ByVal 起始页 As Integer, Optional ByVal 终止页 As Integer = 0) As Word.Range
         If 终止页 = 0 Then 终止页 = 起始页
-        Dim fwe, endqu As Word.Range, startpos, endpos, pages As Integer
-        fwe = _wordApp.ActiveDocument.Range(0, 0)
-        startpos = fwe.GoTo(1, 1, 起始页).Start
+        Dim docStart, endqu As Word.Range, startpos, endpos, pages As Integer
+        docStart = _wordApp.ActiveDocument.Range(0, 0)
+        startpos = docStart.GoTo(1, 1, 起始页).Start
         pages = _wordApp.ActiveDocument.Content.ComputeStatistics(Word.WdStatistic.wdStatisticPages)
         If 终止页 < pages Then
-            endpos = fwe.GoTo(1, 1, 终止页 + 1).End
+            endpos = docStart.GoTo(1, 1, 终止页 + 1).End
         Else
             endpos = _wordApp.ActiveDocument.Content.End
         End If
@@ -95,7 +95,7 @@ Partial Public Class Ribbon1
     End Sub
 
     Private Sub ShowWildcardFind(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles Group10.DialogLauncherClick
-        Dim fwefd As New strongFind
+        Dim findForm As New strongFind
         ' Stores the window handle FindWindow found, or zero when none matches.
         GlobalState.WordWindowHandle = GlobalState.NativeMethods.FindWindow("MSWordDoc", Nothing)
         ' Ctrl+Shift shows only the message and never opens the form.
@@ -103,15 +103,15 @@ Partial Public Class Ribbon1
             MsgBox(34032)
             Exit Sub
         ElseIf (Control.ModifierKeys And Keys.Control) = Keys.Control Then
-            fwefd.Show(New FormTop(GlobalState.WordWindowHandle))
+            findForm.Show(New FormTop(GlobalState.WordWindowHandle))
             Exit Sub
         ElseIf (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then
-            fwefd.Show(New FormTop(GlobalState.WordWindowHandle))
+            findForm.Show(New FormTop(GlobalState.WordWindowHandle))
             Exit Sub
         ElseIf GlobalState.WordWindowHandle = 0 Then
-            fwefd.Show()
+            findForm.Show()
         Else
-            fwefd.Show(New FormTop(GlobalState.WordWindowHandle))        '将窗体设为Word进程的子窗口
+            findForm.Show(New FormTop(GlobalState.WordWindowHandle))        '将窗体设为Word进程的子窗口
         End If
     End Sub
 

@@ -5,18 +5,18 @@ Partial Public Class Ribbon1
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Sub seq域填空题选择题题干加选项缩进函数()
-        Dim seq As Word.Range
+        Dim scope As Word.Range
         ' An insertion point means nothing is selected, so the whole document is processed;
         ' otherwise only the selected range is.
-        seq = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
-        For Each ssaq在 As Word.Paragraph In seq.Paragraphs
+        scope = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
+        For Each para As Word.Paragraph In scope.Paragraphs
             ' DoEvents keeps Word responsive while a long document is walked paragraph by
             ' paragraph.
             System.Windows.Forms.Application.DoEvents()
             ' And binds tighter than Or, so the InStr test applies only to the second pattern;
             ' text matching the first pattern enters this branch on its own.
-            If ssaq在.Range.Text Like (Resources2.StringTable.awr(31280)) Or ssaq在.Range.Text Like (Resources2.StringTable.awr(31298)) And InStr(ssaq在.Range.Text, Resources2.StringTable.awr(14724)) > 0 Then
-                With ssaq在.Range.ParagraphFormat
+            If para.Range.Text Like (Resources2.StringTable.awr(31280)) Or para.Range.Text Like (Resources2.StringTable.awr(31298)) And InStr(para.Range.Text, Resources2.StringTable.awr(14724)) > 0 Then
+                With para.Range.ParagraphFormat
                     ' Each property is set more than once, and only the last value stays; here the
                     ' first line ends at -1.5 characters.
                     .LeftIndent = 0
@@ -28,11 +28,11 @@ Partial Public Class Ribbon1
                     .CharacterUnitFirstLineIndent = -2
                     .CharacterUnitFirstLineIndent = -1.5
                 End With
-            ElseIf ssaq在.Range.Text Like (Resources2.StringTable.awr(31280)) Or ssaq在.Range.Text Like (Resources2.StringTable.awr(31298)) Then
+            ElseIf para.Range.Text Like (Resources2.StringTable.awr(31280)) Or para.Range.Text Like (Resources2.StringTable.awr(31298)) Then
                 ' A paragraph matching the stem patterns is indented only when the paragraph after
                 ' it matches the pattern handled by the third branch; the last one has none.
-                If ssaq在.Next?.Range.Text Like (Resources2.StringTable.awr(30610)) Then
-                    With ssaq在.Range.ParagraphFormat
+                If para.Next?.Range.Text Like (Resources2.StringTable.awr(30610)) Then
+                    With para.Range.ParagraphFormat
                         .LeftIndent = 0
                         .CharacterUnitLeftIndent = 0
                         .LeftIndent = 0
@@ -42,8 +42,8 @@ Partial Public Class Ribbon1
                         .CharacterUnitFirstLineIndent = -2
                     End With
                 End If
-            ElseIf ssaq在.Range.Text Like (Resources2.StringTable.awr(30610)) Then
-                With ssaq在.Range.ParagraphFormat
+            ElseIf para.Range.Text Like (Resources2.StringTable.awr(30610)) Then
+                With para.Range.ParagraphFormat
                     .LeftIndent = 0
                     .CharacterUnitLeftIndent = 0
                     .LeftIndent = 0
@@ -118,10 +118,10 @@ Partial Public Class Ribbon1
 
     Private Sub HighlightMatchingTextRed(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 本文档重复题目检查.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim a题库 As Object
+        Dim 题库 As Object
 
-        a题库 = CreateObject(Resources2.StringTable.awr(31026))
-        Dim bb结束字符 As String
+        题库 = CreateObject(Resources2.StringTable.awr(31026))
+        Dim 题目文本 As String
 
         With _wordApp.ActiveDocument.Range(, ).Find
             .ClearFormatting()
@@ -140,8 +140,8 @@ Partial Public Class Ribbon1
                         If IsNumeric(CallByName(CallByName(CallByName(CallByName(.Parent, Resources2.StringTable.awr(10458), CallType.Get, 1), Resources2.StringTable.awr(12214), CallType.Get), Resources2.StringTable.awr(31566), CallType.Get, 1), Resources2.StringTable.awr(31582), CallType.Get)) Then
                             ' This text, minus its last character, is the key; two questions with
                             ' the same text give the same key.
-                            bb结束字符 = _wordApp.ActiveDocument.Range(CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Get), CallByName(CallByName(CallByName(.Parent, Resources2.StringTable.awr(10458), CallType.Get, 1), Resources2.StringTable.awr(12214), CallType.Get), Resources2.StringTable.awr(25414), CallType.Get) - 1).Text
-                            If CallByName(a题库, Resources2.StringTable.awr(31144), CallType.Method, bb结束字符) Then
+                            题目文本 = _wordApp.ActiveDocument.Range(CallByName(.Parent, Resources2.StringTable.awr(25414), CallType.Get), CallByName(CallByName(CallByName(.Parent, Resources2.StringTable.awr(10458), CallType.Get, 1), Resources2.StringTable.awr(12214), CallType.Get), Resources2.StringTable.awr(25414), CallType.Get) - 1).Text
+                            If CallByName(题库, Resources2.StringTable.awr(31144), CallType.Method, 题目文本) Then
                                 _wordApp.ActiveDocument.Range(CallByName(CallByName(CallByName(.Parent, Resources2.StringTable.awr(10458), CallType.Get, 1), Resources2.StringTable.awr(12214), CallType.Get), Resources2.StringTable.awr(25414), CallType.Get) - 1, CallByName(CallByName(CallByName(.Parent, Resources2.StringTable.awr(10458), CallType.Get, 1), Resources2.StringTable.awr(12214), CallType.Get), Resources2.StringTable.awr(25414), CallType.Get) - 1).InsertAfter(Resources2.StringTable.awr(12300))
                                 ' Positions are read again after the insertion above, so this
                                 ' five-character red span is measured from the new paragraph end.
@@ -153,7 +153,7 @@ Partial Public Class Ribbon1
                                 Exit Sub
                             Else
                                 ' Only the key matters; the stored value 1 is never read.
-                                a题库(bb结束字符) = 1
+                                题库(题目文本) = 1
                             End If
                         End If
                     End If

@@ -13,7 +13,7 @@ Partial Public Class Ribbon1
     Private Sub CopyQuestionsClick(sender As Object, e As RibbonControlEventArgs) Handles Word题目转PPT.Click
         Dim PPT_Running As Object
         Dim PPT_App As Object = AddInHost.AddInContext.ThisAddIn.Application
-        Dim PPT_Nf As String
+        Dim templateName As String
         Try
             ' GetObject with no path raises an error when no PowerPoint instance is running, so
             ' the catch stops the command before the document is changed.
@@ -22,10 +22,10 @@ Partial Public Class Ribbon1
             MsgBox("请打开目标PPT")
             Exit Sub
         End Try
-        PPT_Nf = "空白演示文稿"
+        templateName = "空白演示文稿"
 
         If PPT_App.ActivePresentation.Slides.Count = 1 Then
-            PPT_App.ActivePresentation.ApplyTemplate(PPT_Nf)
+            PPT_App.ActivePresentation.ApplyTemplate(templateName)
             MsgBox("当前激活的PPT页面不存在，无法创建，请重新选中.请建立页面后再点击此按钮.")
             Exit Sub
         End If

@@ -8,11 +8,11 @@ Partial Public Class Ribbon1
         Dim shapeIndex, animationIndex
         n2 = 1
         Dim objShape, objShapeRange
-        Dim PPTapp
-        PPTapp = CreateObject(Resources2.StringTable.awr(31472), TextHelper.azf(""))
-        CallByName(PPTapp, Resources2.StringTable.awr(10112), CallType.Let, 1)
-        CallByName(PPTapp, Resources2.StringTable.awr(17834), CallType.Let, 1)
-        CallByName(PPTapp, Resources2.StringTable.awr(31094), CallType.Let, Resources2.StringTable.awr(31702))
+        Dim matcher
+        matcher = CreateObject(Resources2.StringTable.awr(31472), TextHelper.azf(""))
+        CallByName(matcher, Resources2.StringTable.awr(10112), CallType.Let, 1)
+        CallByName(matcher, Resources2.StringTable.awr(17834), CallType.Let, 1)
+        CallByName(matcher, Resources2.StringTable.awr(31094), CallType.Let, Resources2.StringTable.awr(31702))
         ' GetObject without a path attaches to an instance already running and raises an error
         ' if there is none.
         Dim pptApplication = GetObject(, Resources2.StringTable.awr(27158))
@@ -26,7 +26,7 @@ Partial Public Class Ribbon1
                     ' The matches are read once, before any text of this shape is changed
                     ' inside the loop, so each later match is moved by the text inserted so far.
                     Dim inserted As Integer = 0
-                    Dim matches = CallByName(PPTapp, Resources2.StringTable.awr(29558), CallType.Get, CallByName(CallByName(CallByName(objShape, Resources2.StringTable.awr(27780), CallType.Get), Resources2.StringTable.awr(27802), CallType.Get), Resources2.StringTable.awr(4078), CallType.Get))
+                    Dim matches = CallByName(matcher, Resources2.StringTable.awr(29558), CallType.Get, CallByName(CallByName(CallByName(objShape, Resources2.StringTable.awr(27780), CallType.Get), Resources2.StringTable.awr(27802), CallType.Get), Resources2.StringTable.awr(4078), CallType.Get))
                     For Each objMatch As Object In matches
                         objShapeRange = CallByName(CallByName(objShape, Resources2.StringTable.awr(27780), CallType.Get), Resources2.StringTable.awr(27802), CallType.Get)
                         CallByName(CallByName(objShapeRange, Resources2.StringTable.awr(12314), CallType.Get, CallByName(objMatch, Resources2.StringTable.awr(17914), CallType.Get) + inserted + 1, CallByName(objMatch, Resources2.StringTable.awr(31792), CallType.Get)), Resources2.StringTable.awr(25378), CallType.Method)
@@ -64,7 +64,7 @@ Partial Public Class Ribbon1
 
 
     Public Sub 选择题自动分行并加入制表符函数()
-        Dim myNumField As Integer
+        Dim charLimit As Integer
         Dim wordApp = GetObject(, Resources2.StringTable.awr(10042))
         Dim insertText As String = Resources2.StringTable.awr(32080)
         ' When this is 1, the text is inserted, the user is told, and nothing else runs.
@@ -82,7 +82,7 @@ Partial Public Class Ribbon1
         FindAndReplace(Resources2.StringTable.awr(32552), Resources2.StringTable.awr(2880), 1)
 
         '选择题自动分行
-        myNumField = CInt(CallByName(CallByName(CallByName(wordApp, Resources2.StringTable.awr(12182), CallType.Get), Resources2.StringTable.awr(5938), CallType.Get), Resources2.StringTable.awr(32576), CallType.Get))
+        charLimit = CInt(CallByName(CallByName(CallByName(wordApp, Resources2.StringTable.awr(12182), CallType.Get), Resources2.StringTable.awr(5938), CallType.Get), Resources2.StringTable.awr(32576), CallType.Get))
 
         For Each objParagraph As Word.Paragraph In CallByName(CallByName(wordApp, Resources2.StringTable.awr(12182), CallType.Get), Resources2.StringTable.awr(10458), CallType.Get)
 
@@ -93,29 +93,29 @@ Partial Public Class Ribbon1
 
                 ' With a threshold of 30, a paragraph longer than 60 characters goes here and
                 ' skips the other checks.
-                If Len(objParagraph.Range.Text) > 2 * myNumField Then
+                If Len(objParagraph.Range.Text) > 2 * charLimit Then
                     PrefixParagraphs()
                     ' The checks run in order and the first one that holds ends this
                     ' paragraph. FormatChoiceQuestions runs only when none held.
-                    GoTo Line12      '结束该段，进入下一个循环
+                    GoTo NextParagraph      '结束该段，进入下一个循环
                 End If
 
                 ' The argument uses the full length, removed characters included. With a
                 ' threshold of 40 and 38 characters of which 4 are removed, 34 < 40 and 2 is
                 ' passed. The value can be zero or negative.
-                If Len(Replace(objParagraph.Range.Text, Resources2.StringTable.awr(2880), TextHelper.azf(""))) < myNumField Then
-                    AddTabStops(myNumField - Len(objParagraph.Range.Text))
-                    GoTo Line12      '结束该段，进入下一个循环
+                If Len(Replace(objParagraph.Range.Text, Resources2.StringTable.awr(2880), TextHelper.azf(""))) < charLimit Then
+                    AddTabStops(charLimit - Len(objParagraph.Range.Text))
+                    GoTo NextParagraph      '结束该段，进入下一个循环
                 End If
 
                 ' Both the part before the marker and the remainder from it must fit the limit.
-                If Len(Replace(Left(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) < myNumField _
-                    And Len(Replace(Mid(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) < myNumField Then
+                If Len(Replace(Left(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) < charLimit _
+                    And Len(Replace(Mid(objParagraph.Range.Text, InStr(objParagraph.Range.Text, Resources2.StringTable.awr(32598))), Resources2.StringTable.awr(2880), TextHelper.azf(""))) < charLimit Then
                     分2行()
-                    GoTo Line12      '结束该段，进入下一个循环
+                    GoTo NextParagraph      '结束该段，进入下一个循环
                 End If
                 FormatChoiceQuestions()
-Line12:
+NextParagraph:
             End If
         Next
         MsgBox(Resources2.StringTable.awr(32606), MsgBoxStyle.OkOnly)
