@@ -12,10 +12,10 @@ Partial Public Class Ribbon1
         选择题自动分行函数()
     End Sub
     Public Sub FormatChoiceQuestions()
-        Dim matchNumber As Integer, b As Integer, selectionEnd As Integer
+        Dim matchNumber As Integer, selectionEnd As Integer
         Dim stemRoom As Integer, tabColumn As Integer
 
-        matchNumber = 1 : b = 1
+        matchNumber = 1
         ' The end of the original selection is kept before Find starts moving the selection from
         ' match to match; this is the loop's stop point.
         selectionEnd = Me._wordApp.Selection.End
@@ -81,7 +81,6 @@ Partial Public Class Ribbon1
 
                 matchNumber = matchNumber + 1
                 .Parent.Move(0)
-                b = b + 1
             End While
 
         End With

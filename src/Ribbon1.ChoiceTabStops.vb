@@ -21,7 +21,6 @@ Partial Public Class Ribbon1
     Public Sub 分2行()
         Dim anum As Integer
         Dim i As Integer = 1
-        Dim k As Integer = 1
         Dim selectionEnd As Integer = _wordApp.Selection.End
         Dim jj, ls As Integer
         With _wordApp.Selection.Find
@@ -69,7 +68,6 @@ Partial Public Class Ribbon1
                 End If
                 i = i + 1
                 .Parent.MoveStart(0)
-                k = k + 1
             Loop
         End With
     End Sub

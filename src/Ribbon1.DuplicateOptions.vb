@@ -15,7 +15,7 @@ Partial Public Class Ribbon1
 
             objFind = .Range.Find
             objFind.ClearFormatting()
-            objFind.Text = ChrW(12302) + "*" + ChrW(12303) + ""
+            objFind.Text = ChrW(12302) + "*" + ChrW(12303)
             objFind.Replacement.Text = vbNullString
             objFind.MatchWildcards = True
 
@@ -72,17 +72,13 @@ Partial Public Class Ribbon1
     End Sub
 
     Public Sub 整理格式()
-        Dim 查找内容 As String
-        Dim 测试文本 As String
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
 
         _wordApp.ActiveDocument.Content.Find.Execute(FindText:="^13[A-Za-z][.、．]", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="^&     ", Replace:=Word.WdReplace.wdReplaceAll)
 
-        查找内容 = "([^13])udl"
-        _wordApp.ActiveDocument.Content.Find.Execute(FindText:=查找内容, Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="\1 udl", Replace:=Word.WdReplace.wdReplaceAll)
+        _wordApp.ActiveDocument.Content.Find.Execute(FindText:="([^13])udl", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="\1 udl", Replace:=Word.WdReplace.wdReplaceAll)
 
-        测试文本 = "udl([^13])"
-        _wordApp.ActiveDocument.Content.Find.Execute(FindText:=测试文本, Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="udl \1", Replace:=Word.WdReplace.wdReplaceAll)
+        _wordApp.ActiveDocument.Content.Find.Execute(FindText:="udl([^13])", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="udl \1", Replace:=Word.WdReplace.wdReplaceAll)
         ' Must run after the previous replacement, which adds a second space where one already
         ' followed udl.
         _wordApp.ActiveDocument.Content.Find.Execute(FindText:="udl  ([^13])", Wrap:=Word.WdFindWrap.wdFindStop, MatchWildcards:=True, ReplaceWith:="udl \1", Replace:=Word.WdReplace.wdReplaceAll)

@@ -6,7 +6,7 @@ Partial Public Class Ribbon1
 	Inherits RibbonBase
 
 	Private Sub ReplaceInSelection(sender As Object, e As RibbonControlEventArgs) Handles 每个选项单独一行.Click
-		_wordApp = CType(AddInHost.AddInContext.ThisAddIn.Application, Word.Application)
+		_wordApp = AddInHost.AddInContext.ThisAddIn.Application
 		Dim myRange As Word.Range
 
 		' A bare cursor processes the whole document.
@@ -53,7 +53,7 @@ Partial Public Class Ribbon1
 	''' ends a group. A bare cursor processes the whole document, as the other question tools do.
 	''' </summary>
 	Sub B型题转A型题函数()
-		_wordApp = CType(AddInHost.AddInContext.ThisAddIn.Application, Word.Application)
+		_wordApp = AddInHost.AddInContext.ThisAddIn.Application
 		Dim rg As Word.Range = IIf(_wordApp.Selection.Type = WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
 		Dim ps As New List(Of Word.Range)
 		For Each p As Word.Paragraph In rg.Paragraphs

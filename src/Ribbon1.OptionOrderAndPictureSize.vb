@@ -17,7 +17,7 @@ Partial Public Class Ribbon1
 
         ' A collapsed cursor means the whole document is searched; otherwise only the selection
         ' is. IIf evaluates both branches, so both objects are read either way.
-        Dim searchRange As Word.Range = CType(IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range), Word.Range)
+        Dim searchRange As Word.Range = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
         ' Find runs on a duplicate so searchRange keeps its original bounds for the reset after
         ' each pattern.
         With searchRange.Duplicate.Find

@@ -67,7 +67,7 @@ Partial Public Class Ribbon1
     ''' </summary>
     Public Function 选定页内容(ByVal 起始页 As Integer, Optional ByVal 终止页 As Integer = 0) As Word.Range
         If 终止页 = 0 Then 终止页 = 起始页
-        Dim docStart, endqu As Word.Range, startpos, endpos, pages As Integer
+        Dim docStart As Word.Range, startpos, endpos, pages As Integer
         docStart = _wordApp.ActiveDocument.Range(0, 0)
         startpos = docStart.GoTo(1, 1, 起始页).Start
         pages = _wordApp.ActiveDocument.Content.ComputeStatistics(Word.WdStatistic.wdStatisticPages)
@@ -78,8 +78,7 @@ Partial Public Class Ribbon1
         End If
         ' Selects the range and also returns a new range over the same positions.
         _wordApp.ActiveDocument.Range(startpos, endpos).Select()
-        endqu = _wordApp.ActiveDocument.Range(startpos, endpos)
-        Return endqu
+        Return _wordApp.ActiveDocument.Range(startpos, endpos)
     End Function
 
     Private Sub ConvertNumbersAndUnlinkFields(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 全文去除域和超链接.Click

@@ -174,13 +174,9 @@ Partial Public Class Ribbon1
 
     Private Sub InsertSeqNumberField(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 当前位置插入seq域编号.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
-        Dim 当前光标位置 As Integer
-        Dim nnn6 As String
-        nnn6 = Resources2.StringTable.awr(31654)
-        当前光标位置 = _wordApp.Selection.End
         ' The text typed into the empty field becomes its code.
         _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, Word.WdFieldType.wdFieldEmpty, , False)
-        _wordApp.Selection.TypeText(Resources2.StringTable.awr(26894) & nnn6)
+        _wordApp.Selection.TypeText(Resources2.StringTable.awr(26894) & Resources2.StringTable.awr(31654))
         _wordApp.Selection.Fields.Update()
         _wordApp.Selection.NextField.Select()
 
@@ -190,12 +186,8 @@ Partial Public Class Ribbon1
     ''' _wordApp is not assigned here, so another command must have set it first.
     ''' </summary>
     Private Sub InsertRefNumberField(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 当前位置插入seq域大写编号.Click
-        Dim 当前光标位置 As Integer
-        Dim nnn6 As String
-        nnn6 = Resources2.StringTable.awr(31654)
-        当前光标位置 = _wordApp.Selection.End
         _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, Word.WdFieldType.wdFieldEmpty, , False)
-        _wordApp.Selection.TypeText(Resources2.StringTable.awr(31660) & nnn6)
+        _wordApp.Selection.TypeText(Resources2.StringTable.awr(31660) & Resources2.StringTable.awr(31654))
         _wordApp.Selection.Fields.Update()
         _wordApp.Selection.NextField.Select()
     End Sub

@@ -11,8 +11,7 @@ Partial Public Class Ribbon1
 
 
     Private Sub CopyQuestionsClick(sender As Object, e As RibbonControlEventArgs) Handles Word题目转PPT.Click
-        Dim PPT_Running As Object
-        Dim PPT_App As Object = AddInHost.AddInContext.ThisAddIn.Application
+        Dim PPT_App As Object
         Dim templateName As String
         Try
             ' GetObject with no path raises an error when no PowerPoint instance is running, so

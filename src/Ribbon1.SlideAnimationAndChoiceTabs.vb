@@ -4,7 +4,7 @@ Partial Public Class Ribbon1
     Inherits Microsoft.Office.Tools.Ribbon.RibbonBase
 
     Public Sub PPT选定段落出现随机动画函数()
-        Dim n, n2, m As Integer
+        Dim n, n2 As Integer
         Dim shapeIndex, animationIndex
         n2 = 1
         Dim objShape, objShapeRange
@@ -21,7 +21,6 @@ Partial Public Class Ribbon1
             CallByName(objSlide, Resources2.StringTable.awr(25378), CallType.Method)
             For Each objShape In CallByName(objSlide, Resources2.StringTable.awr(27734), CallType.Get)
                 CallByName(objShape, Resources2.StringTable.awr(23624), CallType.Method)
-                m = 0
                 If CBool(CallByName(objShape, Resources2.StringTable.awr(31764), CallType.Get)) Then
                     ' The matches are read once, before any text of this shape is changed
                     ' inside the loop, so each later match is moved by the text inserted so far.
