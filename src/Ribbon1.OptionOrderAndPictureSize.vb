@@ -97,7 +97,7 @@ Partial Public Class Ribbon1
         证件批量调整处理()
     End Sub
 
-    Private Sub ResetTextColorsAndFormat(sender As Object, e As RibbonControlEventArgs) Handles 答案部分切换黑白色.Click
+    Private Sub SwitchAnswersBlackWhite(sender As Object, e As RibbonControlEventArgs) Handles 答案部分切换黑白色.Click
         Dim state As Integer
         Dim lastStart As Integer
         _wordApp.ScreenUpdating = False

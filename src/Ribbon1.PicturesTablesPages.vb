@@ -14,7 +14,7 @@ Partial Public Class Ribbon1
     ''' Converts every inline picture in the current selection into a floating shape and sets its
     ''' wrap options.
     ''' </summary>
-    Private Sub ResetFormatting(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 嵌入图片转环绕.Click
+    Private Sub ConvertInlinePicturesToFloating(ByVal sender As System.Object, ByVal e As RibbonControlEventArgs) Handles 嵌入图片转环绕.Click
         Dim wordObj As Object = AddInHost.AddInContext.ThisAddIn.Application
         For Each shape In wordObj.Selection.InlineShapes
             ' The loop variable is reassigned so the wrap settings below go to the new floating

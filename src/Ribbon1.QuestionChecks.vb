@@ -74,7 +74,7 @@ Partial Public Class Ribbon1
         _wordApp.Selection.Fields.Update()
     End Sub
 
-    Private Sub ExecuteFindInSelection(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 题目之间增加空行.Click
+    Private Sub AddBlankLinesBetweenQuestions(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 题目之间增加空行.Click
         Dim wordR As Word.Range = IIf(_wordApp.Selection.Type = Word.WdSelectionType.wdSelectionIP, _wordApp.ActiveDocument.Content, _wordApp.Selection.Range)
         With wordR.Find
             ' The arguments turn on wildcards (1) and replace every match in the range.
@@ -82,7 +82,7 @@ Partial Public Class Ribbon1
         End With
     End Sub
 
-    Private Sub CalculatePageNumber(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 题干后答案存在判断.Click
+    Private Sub CheckAnswersAfterStems(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 题干后答案存在判断.Click
         _wordApp = AddInHost.AddInContext.ThisAddIn.Application
 
         ' This starts as Nothing, which concatenates as an empty string, so with no failures the
@@ -185,7 +185,7 @@ Partial Public Class Ribbon1
     ''' <summary>
     ''' _wordApp is not assigned here, so another command must have set it first.
     ''' </summary>
-    Private Sub InsertRefNumberField(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 当前位置插入seq域大写编号.Click
+    Private Sub InsertSeqCapitalNumberField(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles 当前位置插入seq域大写编号.Click
         _wordApp.Selection.Fields.Add(_wordApp.Selection.Range, Word.WdFieldType.wdFieldEmpty, , False)
         _wordApp.Selection.TypeText(Resources2.StringTable.awr(31660) & Resources2.StringTable.awr(31654))
         _wordApp.Selection.Fields.Update()
