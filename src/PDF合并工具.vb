@@ -362,14 +362,14 @@ Public Class PDF合并工具
     End Sub
 
     ''' <summary>
-    ''' Word opens the document through GetObject and saves it as PDF beside it. Close(0) closes it
+    ''' Word opens the document through GetObject and saves it as PDF beside it, then closes it
     ''' without saving changes to the Word file.
     ''' </summary>
     Public Sub 转换word为PDF(word文件路径 As String)
         Dim str_PDF As String = Path.GetFileNameWithoutExtension(word文件路径) + ".pdf"
         Dim oWordFile As Word.Document = CType(GetObject(word文件路径), Word.Document)
         oWordFile.SaveAs(Path.GetDirectoryName(word文件路径) + "\" + str_PDF, Word.WdSaveFormat.wdFormatPDF)
-        oWordFile.Close(0)
+        oWordFile.Close(Word.WdSaveOptions.wdDoNotSaveChanges)
     End Sub
 
     ''' <summary>

@@ -70,7 +70,7 @@ Public Class PdfSplitForm
         ' Only this mode copies pages. With any other radio checked, the click does nothing.
         If Me.PageCountModeRadio.Checked Then
             If Me.StartPageBox.Text = "" Or Me.EndPageBox.Text = "" Then
-                MsgBox(Texts.StringLookup.abp(4126), 0)
+                MsgBox(Texts.StringLookup.abp(4126), vbOKOnly)
             Else
                 文档分割(Me.SourcePathBox.Text, 已有重名FileName, Me.StartPageBox.Text + Texts.StringLookup.abp(4146) + Me.EndPageBox.Text)
             End If
@@ -192,7 +192,7 @@ Public Class PdfSplitForm
             reader.Close()
         End Try
 
-        If MsgBox(Texts.StringLookup.abp(4302), 4) = MsgBoxResult.Yes Then
+        If MsgBox(Texts.StringLookup.abp(4302), vbYesNo) = MsgBoxResult.Yes Then
             ' The folder shown is taken from the output box, not from the renamed file.
             Dim newfs As String = Me.OutputPathBox.Text.Replace(Texts.StringLookup.abp(4082), Texts.StringLookup.abp(4090))
             Process.Start(Texts.StringLookup.abp(4358), Texts.StringLookup.abp(4386) + newfs)

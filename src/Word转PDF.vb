@@ -29,7 +29,7 @@ Public Class Word转PDF
             Dim pdf As String = 重名检测(IO.Path.Combine(目录, IO.Path.GetFileNameWithoutExtension(item.Text) & ".pdf"))
             Dim doc As Microsoft.Office.Interop.Word.Document = app.Documents.Open(item.Text, Visible:=False)
             doc.SaveAs2(FileName:=pdf, FileFormat:=Microsoft.Office.Interop.Word.WdSaveFormat.wdFormatPDF)
-            doc.Close(0)
+            doc.Close(Microsoft.Office.Interop.Word.WdSaveOptions.wdDoNotSaveChanges)
             pdfs.Add(pdf)
             ProgressBar1.Value += 1
             Application.DoEvents()

@@ -271,8 +271,8 @@ Public Class 图片转PDF
         '页边距
         文档.SetMargins(0.0F, 0.0F, -8.0F, 0.0F)
         writer.SetPdfVersion(iTextSharp.text.pdf.PdfWriter.PdfVersion17)
-        ' 9 is the strongest zlib compression level.
-        writer.CompressionLevel = 9
+        ' BEST_COMPRESSION is zlib's strongest level, 9.
+        writer.CompressionLevel = iTextSharp.text.pdf.PdfStream.BEST_COMPRESSION
 
         '根据图片比例调整PDF方向
         If PHOTO.Height > PHOTO.Width Then
@@ -284,8 +284,8 @@ Public Class 图片转PDF
             PHOTO.ScaleToFit(iTextSharp.text.PageSize.A4.Height - Convert.ToDouble(左右边缘.Text), iTextSharp.text.PageSize.A4.Width - Convert.ToDouble(上下边缘.Text))
         End If
 
-        ' In iTextSharp, 1 is Element.ALIGN_CENTER, so the picture is centred horizontally.
-        PHOTO.Alignment = 1
+        ' The picture is centred horizontally.
+        PHOTO.Alignment = iTextSharp.text.Element.ALIGN_CENTER
         文档.Open()
         文档.Add(PHOTO)
         文档.Close()

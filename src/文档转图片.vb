@@ -40,8 +40,8 @@ Public Class 文档转图片
             ' C:\a\b.~temp.pdf.
             PdfTempFile = Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf"
             Add.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
-            ' 0 closes the hidden document without saving changes.
-            Add.Close(0)
+            ' The hidden document is closed without saving changes.
+            Add.Close([Word].WdSaveOptions.wdDoNotSaveChanges)
             Add = Nothing
             Pdf = New PdfReader(PdfTempFile)
         Else
@@ -153,7 +153,7 @@ Public Class 文档转图片
     End Sub
 
     Private Sub 页码范围_CheckedChanged(sender As Object, e As EventArgs) Handles 页码范围.CheckedChanged
-        If 页码范围.CheckState <> 0 Then
+        If 页码范围.CheckState <> CheckState.Unchecked Then
             起止页码.Enabled = True
         Else
             起止页码.Enabled = False
@@ -172,7 +172,7 @@ Public Class 文档转图片
             Add = GlobalState.WordApplication.Documents.Open(文档输入.Text, Visible:=False)
             PdfTempFile = Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf"
             Add.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
-            Add.Close(0)
+            Add.Close([Word].WdSaveOptions.wdDoNotSaveChanges)
             Add = Nothing
             Pdf = New PdfReader(PdfTempFile)
         Else
