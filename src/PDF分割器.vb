@@ -108,7 +108,7 @@ Public Class PDF分割器
 
             If 自由保留Text.Text = "" Then
 
-                Dim x = MsgBox("请输入分割规则", , Nothing)
+                MsgBox("请输入分割规则", , Nothing)
 
                 Exit Sub
             Else
@@ -125,7 +125,7 @@ Public Class PDF分割器
 
             If 保留页开始.Text = "" Or 保留页结束.Text = "" Then
 
-                Dim x = MsgBox("请输入分割规则", , Nothing)
+                MsgBox("请输入分割规则", , Nothing)
                 Exit Sub
             Else
 
@@ -143,7 +143,7 @@ Public Class PDF分割器
 
             If 删除页开始.Text = "" Or 删除页结束.Text = "" Then
 
-                Dim x = MsgBox("请输入分割规则", , Nothing)
+                MsgBox("请输入分割规则", , Nothing)
 
                 Exit Sub
             Else
@@ -159,7 +159,7 @@ Public Class PDF分割器
 
             If 隔几页.Text = "" Then
 
-                Dim x = MsgBox("请输入分割页数", , Nothing)
+                MsgBox("请输入分割页数", , Nothing)
                 Exit Sub
             Else
                 按页数分割(待分割PDF.Text, 新文件名, 隔几页.Text)
@@ -548,7 +548,7 @@ Public Class PDF分割器
             Process.Start("resource/苏黎世/AUTOCAD快捷键.pdf")
         ElseIf System.IO.File.Exists(AppDomain.CurrentDomain.BaseDirectory + "resource/椰子/PDF分割器@2018.2.1.zip") Then
             Dim path As String = AppDomain.CurrentDomain.BaseDirectory + "resource/椰子/PDF分割器@2018.2.1.zip"
-            Dim p As System.Diagnostics.Process = System.Diagnostics.Process.Start(path)
+            System.Diagnostics.Process.Start(path)
         Else
             MsgBox("请联系站长QQ:10000001")
         End If

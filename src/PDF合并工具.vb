@@ -394,7 +394,6 @@ Public Class PDF合并工具
         Dim tmppage As pdf.PdfImportedPage
         Dim page As pdf.PdfImportedPage = Nothing
         Dim rotation As Integer = 0
-        Dim orientation As Boolean
         Dim r As Regex = New Regex("\.(docx|doc)$", RegexOptions.IgnoreCase)
         Try
             '获得合并文件总数
@@ -524,7 +523,7 @@ Public Class PDF合并工具
                         ' blank sixth.
                         If _isFirstPage Then
                             If tmpValue.Length Mod 2 = 1 Then
-                                orientation = doc.NewPage()
+                                doc.NewPage()
                                 ' The empty table gives the new page content so it is kept in the
                                 ' output.
                                 doc.Add(New iTextSharp.text.Table(1))

@@ -267,9 +267,9 @@ Public Class PdfSplitForm
     ''' </summary>
     Private Sub Fullpicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         If File.Exists(Texts.StringLookup.abp(4420)) Then
-            Dim Myprocess As Process = Process.Start(Texts.StringLookup.abp(4420))
+            Process.Start(Texts.StringLookup.abp(4420))
         ElseIf File.Exists(Texts.StringLookup.abp(4510)) Then
-            Dim Myprocess As Process = Process.Start(Texts.StringLookup.abp(4510))
+            Process.Start(Texts.StringLookup.abp(4510))
         ElseIf File.Exists(Texts.StringLookup.abp(4588)) Then
             Process.Start(Texts.StringLookup.abp(4588))
         ElseIf File.Exists(Texts.StringLookup.abp(4678)) Then

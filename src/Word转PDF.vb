@@ -377,7 +377,7 @@ Public Class Word转PDF
                             ' one-column Table is added to force a real blank page. This pads each
                             ' source file with an odd page count to an even length, so each file
                             ' starts on a new sheet when printed duplex.
-                            Dim b = document.NewPage
+                            document.NewPage()
                             document.Add(New iTextSharp.text.Table(1))
                         End If
                     End If
@@ -423,7 +423,7 @@ Public Class Word转PDF
                 Next
                 If 是否添加偶数页 Then
                     If page_count Mod 2 = 1 Then
-                        Dim b = document.NewPage
+                        document.NewPage()
                         document.Add(New iTextSharp.text.Table(1))
                     End If
                 End If

@@ -155,7 +155,7 @@ Public Class 图片转PDF
     Private Sub 删除_Click(sender As Object, e As EventArgs) Handles 删除.Click
         With ListView1
             If .FocusedItem Is Nothing Then
-                Dim msgResult As MsgBoxResult = MsgBox("请选择要删除的项目！", MsgBoxStyle.OkOnly, Nothing)
+                MsgBox("请选择要删除的项目！", MsgBoxStyle.OkOnly, Nothing)
             Else
                 .FocusedItem.Remove()
                 Exit Sub
