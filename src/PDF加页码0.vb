@@ -12,15 +12,13 @@ Public Class PDF加页码0
         '枚举并列出所有可用字体
         Dim ff As System.Drawing.FontFamily() = installedFonts.Families
         Dim 遍历字体s As New ArrayList
-        Dim 字体数量 As Integer = ff.Length - 1
         Dim 遍历字体 As String
-        For i As Integer = 0 To 字体数量
+        For i As Integer = 0 To ff.Length - 1
             遍历字体 = ff(i).Name
 
             字体名称.Items.Add(遍历字体)
         Next
-        Dim 样式画板颜色 As System.Drawing.Color = System.Drawing.Color.FromArgb(0, 0, 0)
-        color.BackColor = 样式画板颜色
+        color.BackColor = System.Drawing.Color.FromArgb(0, 0, 0)
     End Sub
     Private Sub 输入PDF_Click(sender As Object, e As EventArgs) Handles 输入PDF.Click
         Dim 输入浏览 As New System.Windows.Forms.OpenFileDialog With {
@@ -28,8 +26,7 @@ Public Class PDF加页码0
             .Filter = "PDF|*.pdf",
             .Multiselect = False
         }
-        Dim 选择结果1 As Boolean = (输入浏览.ShowDialog() = Windows.Forms.DialogResult.OK)
-        If 选择结果1 Then
+        If 输入浏览.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PDF选择文本框.Text = 输入浏览.FileName
             ' The box gets "PDF加页码.pdf" in the input's folder, and every "\" becomes "//".
             PDF保存文本框.Text = IO.Directory.GetParent(PDF选择文本框.Text).ToString + "\PDF加页码.pdf"
@@ -42,8 +39,7 @@ Public Class PDF加页码0
             .Title = "设置要保存的PDF",
             .Filter = "PDF|*.pdf"
         }
-        Dim 选择结果2 As Boolean = (保存浏览.ShowDialog() = Windows.Forms.DialogResult.OK)
-        If 选择结果2 Then
+        If 保存浏览.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PDF保存文本框.Text = 保存浏览.FileName
 
         End If
@@ -56,9 +52,7 @@ Public Class PDF加页码0
             MsgBox(申请解锁信息)
             Exit Sub
         End If
-        Dim 文本框状态 As Boolean
-        文本框状态 = PDF选择文本框.Text = "" Or PDF保存文本框.Text = ""
-        If 文本框状态 Then
+        If PDF选择文本框.Text = "" Or PDF保存文本框.Text = "" Then
             MsgBox("请先选择要处理的PDF并选择输出路径")
             Exit Sub
         Else
@@ -68,8 +62,7 @@ Public Class PDF加页码0
                 Dim 保存跳转的PDF路径 As String
                 保存跳转的PDF路径 = 重名检测(PDF保存文本框.Text)
                 PDF加页码(PDF选择文本框.Text, 保存跳转的PDF路径, 从第几页开始.Text, 临时字体文件名)
-                Dim 跳转检测1 As Boolean = MsgBox("要打开保存的PDF吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
-                If 跳转检测1 Then
+                If MsgBox("要打开保存的PDF吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ' /select highlights the file in Explorer instead of opening it.
                     Diagnostics.Process.Start("explorer.exe", "/select," + 保存跳转的PDF路径)
                 End If
@@ -274,8 +267,7 @@ Public Class PDF加页码0
     Private Sub ColorChoserBtn_Click(sender As Object, e As EventArgs) Handles color.Click
         ' Any result except Cancel is taken as a choice. The label's BackColor is the text colour
         ' used in PDF加页码.
-        Dim 选对颜色了吗 As Boolean = ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel
-        If 选对颜色了吗 Then
+        If ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             color.ForeColor = ColorDialog1.Color
             color.BackColor = ColorDialog1.Color
         End If
@@ -315,8 +307,7 @@ Public Class PDF加页码0
         If Me.置顶前的颜色.IsEmpty = True Then
             Me.置顶前的颜色 = 置顶.BackColor
         End If
-        Dim 置顶和背景色开关 As Boolean = (置顶.Text = "置顶")
-        If 置顶和背景色开关 Then
+        If 置顶.Text = "置顶" Then
             置顶.Text = "取消置顶"
             置顶.BackColor = System.Drawing.Color.FromArgb(233, 93, 230)
             Me.TopMost = True

@@ -613,8 +613,7 @@ Public Class PDF合并工具
             ' Dropped files that are still not .pdf after the Word conversion are skipped. The
             ' dialog path adds every chosen file.
             Dim r1 As Regex = New Regex("\.(pdf)$", RegexOptions.IgnoreCase)
-            Dim r2 = Not (r1.IsMatch(System.IO.Path.GetExtension(itm)))
-            If r2 Then
+            If Not (r1.IsMatch(System.IO.Path.GetExtension(itm))) Then
                 Continue For
             Else
                 file_size = New System.IO.FileInfo(itm)     '获取文件大小

@@ -12,8 +12,7 @@ Public Class PdfSplitForm
     Private Sub 置顶_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TopMostButton.Click
         ' The button text doubles as the on/off state, so both texts must stay in step with
         ' StringLookup.
-        Dim 置顶 As Boolean = TopMostButton.Text = Texts.StringLookup.abp(3796)
-        If 置顶 = True Then
+        If TopMostButton.Text = Texts.StringLookup.abp(3796) Then
             TopMostButton.Text = Texts.StringLookup.abp(4022)
             Me.TopMost = True
         Else

@@ -478,8 +478,7 @@ Public Class Word转PDF
             ' The file name is added only when the box does not already end in .pdf, so toggling
             ' twice does not stack names.
             If Strings.Right(.保存目录.Text, 4).ToLower <> ".pdf" Then
-                Dim aa = .保存目录.Text
-                .保存目录.Text = 重名检测(aa & "\" & "a.pdf")
+                .保存目录.Text = 重名检测(.保存目录.Text & "\" & "a.pdf")
             End If
 
         End With
@@ -488,9 +487,8 @@ Public Class Word转PDF
     Private Sub 生成单个PDF_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 生成单个PDF.CheckedChanged
         With Me
             If Strings.Right(.保存目录.Text, 4).ToLower = ".pdf" Then
-                Dim bb = .保存目录.Text
                 ' The last path segment is dropped. Example: D:\docs\a(001).pdf becomes D:\docs.
-                .保存目录.Text = Strings.Left(bb, InStrRev(Me.保存目录.Text, "\") - 1)
+                .保存目录.Text = Strings.Left(.保存目录.Text, InStrRev(Me.保存目录.Text, "\") - 1)
             End If
         End With
     End Sub

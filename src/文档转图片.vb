@@ -141,8 +141,7 @@ Public Class 文档转图片
         ' one.
         ConvertPdfToImage(PdfTempFile, Replace(文档输出路径.Text + "\", "\\", "\"), 图片名.Text, 起始页码, 结束页码, 图格式设置, 清晰度.Text)
         If MsgBox("转换成功，是否打开文件夹？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Dim Addv1 As String = 文档输出路径.Text
-            System.Diagnostics.Process.Start(Addv1)
+            System.Diagnostics.Process.Start(文档输出路径.Text)
         End If
     End Sub
 
