@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 Imports System.Text.RegularExpressions
 Public Class PDF加页码0
     Private 置顶前的颜色 As System.Drawing.Color
-    Private Sub PDF加页码_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub PDF加页码0_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim 字体集合 As New SortedDictionary(Of String, String)
         Dim installedFonts As New InstalledFontCollection
         '枚举并列出所有可用字体

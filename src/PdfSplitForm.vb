@@ -5,7 +5,7 @@ Imports iTextSharp.text.pdf
 Imports System.IO
 
 Public Class PdfSplitForm
-    Private Sub 工具偏好设置_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PdfSplitForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -89,11 +89,11 @@ Public Class PdfSplitForm
 
     End Sub
 
-    Private Sub StripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Me.PatternBox.Text = Me.ToolStripMenuItem2.Text
     End Sub
 
-    Private Sub StripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndToolStripMenuItem.Click
+    Private Sub EndToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndToolStripMenuItem.Click
         Me.PatternBox.Text = Me.EndToolStripMenuItem.Text
     End Sub
 
@@ -264,7 +264,7 @@ Public Class PdfSplitForm
     ''' <summary>
     ''' The candidates are tried in order, and only the first one that exists is started.
     ''' </summary>
-    Private Sub Fullpicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         If File.Exists(Texts.StringLookup.abp(4420)) Then
             Process.Start(Texts.StringLookup.abp(4420))
         ElseIf File.Exists(Texts.StringLookup.abp(4510)) Then

@@ -451,7 +451,7 @@ Public Class Word转PDF
         End With
     End Sub
 
-    Private Sub 页面加载_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Word转PDF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.ListView1.AllowDrop = True
         ' Automatic even-page padding disables the manual even option, and starting a new section
         ' both disables and unchecks automatic padding.
