@@ -8,7 +8,7 @@ Imports Microsoft.Win32
 
 Public Class PDF加页码
 
-    Dim defalutco As System.Drawing.Color
+    Dim defaultColor As System.Drawing.Color
 
     Private Sub PDF加页码_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim fontlist As New SortedDictionary(Of String, String)
@@ -57,21 +57,21 @@ Public Class PDF加页码
     End Sub
 
     Private Sub 开始处理_Click(sender As Object, e As EventArgs) Handles 开始处理.Click
-        Dim Filename, outtext As String
+        Dim 字体文件名, outtext As String
         If PDF选择文本框.Text = "" Or PDF保存文本框.Text = "" Then
             MsgBox("文件选择不全！")
             Exit Sub
         End If
         Dim fontfile As String = getFontFileName(字体名称.Text)
         If fontfile <> "" Then
-            Filename = fontfile
+            字体文件名 = fontfile
         Else
             MsgBox("当前选择的字体获取不到，请更换一种字体！")
             Exit Sub
         End If
 
         outtext = 重名检测(PDF保存文本框.Text)
-        c(PDF选择文本框.Text, outtext, 从第几页开始.Text, Filename)
+        加页码(PDF选择文本框.Text, outtext, 从第几页开始.Text, 字体文件名)
 
         If MsgBox("恭喜，已合并完成！是否打开文件所在的目录？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The /select switch highlights the file. The quotes keep paths with spaces intact.
@@ -91,12 +91,12 @@ Public Class PDF加页码
         Return tempstring
     End Function
 
-    Sub c(ByVal pdffile As String, ByVal newFile As String, ByVal startPageNum As Int32, 字体文件名 As String)
+    Sub 加页码(ByVal pdffile As String, ByVal newFile As String, ByVal startPageNum As Int32, 字体文件名 As String)
         Dim reader As iTextSharp.text.pdf.PdfReader
         Dim document As New iTextSharp.text.Document
         Dim page As PdfImportedPage
         Dim cb As PdfContentByte
-        Dim writter As PdfWriter
+        Dim writer As PdfWriter
         Dim fs As FileStream
         Dim pageSize As Rectangle
         Dim phr As Phrase
@@ -116,13 +116,13 @@ Public Class PDF加页码
             document = New Document(pageSize)
             ' FileMode.Create overwrites an existing target file.
             fs = New FileStream(newFile, FileMode.Create, FileAccess.Write)
-            writter = PdfWriter.GetInstance(document, fs)
+            writer = PdfWriter.GetInstance(document, fs)
             basefont = iTextSharp.text.pdf.BaseFont.CreateFont(System.Environment.GetEnvironmentVariable("windir") & "\Fonts\" + 字体文件名, iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED)
             font = New iTextSharp.text.Font(basefont, 字体大小框.Text, iTextSharp.text.Font.NORMAL, New iTextSharp.text.BaseColor(CInt(color.BackColor.R), CInt(color.BackColor.G), CInt(color.BackColor.B)))
             document.Open()
 
 
-            cb = writter.DirectContent
+            cb = writer.DirectContent
 
             n = reader.NumberOfPages
 
@@ -141,7 +141,7 @@ Public Class PDF加页码
                 document.SetPageSize(reader.GetPageSizeWithRotation(i))
                 document.NewPage()
 
-                page = writter.GetImportedPage(reader, i)
+                page = writer.GetImportedPage(reader, i)
 
                 rotation = reader.GetPageRotation(i)
                 ' The new page takes the turn too, so a turned page is drawn turned back onto it.
@@ -152,8 +152,8 @@ Public Class PDF加页码
                 If counter >= startPageNum Then
                     ' PageNumber and counter both go up once per page, so the first numbered page
                     ' shows 1. Example: with start 3, page 3 shows 1 and page 5 shows 3.
-                    phr = New Phrase(页码格式框1.Text & (writter.PageNumber - startPageNum + 1) & 页码格式框2.Text, font)
-                    ColumnText.ShowTextAligned(writter.DirectContent, Element.ALIGN_CENTER, phr, xposition, yposition, 0)
+                    phr = New Phrase(页码格式框1.Text & (writer.PageNumber - startPageNum + 1) & 页码格式框2.Text, font)
+                    ColumnText.ShowTextAligned(writer.DirectContent, Element.ALIGN_CENTER, phr, xposition, yposition, 0)
                 End If
             Next
         Finally
@@ -221,7 +221,7 @@ Public Class PDF加页码
 
     Private Sub 置顶_Click(sender As Object, e As EventArgs) Handles 置顶.Click
         ' The first click stores the button's original colour so that unpinning can restore it.
-        If defalutco.IsEmpty Then Me.defalutco = 置顶.BackColor
+        If defaultColor.IsEmpty Then Me.defaultColor = 置顶.BackColor
 
         If 置顶.Text = "置顶" Then
             置顶.Text = "取消置顶"
@@ -230,7 +230,7 @@ Public Class PDF加页码
         Else
             置顶.Text = "置顶"
             Me.TopMost = False
-            置顶.BackColor = Me.defalutco
+            置顶.BackColor = Me.defaultColor
         End If
     End Sub
 End Class

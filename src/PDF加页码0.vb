@@ -135,19 +135,19 @@ Public Class PDF加页码0
             Dim pdfFont As iTextSharp.text.Font
 
 
-            Dim 好字体类型 As System.Drawing.FontStyle
+            Dim 字体类型 As System.Drawing.FontStyle
             If 字体样式.Text = "常规" Then
-                好字体类型 = System.Drawing.FontStyle.Regular
+                字体类型 = System.Drawing.FontStyle.Regular
             ElseIf 字体样式.Text = "加粗" Then
-                好字体类型 = System.Drawing.FontStyle.Bold
+                字体类型 = System.Drawing.FontStyle.Bold
             ElseIf 字体样式.Text = "斜体" Then
-                好字体类型 = System.Drawing.FontStyle.Italic
+                字体类型 = System.Drawing.FontStyle.Italic
             End If
 
 
             ' CSng throws on non-numeric size text. A style other than the three listed stays
             ' Regular.
-            pdfFont = New iTextSharp.text.Font(bf, CSng(字体大小框.Text), 好字体类型, New iTextSharp.text.BaseColor(CInt(color.BackColor.R), CInt(color.BackColor.G), CInt(color.BackColor.B)))
+            pdfFont = New iTextSharp.text.Font(bf, CSng(字体大小框.Text), 字体类型, New iTextSharp.text.BaseColor(CInt(color.BackColor.R), CInt(color.BackColor.G), CInt(color.BackColor.B)))
 
 
             Dim cb As PdfContentByte
@@ -156,7 +156,7 @@ Public Class PDF加页码0
             doc.Open()
             cb = writer.DirectContent
 
-            Dim pagescpunt As Integer = reader.NumberOfPages
+            Dim pageCount As Integer = reader.NumberOfPages
             Dim phrase As Phrase
 
             ' Computed once from the first page's width. On a 595-wide page with offset 0, centre
@@ -174,7 +174,7 @@ Public Class PDF加页码0
             End If
             Dim Y_Position As Double = doc.Bottom + 底端偏移.Text
 
-            For index As Integer = 1 To pagescpunt
+            For index As Integer = 1 To pageCount
 
                 pageNumber += 1
                 ' Set before NewPage so the new page takes this page's rotated size.
@@ -243,15 +243,15 @@ Public Class PDF加页码0
     ''' </summary>
     Public Function 重名检测(ByVal filename As String)
         Dim 自增序号 As Integer
-        Dim DirectoryName, languageNametext, Extension, filenameFull As String
+        Dim DirectoryName, baseName, Extension, filenameFull As String
         If File.Exists(filename) Then
             Do While True
                 自增序号 += 1
                 DirectoryName = Directory.GetParent(filename).FullName
 
-                languageNametext = Path.GetFileNameWithoutExtension(filename)
+                baseName = Path.GetFileNameWithoutExtension(filename)
                 Extension = Path.GetExtension(filename)
-                filenameFull = DirectoryName + "//" + languageNametext + "(加页码" + 自增序号.ToString.PadLeft(3, "0"c) + "）" + Extension
+                filenameFull = DirectoryName + "//" + baseName + "(加页码" + 自增序号.ToString.PadLeft(3, "0"c) + "）" + Extension
 
                 If File.Exists(filenameFull) = False Then
                     Exit Do
@@ -277,27 +277,27 @@ Public Class PDF加页码0
     ''' Keeps .TTF entries whose value is not a drive path. A later entry with the same name
     ''' replaces an earlier one.
     ''' </summary>
-    Public Function 获取字体信息(Optional tFontPath As String = "黑体")
+    Public Function 获取字体信息(Optional valueName As String = "黑体")
         Dim 字体集合 As New SortedDictionary(Of String, String)
-        Dim 字体路径 As RegistryKey
-        字体路径 = Registry.LocalMachine
+        Dim 本机注册表 As RegistryKey
+        本机注册表 = Registry.LocalMachine
 
-        Dim 字体文件名 As RegistryKey = 字体路径.OpenSubKey("SOFTWARE\Microsoft\windows NT\CurrentVersion\Fonts")
+        Dim 字体注册表项 As RegistryKey = 本机注册表.OpenSubKey("SOFTWARE\Microsoft\windows NT\CurrentVersion\Fonts")
         Dim FN As String     '遍历时的字体名
         Dim FV As String    '遍历时的字体文件名
-        For Each tFontPath In 字体文件名.GetValueNames()
-            FV = 字体文件名.GetValue(tFontPath).ToString()
+        For Each valueName In 字体注册表项.GetValueNames()
+            FV = 字体注册表项.GetValue(valueName).ToString()
             If FV.Substring(FV.Length - 4).ToUpper = ".TTF" And FV.Substring(1, 2).ToUpper <> ":\" Then
-                If InStr(tFontPath, ":\") Then
+                If InStr(valueName, ":\") Then
                     ' Drops the last 11 characters of the value name.
-                    FN = tFontPath.Substring(0, tFontPath.Length - 11)
+                    FN = valueName.Substring(0, valueName.Length - 11)
                 Else
-                    FN = tFontPath
+                    FN = valueName
                 End If
                 字体集合(FN) = FV
             End If
         Next
-        字体文件名.Close()
+        字体注册表项.Close()
         Return 字体集合
     End Function
 
