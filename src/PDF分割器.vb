@@ -277,10 +277,10 @@ Public Class PDF分割器
 
         End If
 
-        Dim 如果 = MsgBox("文档分割成功！" & vbCrLf & "点击确定打开保存文件夹", MsgBoxStyle.YesNo, Nothing)
+        Dim 回答 = MsgBox("文档分割成功！" & vbCrLf & "点击确定打开保存文件夹", MsgBoxStyle.YesNo, Nothing)
 
 
-        If 如果 = MsgBoxResult.Yes Then
+        If 回答 = MsgBoxResult.Yes Then
 
             Dim 保存文件夹 = System.IO.Directory.GetParent(分割后PDF保存路径.Text).FullName
 
@@ -314,7 +314,7 @@ Public Class PDF分割器
 
         Dim 页码数 As Integer = 0 _
             , 序号 As Integer = 0 _
-            , 成功页 As String _
+            , 当前页 As String _
             , 连续页码() As String = {}
 
         ' Any "eval(0&,@page! format=x:y)" token, in any case, is replaced by the page count
@@ -386,13 +386,13 @@ Public Class PDF分割器
 
         For p = 0 To 连续页码.Length - 1
 
-            成功页 = 连续页码(p)
+            当前页 = 连续页码(p)
 
             ' A page that fails to convert or import is skipped and the status shows the failure.
             ' The remaining pages are still copied.
             Try
 
-                Dim 导出页面 = 导出文档写.GetImportedPage(源文档, Convert.ToInt32(成功页))
+                Dim 导出页面 = 导出文档写.GetImportedPage(源文档, Convert.ToInt32(当前页))
                 导出文档写.AddPage(导出页面)
 
                 分割信息.Text = "分割中，请等待..."
@@ -417,10 +417,10 @@ Public Class PDF分割器
             源文档.Close()
         End Try
 
-        Dim 如果 = MsgBox("文档分割成功！" & vbCrLf & "点击确定打开保存文件夹", MsgBoxStyle.YesNo, Nothing)
+        Dim 回答 = MsgBox("文档分割成功！" & vbCrLf & "点击确定打开保存文件夹", MsgBoxStyle.YesNo, Nothing)
 
 
-        If 如果 = MsgBoxResult.Yes Then
+        If 回答 = MsgBoxResult.Yes Then
 
 
             Dim 保存路径 = 分割后PDF保存路径.Text.Replace("\", "/")

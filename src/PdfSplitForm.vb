@@ -23,17 +23,17 @@ Public Class PdfSplitForm
     End Sub
 
     Private Sub BrowseSourceButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseSourceButton.Click
-        Dim fa1 As New OpenFileDialog
-        With fa1
+        Dim openDialog As New OpenFileDialog
+        With openDialog
             .Title = Texts.StringLookup.abp(4034)
             .Multiselect = False
         End With
-        If fa1.ShowDialog() = DialogResult.OK Then
-            Me.SourcePathBox.Text = fa1.FileName
+        If openDialog.ShowDialog() = DialogResult.OK Then
+            Me.SourcePathBox.Text = openDialog.FileName
         Else
             Exit Sub
         End If
-        fa1 = Nothing
+        openDialog = Nothing
 
         Dim fileName As String = Me.SourcePathBox.Text
 
@@ -49,29 +49,29 @@ Public Class PdfSplitForm
     End Sub
 
     Private Sub BrowseOutputButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseOutputButton.Click
-        Dim fa2 As New FolderBrowserDialog
-        With fa2
+        Dim folderDialog As New FolderBrowserDialog
+        With folderDialog
             .Description = Texts.StringLookup.abp(4096)
         End With
-        If fa2.ShowDialog() = DialogResult.OK Then
-            Me.OutputPathBox.Text = fa2.SelectedPath + Texts.StringLookup.abp(4060)
+        If folderDialog.ShowDialog() = DialogResult.OK Then
+            Me.OutputPathBox.Text = folderDialog.SelectedPath + Texts.StringLookup.abp(4060)
             Me.OutputPathBox.Text = Me.OutputPathBox.Text.Replace(Texts.StringLookup.abp(4082), Texts.StringLookup.abp(4090))
         Else
             Exit Sub
         End If
-        fa2 = Nothing
+        folderDialog = Nothing
     End Sub
 
     Private Sub SplitButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplitButton.Click
 
-        Dim 已有重名FileName As String = 重名检测(Me.OutputPathBox.Text)
+        Dim newFileName As String = 重名检测(Me.OutputPathBox.Text)
 
         ' Only this mode copies pages. With any other radio checked, the click does nothing.
         If Me.PageCountModeRadio.Checked Then
             If Me.StartPageBox.Text = "" Or Me.EndPageBox.Text = "" Then
                 MsgBox(Texts.StringLookup.abp(4126), vbOKOnly)
             Else
-                文档分割(Me.SourcePathBox.Text, 已有重名FileName, Me.StartPageBox.Text + Texts.StringLookup.abp(4146) + Me.EndPageBox.Text)
+                文档分割(Me.SourcePathBox.Text, newFileName, Me.StartPageBox.Text + Texts.StringLookup.abp(4146) + Me.EndPageBox.Text)
             End If
 
         End If
@@ -124,9 +124,9 @@ Public Class PdfSplitForm
         Dim copier As New PdfCopy(pdfDocument, output)
         pdfDocument.Open()
         Dim page As PdfImportedPage
-        Dim startpage, endpage As Integer
-        startpage = 0
-        endpage = 0
+        Dim entryCount, pageNumber As Integer
+        entryCount = 0
+        pageNumber = 0
 
         Dim MyRegex As New Regex(Texts.StringLookup.abp(4178), RegexOptions.IgnoreCase)
         ' Every match of this pattern becomes the total page count, so a range can run up to the
@@ -147,21 +147,21 @@ Public Class PdfSplitForm
             If Not MyRegex.IsMatch(s) Then
                 ' The array grows by one slot per page, in the order typed. Duplicates are kept,
                 ' so a page listed twice is copied twice.
-                ReDim Preserve MyPageRange(startpage)
-                MyPageRange(startpage) = s
-                startpage = startpage + 1
+                ReDim Preserve MyPageRange(entryCount)
+                MyPageRange(entryCount) = s
+                entryCount = entryCount + 1
             Else
                 ' These implicit conversions throw if either side of the range is not a whole
                 ' number.
-                Dim a1 As Integer = Split(s, Texts.StringLookup.abp(4146))(0)
-                Dim a2 As Integer = Split(s, Texts.StringLookup.abp(4146))(1)
+                Dim rangeStart As Integer = Split(s, Texts.StringLookup.abp(4146))(0)
+                Dim rangeEnd As Integer = Split(s, Texts.StringLookup.abp(4146))(1)
 
                 ' Ranges are inclusive, for example 3-5 gives 3, 4, 5. A descending range such as
                 ' 5-3 adds no pages.
-                For endpage = a1 To a2
-                    ReDim Preserve MyPageRange(startpage)
-                    MyPageRange(startpage) = endpage
-                    startpage = startpage + 1
+                For pageNumber = rangeStart To rangeEnd
+                    ReDim Preserve MyPageRange(entryCount)
+                    MyPageRange(entryCount) = pageNumber
+                    entryCount = entryCount + 1
                 Next
             End If
         Next
@@ -204,8 +204,8 @@ Public Class PdfSplitForm
     Public Function 页码处理(ByVal fp As String)
         Dim MyRegex As Regex
         Dim MyPageRange() As String
-        Dim startpage As Integer = 0
-        Dim endpage As Integer = 0
+        Dim entryCount As Integer = 0
+        Dim pageNumber As Integer = 0
 
         MyRegex = New Regex(Texts.StringLookup.abp(4188))
         fp = MyRegex.Replace(fp, "")
@@ -217,16 +217,16 @@ Public Class PdfSplitForm
         For Each s As String In Split(fp, Texts.StringLookup.abp(4224))
 
             If Not MyRegex.IsMatch(s) Then
-                ReDim Preserve MyPageRange(startpage)
-                MyPageRange(startpage) = s
-                startpage = startpage + 1
+                ReDim Preserve MyPageRange(entryCount)
+                MyPageRange(entryCount) = s
+                entryCount = entryCount + 1
             Else
-                Dim a1 As Integer = Split(s, Texts.StringLookup.abp(4146))(0)
-                Dim a2 As Integer = Split(s, Texts.StringLookup.abp(4146))(1)
-                For endpage = a1 To a2
-                    ReDim Preserve MyPageRange(startpage)
-                    MyPageRange(startpage) = endpage
-                    startpage = startpage + 1
+                Dim rangeStart As Integer = Split(s, Texts.StringLookup.abp(4146))(0)
+                Dim rangeEnd As Integer = Split(s, Texts.StringLookup.abp(4146))(1)
+                For pageNumber = rangeStart To rangeEnd
+                    ReDim Preserve MyPageRange(entryCount)
+                    MyPageRange(entryCount) = pageNumber
+                    entryCount = entryCount + 1
                 Next
             End If
         Next
