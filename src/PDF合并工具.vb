@@ -377,7 +377,7 @@ Public Class PDF合并工具
     ''' range, 4 is rotation and 5 its shift. Index 5 is always read, so each row needs at least six
     ''' columns, and num must match the column count.
     ''' </summary>
-    Public Function MergePdfFiles(ByVal _inputFiles As String(,), ByVal _outputFile As String, Optional ByVal _isFirstPage As Boolean = False, Optional ByVal num As Integer = 4) As Boolean
+    Public Function MergePdfFiles(ByVal _inputFiles As String(,), ByVal _outputFile As String, Optional ByVal _padToEven As Boolean = False, Optional ByVal num As Integer = 4) As Boolean
         Dim tmpValue() As String
         '记录遍历的页码数
         Dim intCount As Integer = 0
@@ -413,64 +413,64 @@ Public Class PDF合并工具
                 cb = writer.DirectContent
                 Do While intCount < mergeFilesCount
 
-                    Dim Page_Start_txt As Integer
+                    Dim copies As Integer
                     ' Empty copies means 1. A non-numeric value throws, and the function returns
                     ' False.
                     If _inputFiles(intCount, 2) = "" Then
-                        Page_Start_txt = 1
+                        copies = 1
                     Else
-                        Page_Start_txt = _inputFiles(intCount, 2)
+                        copies = _inputFiles(intCount, 2)
                     End If
 
-                    Dim Page_End_txt As String
+                    Dim page_range As String
                     ' An empty range means every page. A 12-page file gives "1-12".
                     If _inputFiles(intCount, 3) = "" Then
-                        Page_End_txt = "1-" & pageCount
+                        page_range = "1-" & pageCount
                     Else
-                        Page_End_txt = _inputFiles(intCount, 3)
+                        page_range = _inputFiles(intCount, 3)
                     End If
 
                     Dim tmp_count As Integer
-                    Dim Master_Page_Match_num As Integer
+                    Dim page_num As Integer
                     tmp_count = 0
-                    Master_Page_Match_num = 0
+                    page_num = 0
 
                     Dim page_count_Regex_j As Regex = New Regex("[jJ]", RegexOptions.IgnoreCase)
                     ' "j" or "J" stands for the last page. "5-j" on a 12-page file becomes "5-12".
-                    Page_End_txt = page_count_Regex_j.Replace(Page_End_txt, pageCount)
+                    page_range = page_count_Regex_j.Replace(page_range, pageCount)
 
                     Dim page_count_Regex_tilde As Regex = New Regex("~")
-                    Page_End_txt = page_count_Regex_tilde.Replace(Page_End_txt, "")
+                    page_range = page_count_Regex_tilde.Replace(page_range, "")
 
-                    Dim page_count_Regex_hyphen As Regex = New Regex(",")
+                    Dim page_count_Regex_comma As Regex = New Regex(",")
                     ' Commas separate ranges here, and each range is read below as "start-end"
                     ' ("a:b" as "a-b", a single number as that page). For example, "1-3,5-j" on
                     ' 10 pages gives pages 1 to 3, then 5 to 10.
-                    Page_End_txt = page_count_Regex_hyphen.Replace(Page_End_txt, "|").Replace(":", "-")
+                    page_range = page_count_Regex_comma.Replace(page_range, "|").Replace(":", "-")
 
                     Dim page_count_Regex As Regex = New Regex("[0-9]+")
 
-                    Dim Page_page_end_string() As String = Split(Page_End_txt, "|")
+                    Dim range_parts() As String = Split(page_range, "|")
 
-                    Dim page_end_string As String
-                    For Each page_end_string In Page_page_end_string
-                        If page_count_Regex.IsMatch(page_end_string) = False Then
+                    Dim range_part As String
+                    For Each range_part In range_parts
+                        If page_count_Regex.IsMatch(range_part) = False Then
                             ' ReDim Preserve to the running count cuts off entries left from the
                             ' previous file, so tmpValue ends with only this file's pages.
                             ReDim Preserve tmpValue(tmp_count)
-                            tmpValue(tmp_count) = page_end_string
+                            tmpValue(tmp_count) = range_part
                             tmp_count = tmp_count + 1
                         Else
-                            For Master_Page_Match_num = CInt(Split(page_end_string, "-")(0)) To CInt(Split(page_end_string, "-").Last())
+                            For page_num = CInt(Split(range_part, "-")(0)) To CInt(Split(range_part, "-").Last())
                                 ReDim Preserve tmpValue(tmp_count)
-                                tmpValue(tmp_count) = CStr(Master_Page_Match_num)
+                                tmpValue(tmp_count) = CStr(page_num)
                                 tmp_count = tmp_count + 1
                             Next
                         End If
                     Next
 
                     ' The whole page selection repeats once for each copy.
-                    For copy_num As Integer = 1 To Page_Start_txt
+                    For copy_num As Integer = 1 To copies
                         For Each str As String In tmpValue
                             ' A rotation of 90 or 270 in the row swaps the page's width and
                             ' height.
@@ -521,7 +521,7 @@ Public Class PDF合并工具
                         ' When the selection has an odd number of pages, a blank page follows each
                         ' copy, so the next copy or file starts on an odd page. Five pages get a
                         ' blank sixth.
-                        If _isFirstPage Then
+                        If _padToEven Then
                             If tmpValue.Length Mod 2 = 1 Then
                                 doc.NewPage()
                                 ' The empty table gives the new page content so it is kept in the
