@@ -286,9 +286,9 @@ Public Class Word转PDF
                 获取目录文件(dir, 是否递归, ext, myFiles)
             Next
         End If
-        Dim fso As New Regex(ext, RegexOptions.IgnoreCase)
+        Dim extRegex As New Regex(ext, RegexOptions.IgnoreCase)
         For Each file In IO.Directory.GetFiles(mdir)
-            If fso.IsMatch(IO.Path.GetExtension(file)) Then myFiles.Add(file)
+            If extRegex.IsMatch(IO.Path.GetExtension(file)) Then myFiles.Add(file)
         Next
 
     End Sub

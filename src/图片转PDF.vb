@@ -221,7 +221,7 @@ Public Class 图片转PDF
             Exit Sub
         End If
 
-        Dim bo As Boolean = True
+        Dim 成功 As Boolean = True
         ' One temporary path per list item, in list order, so the merged pages follow the order
         ' shown in the list.
         Dim 转换结果(ListView1.Items.Count - 1) As String
@@ -242,7 +242,7 @@ Public Class 图片转PDF
             Try
                 每个图片转换为一个PDF(文件列表项.Text, 临时PDF)  '逐个转换为PDF
             Catch ex As Exception
-                bo = False : MsgBox("无法转换为PDF：" & 文件列表项.Text) : Exit For
+                成功 = False : MsgBox("无法转换为PDF：" & 文件列表项.Text) : Exit For
             End Try
             Probar.PerformStep()
             ' The loop runs on the UI thread, so this lets the progress bar repaint between
@@ -250,13 +250,13 @@ Public Class 图片转PDF
             Application.DoEvents()
         Next
 
-        If bo AndAlso Not PDF合并(转换结果, PF) Then bo = False : MsgBox("合并失败！")  '集中合并
+        If 成功 AndAlso Not PDF合并(转换结果, PF) Then 成功 = False : MsgBox("合并失败！")  '集中合并
 
         For Each PDF As String In 转换结果  '清理临时文件
             If PDF IsNot Nothing Then File.Delete(PDF)
         Next
 
-        If bo AndAlso MsgBox("转换成功！是否立即查看？", vbYesNo) = vbYes Then
+        If 成功 AndAlso MsgBox("转换成功！是否立即查看？", vbYesNo) = vbYes Then
             ' This opens the folder that holds the output, not the PDF itself.
             Process.Start(Directory.GetParent(保存目录.Text).FullName)
         End If
@@ -293,45 +293,45 @@ Public Class 图片转PDF
 
     Public Function PDF合并(ByVal DF() As String, ByVal DST As String) As Boolean
         Dim DOUCD As Boolean = False
-        Dim filecount As Integer = 0
-        Dim frpl As iTextSharp.text.pdf.PdfReader = Nothing
-        Dim num As Integer = 0
-        Dim nums As Integer = 0
+        Dim fileIndex As Integer = 0
+        Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
+        Dim fileCount As Integer = 0
+        Dim pageCount As Integer = 0
         Dim outpdf As iTextSharp.text.Document = Nothing
-        Dim wposPDF As iTextSharp.text.pdf.PdfWriter = Nothing
+        Dim writer As iTextSharp.text.pdf.PdfWriter = Nothing
         Dim cb As iTextSharp.text.pdf.PdfContentByte = Nothing
         Dim imp As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim rotation As Integer = 0
 
         Try
-            num = DF.Length
-            If num > 0 Then
-                frpl = New iTextSharp.text.pdf.PdfReader(DF(filecount))
-                nums = frpl.NumberOfPages
+            fileCount = DF.Length
+            If fileCount > 0 Then
+                reader = New iTextSharp.text.pdf.PdfReader(DF(fileIndex))
+                pageCount = reader.NumberOfPages
                 ' The output starts with the first page's size, and each page sets its own size
                 ' before NewPage, so mixed portrait and landscape pages keep their shapes.
-                outpdf = New iTextSharp.text.Document(frpl.GetPageSizeWithRotation(1))
-                wposPDF = iTextSharp.text.pdf.PdfWriter.GetInstance(outpdf, New FileStream(DST, FileMode.Create))
+                outpdf = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
+                writer = iTextSharp.text.pdf.PdfWriter.GetInstance(outpdf, New FileStream(DST, FileMode.Create))
                 With outpdf
                     .Open()
                 End With
-                cb = wposPDF.DirectContent
+                cb = writer.DirectContent
 
-                While filecount < num
+                While fileIndex < fileCount
                     Dim li As Integer = 0
-                    While li < nums
+                    While li < pageCount
                         li += 1
-                        outpdf.SetPageSize(frpl.GetPageSizeWithRotation(li))
+                        outpdf.SetPageSize(reader.GetPageSizeWithRotation(li))
                         outpdf.NewPage()
-                        imp = wposPDF.GetImportedPage(frpl, li)
-                        rotation = frpl.GetPageRotation(li)
+                        imp = writer.GetImportedPage(reader, li)
+                        rotation = reader.GetPageRotation(li)
                         ' Pages with a rotation of 90 or 270 are drawn through a rotating
                         ' transform so their content fits the rotated page size; other pages are
                         ' copied unchanged.
                         If rotation = 90 Then
-                            cb.AddTemplate(imp, 0, -1.0F, 1.0F, 0, 0, frpl.GetPageSizeWithRotation(li).Height)
+                            cb.AddTemplate(imp, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(li).Height)
                         ElseIf rotation = 270 Then
-                            cb.AddTemplate(imp, 0, 1.0F, -1.0F, 0, frpl.GetPageSizeWithRotation(li).Width + 60, -30)
+                            cb.AddTemplate(imp, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(li).Width + 60, -30)
                         Else
                             cb.AddTemplate(imp, 1.0F, 0, 0, 1.0F, 0, 0)
                         End If
@@ -339,10 +339,10 @@ Public Class 图片转PDF
 
                     ' The next reader is opened only while files remain, so the outer loop ends
                     ' after the last file's pages.
-                    filecount += 1
-                    If filecount < num Then
-                        frpl = New iTextSharp.text.pdf.PdfReader(DF(filecount).ToString)
-                        nums = frpl.NumberOfPages
+                    fileIndex += 1
+                    If fileIndex < fileCount Then
+                        reader = New iTextSharp.text.pdf.PdfReader(DF(fileIndex).ToString)
+                        pageCount = reader.NumberOfPages
                     End If
                 End While
                 outpdf.Close()

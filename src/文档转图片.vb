@@ -11,10 +11,10 @@ Public Class 文档转图片
     ''' <summary>Takes the active document instead of a chosen file, saved as the same temporary PDF.</summary>
     Private Sub 处理当前文档_CheckedChanged(sender As Object, e As EventArgs)
         If Not 处理当前文档.Checked Then Exit Sub
-        Dim Add As Microsoft.Office.Interop.Word.Document = GlobalState.WordApplication.ActiveDocument
-        文档输入.Text = Add.FullName
+        Dim doc As Microsoft.Office.Interop.Word.Document = GlobalState.WordApplication.ActiveDocument
+        文档输入.Text = doc.FullName
         Dim PdfTempFile As String = Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf"
-        Add.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
+        doc.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
         Dim Pdf As New PdfReader(PdfTempFile)
         起止页码.Text = "1-" & Pdf.NumberOfPages
         Pdf.Close()
@@ -34,15 +34,15 @@ Public Class 文档转图片
         Dim P As Integer
         Dim PdfTempFile As String
         If Regex.IsMatch(IO.Path.GetExtension(文档输入.Text), ".doc[x]{0,1}$", RegexOptions.IgnoreCase) Then '这里的 $ 为正则表达式
-            Dim Add As Microsoft.Office.Interop.Word.Document
-            Add = GlobalState.WordApplication.Documents.Open(文档输入.Text, Visible:=False)
+            Dim doc As Microsoft.Office.Interop.Word.Document
+            doc = GlobalState.WordApplication.Documents.Open(文档输入.Text, Visible:=False)
             ' Keep everything up to the last dot and append "~temp.pdf", so C:\a\b.docx gives
             ' C:\a\b.~temp.pdf.
             PdfTempFile = Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf"
-            Add.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
+            doc.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
             ' The hidden document is closed without saving changes.
-            Add.Close([Word].WdSaveOptions.wdDoNotSaveChanges)
-            Add = Nothing
+            doc.Close([Word].WdSaveOptions.wdDoNotSaveChanges)
+            doc = Nothing
             Pdf = New PdfReader(PdfTempFile)
         Else
             Pdf = New PdfReader(文档输入.Text)
@@ -58,9 +58,9 @@ Public Class 文档转图片
             ByVal endPage As Int32, ByVal imgFormat As Imaging.ImageFormat, ByVal myzoom As Integer)
         '创建一个pdf文件
         Dim pdfFile As O2S.Components.PDFRender4NET.PDFFile = O2S.Components.PDFRender4NET.PDFFile.Open(filePath)
-        Dim flg As Integer
-        Dim myBstu As Integer
-        myBstu = 数字补位.Text '添加
+        Dim temp As Integer
+        Dim 补位位数 As Integer
+        补位位数 = 数字补位.Text '添加
 
         If Not True = IO.Directory.Exists(directoryPath) Then IO.Directory.CreateDirectory(directoryPath)
         ' Clamp the range to the document: a start below 1 becomes 1, and an end past the page
@@ -69,9 +69,9 @@ Public Class 文档转图片
         If endPage > pdfFile.PageCount() Then endPage = pdfFile.PageCount
         ' A reversed range is swapped, so "9-3" renders pages 3 through 9.
         If beginPage > endPage Then
-            flg = beginPage
+            temp = beginPage
             beginPage = endPage
-            endPage = flg
+            endPage = temp
         End If
         For i As Int32 = beginPage To endPage
             Dim pageImage As Bitmap
@@ -85,7 +85,7 @@ Public Class 文档转图片
             ' The name is prefix, zero-padded page number and the format's ToString as extension.
             ' Width 3 turns page 7 into "007", and 1234 stays "1234" because PadLeft never
             ' truncates.
-            pageImage.Save(directoryPath + imageNamePre + i.ToString.PadLeft(myBstu, "0") + "." + imgFormat.ToString(), imgFormat)
+            pageImage.Save(directoryPath + imageNamePre + i.ToString.PadLeft(补位位数, "0") + "." + imgFormat.ToString(), imgFormat)
         Next
         pdfFile.Dispose()
     End Sub
@@ -167,12 +167,12 @@ Public Class 文档转图片
         Dim P As Integer
         Dim PdfTempFile As String
         If Regex.IsMatch(IO.Path.GetExtension(文档输入.Text), ".doc[x]{0,1}$", RegexOptions.IgnoreCase) Then '这里的 $ 为正则表达式
-            Dim Add As Microsoft.Office.Interop.Word.Document
-            Add = GlobalState.WordApplication.Documents.Open(文档输入.Text, Visible:=False)
+            Dim doc As Microsoft.Office.Interop.Word.Document
+            doc = GlobalState.WordApplication.Documents.Open(文档输入.Text, Visible:=False)
             PdfTempFile = Strings.Left(文档输入.Text, InStrRev(文档输入.Text, ".")) + "~temp.pdf"
-            Add.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
-            Add.Close([Word].WdSaveOptions.wdDoNotSaveChanges)
-            Add = Nothing
+            doc.SaveAs2(FileName:=PdfTempFile, FileFormat:=[Word].WdExportFormat.wdExportFormatPDF)
+            doc.Close([Word].WdSaveOptions.wdDoNotSaveChanges)
+            doc = Nothing
             Pdf = New PdfReader(PdfTempFile)
         Else
             Pdf = New PdfReader(文档输入.Text)
