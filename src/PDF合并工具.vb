@@ -97,7 +97,7 @@ Public Class PDF合并工具
                 ' their own value in that column.
                 If DataGridView1.SelectedRows(0).Cells(cur_col).Value IsNot Nothing Then
                     DataGridView1.Rows(cur_row).Cells(cur_col).Value = DataGridView1.Rows(cur_row - 1).Cells(cur_col).Value
-                    DataGridView1.Rows(cur_row - 1).Cells(cur_col).Value = tmpValue(cur_col).ToString
+                    DataGridView1.Rows(cur_row - 1).Cells(cur_col).Value = tmpValue(cur_col)
                 End If
             Next
             DataGridView1.Rows(cur_row - 1).Selected = True
@@ -128,7 +128,7 @@ Public Class PDF合并工具
             For cur_col = 0 To DataGridView1.Columns.Count - 1
                 If DataGridView1.SelectedRows(0).Cells(cur_col).Value IsNot Nothing Then
                     DataGridView1.Rows(cur_row).Cells(cur_col).Value = DataGridView1.Rows(cur_row + 1).Cells(cur_col).Value
-                    DataGridView1.Rows(cur_row + 1).Cells(cur_col).Value = tmpValue(cur_col).ToString
+                    DataGridView1.Rows(cur_row + 1).Cells(cur_col).Value = tmpValue(cur_col)
                 End If
             Next
             DataGridView1.Rows(cur_row + 1).Selected = True
@@ -158,7 +158,7 @@ Public Class PDF合并工具
                     ' This swaps with row 0 and does not shift rows down. With A, B, C and C
                     ' selected, the order becomes C, B, A.
                     DataGridView1.SelectedRows(0).Cells(cur_col).Value = DataGridView1.Rows(0).Cells(cur_col).Value
-                    DataGridView1.Rows(0).Cells(cur_col).Value = tmpValue(cur_col).ToString
+                    DataGridView1.Rows(0).Cells(cur_col).Value = tmpValue(cur_col)
                 End If
             Next
             DataGridView1.Rows(0).Selected = True
@@ -190,7 +190,7 @@ Public Class PDF合并工具
             For cur_col = 0 To DataGridView1.Columns.Count - 1
                 If DataGridView1.SelectedRows(0).Cells(cur_col).Value IsNot Nothing Then
                     DataGridView1.Rows(cur_row).Cells(cur_col).Value = DataGridView1.Rows(max_row).Cells(cur_col).Value
-                    DataGridView1.Rows(max_row).Cells(cur_col).Value = tmpValue(cur_col).ToString
+                    DataGridView1.Rows(max_row).Cells(cur_col).Value = tmpValue(cur_col)
                 End If
             Next
             DataGridView1.Rows(max_row).Selected = True

@@ -341,7 +341,7 @@ Public Class 图片转PDF
                     ' after the last file's pages.
                     fileIndex += 1
                     If fileIndex < fileCount Then
-                        reader = New iTextSharp.text.pdf.PdfReader(DF(fileIndex).ToString)
+                        reader = New iTextSharp.text.pdf.PdfReader(DF(fileIndex))
                         pageCount = reader.NumberOfPages
                     End If
                 End While
