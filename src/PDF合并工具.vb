@@ -26,12 +26,12 @@ Public Class PDF合并工具
             Dim oItem As System.Windows.Forms.ColumnHeader
             Dim qItem As ListViewItem
             Dim file_size As System.IO.FileInfo
-            Dim num_col As Integer = 0
+            Dim num_added As Integer = 0
             Dim pdf As iTextSharp.text.pdf.PdfReader = Nothing
             Dim num_page As Integer
             Dim cols As Integer = DataGridView1.Columns.Count
             ' The grid keeps a trailing placeholder row for user input, so Count - 1 is its index.
-            ' Each Rows.Add() inserts just above it, so num_col + rows is the row that was just
+            ' Each Rows.Add() inserts just above it, so num_added + rows is the row that was just
             ' added.
             Dim rows As Integer = DataGridView1.Rows.Count - 1
             Dim r As Regex = New Regex("\.(docx|doc)$", RegexOptions.IgnoreCase)
@@ -44,15 +44,15 @@ Public Class PDF合并工具
                 End If
                 file_size = New System.IO.FileInfo(itm)
                 DataGridView1.Rows.Add()
-                DataGridView1.Rows(num_col + rows).Cells(0).Value = itm
+                DataGridView1.Rows(num_added + rows).Cells(0).Value = itm
                 pdf = New iTextSharp.text.pdf.PdfReader(itm)
                 num_page = pdf.NumberOfPages
-                DataGridView1.Rows(num_col + rows).Cells(1).Value = num_page
+                DataGridView1.Rows(num_added + rows).Cells(1).Value = num_page
                 ' The last column is taken to be the size column, so this depends on the
                 ' designer's column order. Size is in decimal megabytes: 2,500,000 bytes shows as
                 ' "2.5MB".
-                DataGridView1.Rows(num_col + rows).Cells(cols - 1).Value = Math.Round(file_size.Length / 1000000, 2) & "MB"
-                num_col += 1
+                DataGridView1.Rows(num_added + rows).Cells(cols - 1).Value = Math.Round(file_size.Length / 1000000, 2) & "MB"
+                num_added += 1
             Next
         End If
     End Sub
@@ -598,7 +598,7 @@ Public Class PDF合并工具
         Dim oItem As System.Windows.Forms.ColumnHeader
         Dim qItem As ListViewItem
         Dim file_size As System.IO.FileInfo
-        Dim num_col As Integer = 0
+        Dim num_added As Integer = 0
         Dim pdf As iTextSharp.text.pdf.PdfReader = Nothing
         Dim num_page As Integer
         Dim cols As Integer = DataGridView1.Columns.Count
@@ -618,12 +618,12 @@ Public Class PDF合并工具
             Else
                 file_size = New System.IO.FileInfo(itm)     '获取文件大小
                 DataGridView1.Rows.Add()
-                DataGridView1.Rows(num_col + rows).Cells(0).Value = itm
+                DataGridView1.Rows(num_added + rows).Cells(0).Value = itm
                 pdf = New iTextSharp.text.pdf.PdfReader(itm)      '获取文件总页数
                 num_page = pdf.NumberOfPages
-                DataGridView1.Rows(num_col + rows).Cells(1).Value = num_page
-                DataGridView1.Rows(num_col + rows).Cells(cols - 1).Value = Math.Round(file_size.Length / 1000000, 2) & "MB"
-                num_col += 1
+                DataGridView1.Rows(num_added + rows).Cells(1).Value = num_page
+                DataGridView1.Rows(num_added + rows).Cells(cols - 1).Value = Math.Round(file_size.Length / 1000000, 2) & "MB"
+                num_added += 1
             End If
         Next
     End Sub
