@@ -31,7 +31,7 @@ Public NotInheritable Class ThisAddIn
     ''' Copies the selection's font name and size into the ribbon boxes. Any exception is swallowed,
     ''' so both boxes keep their previous text.
     ''' </summary>
-    Private Sub 通配符查找方法启动(ByVal fwewff As Word.Selection) Handles Application.WindowSelectionChange
+    Private Sub Application_WindowSelectionChange(ByVal Sel As Word.Selection) Handles Application.WindowSelectionChange
         Try
             AddInContext.RibbonWrapper.Ribbon1.fontsco.Text = GlobalState.WordApplication.Selection.Font.Name
             AddInContext.RibbonWrapper.Ribbon1.ComboBox2.Text = GlobalState.WordApplication.Selection.Font.Size
