@@ -275,7 +275,7 @@ Public Class ZL文件批量重命名
 0:      Next i
     End Sub
 
-    Private Sub 查找_TextChanged1(sender As Object, e As EventArgs) Handles 替换为.TextChanged
+    Private Sub 替换为_TextChanged(sender As Object, e As EventArgs) Handles 替换为.TextChanged
         查找_TextChanged(sender, e)
     End Sub
 

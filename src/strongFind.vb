@@ -14,7 +14,7 @@ Partial Public Class strongFind
         Call Me.Hide()
     End Sub
 
-    Private Sub 全部正则_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub strongFind_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -121,7 +121,7 @@ Partial Public Class strongFind
 
     End Sub
 
-    Private Sub net正则查找_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         If 加强版.CheckState Then
             vbs正则查找全部_加强版()
             Exit Sub
@@ -130,7 +130,7 @@ Partial Public Class strongFind
 
     End Sub
 
-    Private Sub net正则查找下一个_Click(sender As System.Object, e As System.EventArgs) Handles vbs查找下一个.Click
+    Private Sub vbs查找下一个_Click(sender As System.Object, e As System.EventArgs) Handles vbs查找下一个.Click
         If 加强版.CheckState Then
             vbs正则查找下一个_加强版()
             Exit Sub
@@ -495,7 +495,7 @@ Partial Public Class strongFind
 
 
 
-    Private Sub ID_Click(sender As System.Object, e As System.EventArgs) Handles net查找下一个.Click
+    Private Sub net查找下一个_Click(sender As System.Object, e As System.EventArgs) Handles net查找下一个.Click
         Net正则查找下一个()
     End Sub
 

@@ -9,7 +9,7 @@ Public Class 章节标题批量设置
         AddHandler 确定.Click, AddressOf 确定_Click
     End Sub
 
-    Private Sub 章节标题批量设置_Checkedged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一章.CheckedChanged
+    Private Sub 第一章_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一章.CheckedChanged
         ' Checked and Indeterminate both enable the matching style list; only Unchecked disables
         ' it.
         If 第一章.CheckState <> 0 Then
@@ -19,7 +19,7 @@ Public Class 章节标题批量设置
         End If
     End Sub
 
-    Private Sub 章节标题批量设置_Checkedged节(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一节.CheckedChanged
+    Private Sub 第一节_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一节.CheckedChanged
         If 第一节.CheckState <> 0 Then
             ComboBox2.Enabled = True
         Else
@@ -27,28 +27,28 @@ Public Class 章节标题批量设置
         End If
     End Sub
 
-    Private Sub 章节标题批量设置_Checkedged_概要(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 一.CheckedChanged
+    Private Sub 一_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 一.CheckedChanged
         If 一.CheckState <> 0 Then
             ComboBox3.Enabled = True
         Else
             ComboBox3.Enabled = False
         End If
     End Sub
-    Private Sub 章节标题批量设置_Checkedged_概要1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
+    Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
         If CheckBox4.CheckState <> 0 Then
             ComboBox4.Enabled = True
         Else
             ComboBox4.Enabled = False
         End If
     End Sub
-    Private Sub 章节标题批量设置_Checkedged_概要2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
+    Private Sub CheckBox5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
         If CheckBox5.CheckState <> 0 Then
             ComboBox5.Enabled = True
         Else
             ComboBox5.Enabled = False
         End If
     End Sub
-    Private Sub 章节标题批量设置_Checkedged_概要3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
+    Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
         If CheckBox6.CheckState <> 0 Then
             ComboBox6.Enabled = True
         Else
