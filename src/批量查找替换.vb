@@ -158,7 +158,7 @@ Public Class 批量查找替换
             With doc
                 ' When 页面 is 1, every paragraph mark becomes a space before any keyword is
                 ' searched.
-                .Range.Find.Execute(FindText:="^p", MatchWildcards:=2, ReplaceWith:=" ", Replace:=2)
+                .Range.Find.Execute(FindText:="^p", MatchWildcards:=2, ReplaceWith:=" ", Replace:=Word.WdReplace.wdReplaceAll)
             End With
         End If
         For t = 0 To UBound(关键字)
@@ -180,9 +180,9 @@ Public Class 批量查找替换
                             批注数量 = 批注数量 + 1
                             i = i + 1
                         Else
-                            ' The replacement text has "^w" and "x" removed; the final 1 replaces
+                            ' The replacement text has "^w" and "x" removed; wdReplaceOne replaces
                             ' only this one match.
-                            str.Find.Execute(关键字(t), , , 格式, , , , , , Replace(Replace(批注区域(t).Text, "^w", ""), "x", ""), 1)
+                            str.Find.Execute(关键字(t), , , 格式, , , , , , Replace(Replace(批注区域(t).Text, "^w", ""), "x", ""), Word.WdReplace.wdReplaceOne)
                             批注数量 = 批注数量 + 1
                             i = i + 1
                         End If
@@ -195,8 +195,8 @@ Public Class 批量查找替换
         Next t
 
         GlobalState.WordApplication.ScreenUpdating = True
-        ' SaveChanges -1 saves the edited document over the source file.
-        doc.Close(SaveChanges:=-1)
+        ' wdSaveChanges saves the edited document over the source file.
+        doc.Close(SaveChanges:=Word.WdSaveOptions.wdSaveChanges)
         doc = Nothing
     End Sub
     Sub 通配符快速替换文档(ByVal 文件名 As String, ByVal 关键字() As String, ByVal 替换词() As String, ByVal 格式 As Integer, _
@@ -211,18 +211,18 @@ Public Class 批量查找替换
 
         If 页面 = 1 Then
             With doc
-                .Range.Find.Execute(FindText:="^p", MatchWildcards:=2, ReplaceWith:=" ", Replace:=2)
+                .Range.Find.Execute(FindText:="^p", MatchWildcards:=2, ReplaceWith:=" ", Replace:=Word.WdReplace.wdReplaceAll)
             End With
         End If
 
         For i = 0 To UBound(关键字)
-            ' The final 2 replaces every match in the main text at once; other story ranges are
+            ' wdReplaceAll replaces every match in the main text at once; other story ranges are
             ' not searched here.
-            doc.Range().Find.Execute(关键字(i), , , 格式, , , , , , Replace(Replace(替换词(i), "^w", ""), "x", ""), 2)
+            doc.Range().Find.Execute(关键字(i), , , 格式, , , , , , Replace(Replace(替换词(i), "^w", ""), "x", ""), Word.WdReplace.wdReplaceAll)
         Next i
 
         GlobalState.WordApplication.ScreenUpdating = True
-        doc.Close(SaveChanges:=-1)
+        doc.Close(SaveChanges:=Word.WdSaveOptions.wdSaveChanges)
         doc = Nothing
     End Sub
     ''' <summary>
@@ -259,9 +259,9 @@ Public Class 批量查找替换
                     str.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                 Loop
             Next t
-            doc.Close(SaveChanges:=0)
+            doc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
         Next
-        列表文档.Close(SaveChanges:=0)
+        列表文档.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
         GlobalState.WordApplication.Documents.Add().Content.Text = 结果.ToString()
     End Sub
     Sub 批量文件多个关键词替换Range()
@@ -272,7 +272,7 @@ Public Class 批量查找替换
         For Each 文件名 As String In Me.文件列表.Items
             处理文档(Path.Combine(Me.文件目录.Text, 文件名), 关键字, 批注区域, 0, 0, 批注数量)
         Next
-        列表文档.Close(SaveChanges:=0)
+        列表文档.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
     End Sub
     Sub 批量文件多个关键词替换通配符()
         Dim 关键字() As String = Nothing
@@ -283,7 +283,7 @@ Public Class 批量查找替换
         For Each 文件名 As String In Me.文件列表.Items
             通配符快速替换文档(Path.Combine(Me.文件目录.Text, 文件名), 关键字, 替换词, IIf(Me.通配符模式.Checked, 1, 0), 0, 批注数量)
         Next
-        列表文档.Close(SaveChanges:=0)
+        列表文档.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
     End Sub
     Private Sub 图片模式_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles 图片模式.CheckedChanged
         If WordToolkit.登录状态 = False Then

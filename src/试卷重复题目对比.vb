@@ -46,7 +46,7 @@ Public Class 试卷重复题目对比
             Dim m = System.Text.RegularExpressions.Regex.Match(p.Range.Text, "^\s*\d+\s*[\.、．]\s*(.+?)\s*$")
             If m.Success Then 题目.Add(m.Groups(1).Value)
         Next
-        If opened Then doc.Close(0)
+        If opened Then doc.Close(Word.WdSaveOptions.wdDoNotSaveChanges)
         Return 题目.Distinct().ToList()
     End Function
 
