@@ -12,7 +12,7 @@ Public Class 章节标题批量设置
     Private Sub 第一章_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一章.CheckedChanged
         ' Checked and Indeterminate both enable the matching style list; only Unchecked disables
         ' it.
-        If 第一章.CheckState <> 0 Then
+        If 第一章.CheckState <> CheckState.Unchecked Then
             ComboBox1.Enabled = True
         Else
             ComboBox1.Enabled = False
@@ -20,7 +20,7 @@ Public Class 章节标题批量设置
     End Sub
 
     Private Sub 第一节_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 第一节.CheckedChanged
-        If 第一节.CheckState <> 0 Then
+        If 第一节.CheckState <> CheckState.Unchecked Then
             ComboBox2.Enabled = True
         Else
             ComboBox2.Enabled = False
@@ -28,28 +28,28 @@ Public Class 章节标题批量设置
     End Sub
 
     Private Sub 一_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 一.CheckedChanged
-        If 一.CheckState <> 0 Then
+        If 一.CheckState <> CheckState.Unchecked Then
             ComboBox3.Enabled = True
         Else
             ComboBox3.Enabled = False
         End If
     End Sub
     Private Sub CheckBox4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
-        If CheckBox4.CheckState <> 0 Then
+        If CheckBox4.CheckState <> CheckState.Unchecked Then
             ComboBox4.Enabled = True
         Else
             ComboBox4.Enabled = False
         End If
     End Sub
     Private Sub CheckBox5_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
-        If CheckBox5.CheckState <> 0 Then
+        If CheckBox5.CheckState <> CheckState.Unchecked Then
             ComboBox5.Enabled = True
         Else
             ComboBox5.Enabled = False
         End If
     End Sub
     Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
-        If CheckBox6.CheckState <> 0 Then
+        If CheckBox6.CheckState <> CheckState.Unchecked Then
             ComboBox6.Enabled = True
         Else
             ComboBox6.Enabled = False
