@@ -38,8 +38,7 @@ Public Class ColumnSort
             Else
                 ' Descending negates the ascending result instead of swapping the arguments.
                 If Integer.TryParse(str1, i1) AndAlso Integer.TryParse(str2, i2) Then
-                    Dim result As Integer = -1
-                    Return result * CompareInteger(i1, i2)
+                    Return -1 * CompareInteger(i1, i2)
                 Else
                     Return (-1 * [String].Compare(str1, str2))
                 End If

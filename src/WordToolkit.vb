@@ -26,7 +26,6 @@ Public Class WordToolkit
     Private Const ZL中文窗体标题 As String = "进度:  "
 
     Public Shared Function GetvalueFromSection(ByVal section As String, ByVal iniFile As String) As List(Of String)
-        Dim builder As New StringBuilder(32766)
         Dim buffer As String = Space(32766)
         Dim result As New List(Of String)
         GetPrivateProfileSection(section, buffer, 32766, iniFile)

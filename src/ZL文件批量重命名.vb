@@ -184,11 +184,10 @@ Public Class ZL文件批量重命名
                 未完成 = 未完成 & vbCrLf & DataGridView1.Rows(j).Cells(1).Value & "：" & ex.Message
             End Try
         Next
-        Dim MsgBoxResult As MsgBoxResult
         If 未完成 = "" Then
-            MsgBoxResult = MsgBox("已撤销至原始文件名。")
+            MsgBox("已撤销至原始文件名。")
         Else
-            MsgBoxResult = MsgBox("以下文件未能撤销：" & 未完成)
+            MsgBox("以下文件未能撤销：" & 未完成)
         End If
     End Sub
     '执行

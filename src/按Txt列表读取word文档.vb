@@ -89,7 +89,6 @@ Public Class 按Txt列表读取word文档
             If (Not System.IO.File.Exists(path)) Then
                 Continue For
             End If
-            Dim temp As String = IO.Path.GetExtension(path)
             Dim fi As IO.FileInfo = New IO.FileInfo(path)
             Dim col As ListViewItem = ListView1.Items.Add(path)
             ' Size is bytes / 1,000,000 rounded to two places, e.g. 2,345,678 bytes shows as
@@ -113,7 +112,6 @@ Public Class 按Txt列表读取word文档
                 If (Not System.IO.File.Exists(path)) Then
                     Continue For
                 End If
-                Dim temp As String = IO.Path.GetExtension(path)
                 Dim fi As IO.FileInfo = New IO.FileInfo(path)
                 Dim col As ListViewItem = ListView1.Items.Add(path)
                 col.SubItems.Add(Math.Round(fi.Length / 1000000, 2) & "MB")
@@ -134,7 +132,6 @@ Public Class 按Txt列表读取word文档
                     If (Not System.IO.File.Exists(path)) Then
                         Continue For
                     End If
-                    Dim temp As String = IO.Path.GetExtension(path)
                     Dim fi As IO.FileInfo = New IO.FileInfo(path)
                     Dim col As ListViewItem = ListView1.Items.Add(path)
                     col.SubItems.Add(Math.Round(fi.Length / 1000000, 2) & "MB")

@@ -52,12 +52,10 @@ Public Class 文档合并
                 dprr(ListBox1.SelectedIndex) = dprr(ListBox1.SelectedIndex - 1)
                 dprr(ListBox1.SelectedIndex - 1) = temp
                 ListBox1.Items.Clear()
-                Dim abc As Integer = dprr.Count
-                For rt1 As Integer = 0 To abc
+                For rt1 As Integer = 0 To dprr.Count
                     ' Entries of one character or fewer are skipped, so the blank slots left at
                     ' the end of dprr by 删除选定 never come back as list items.
-                    Dim po11 = dprr(rt1).ToString.Length > 1
-                    If po11 = True Then ListBox1.Items.Add(dprr(rt1))
+                    If dprr(rt1).ToString.Length > 1 Then ListBox1.Items.Add(dprr(rt1))
                 Next
                 ListBox1.SelectedIndex = po - 1
             End If
@@ -75,10 +73,8 @@ Public Class 文档合并
                 dprr(ListBox1.SelectedIndex) = dprr(ListBox1.SelectedIndex + 1)
                 dprr(ListBox1.SelectedIndex + 1) = temp
                 ListBox1.Items.Clear()
-                Dim abc As Integer = dprr.Count
-                For rt1 As Integer = 0 To abc
-                    Dim po11 = dprr(rt1).ToString.Length > 1
-                    If po11 = True Then ListBox1.Items.Add(dprr(rt1))
+                For rt1 As Integer = 0 To dprr.Count
+                    If dprr(rt1).ToString.Length > 1 Then ListBox1.Items.Add(dprr(rt1))
                 Next
                 ListBox1.SelectedIndex = po + 1
             End If
@@ -108,8 +104,7 @@ Public Class 文档合并
             Me.Text = "文档合并 - 当前列表中有 " & ListBox1.Items.Count
 
             '文件全部删除后合并按钮失效
-            Dim PTP = ListBox1.Items.Count = 0
-            If PTP = True Then 开始合并.Enabled = False
+            If ListBox1.Items.Count = 0 Then 开始合并.Enabled = False
         End If
 
     End Sub
