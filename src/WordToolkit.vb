@@ -21,9 +21,9 @@ Public Class WordToolkit
 
     Public Shared DefaultLength As Integer = 16
     ' The parts of the progress text, as programBarShow.进度条 builds it: "进度:  42%  message".
-    Private Const ZL时间格式渐变格式 As String = "{0:0}"
-    Private Const ZL外部信息 As String = "%  "
-    Private Const ZL中文窗体标题 As String = "进度:  "
+    Private Const 百分比格式 As String = "{0:0}"
+    Private Const 百分号分隔 As String = "%  "
+    Private Const 进度标题前缀 As String = "进度:  "
 
     Public Shared Function GetvalueFromSection(ByVal section As String, ByVal iniFile As String) As List(Of String)
         Dim buffer As String = Space(32766)
@@ -273,9 +273,9 @@ Public Class WordToolkit
         progressForm.lblProgress.Width = CInt(fullWidth * ratio)
         progressForm.lblProgress.BackColor = Color.FromArgb(176, 255, 98)
         progressForm.lblProgress.Visible = True
-        progressForm.Label1.Text = String.Format(ZL时间格式渐变格式, ratio * 100) & ZL外部信息 & message
+        progressForm.Label1.Text = String.Format(百分比格式, ratio * 100) & 百分号分隔 & message
         progressForm.Label1.BringToFront()
-        progressForm.Text = ZL中文窗体标题 & String.Format(ZL时间格式渐变格式, ratio * 100) & ZL外部信息 & message
+        progressForm.Text = 进度标题前缀 & String.Format(百分比格式, ratio * 100) & 百分号分隔 & message
         progressForm.Refresh()
 
         If (current = total) And (offset + portion = totalPortion) Then
