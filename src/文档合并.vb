@@ -3,7 +3,7 @@ Imports Word = Microsoft.Office.Interop.Word
 Imports WordAddIn.Support
 
 Public Class 文档合并
-    Dim dprr As String()
+    Dim 列表文件名 As String()
     Private Sub 添加文件_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 添加文件.Click
         With GlobalState.WordApplication.FileDialog(Microsoft.Office.Core.MsoFileDialogType.msoFileDialogFilePicker)
             .Filters.Clear()
@@ -20,21 +20,21 @@ Public Class 文档合并
                     End With
                 End If
 
-                Dim aa As String
+                Dim 文件名 As String
                 For t As Integer = 1 To .SelectedItems.Count
                     ' This strips the folder prefix and keeps only the part after InitialFileName,
                     ' for example "C:\a\" and "C:\a\b.docx" give "b.docx".
-                    aa = Microsoft.VisualBasic.Right(.SelectedItems(t), Len(.SelectedItems(t)) - Len(.InitialFileName))
-                    Me.ListBox1.Items.Add(aa)
+                    文件名 = Microsoft.VisualBasic.Right(.SelectedItems(t), Len(.SelectedItems(t)) - Len(.InitialFileName))
+                    Me.ListBox1.Items.Add(文件名)
                 Next t
 
                 TXTPath.Text = .InitialFileName '小路径赋值
                 Me.Text = "文档合并 - 当前列表中有 " & ListBox1.Items.Count
-                ' dprr mirrors the list order, and the move and delete handlers work on it, so it
+                ' 列表文件名 mirrors the list order, and the move and delete handlers work on it, so it
                 ' is rebuilt after every add.
-                ReDim dprr(0 To (ListBox1.Items.Count - 1))
+                ReDim 列表文件名(0 To (ListBox1.Items.Count - 1))
                 For rt1 As Integer = 0 To ListBox1.Items.Count - 1
-                    dprr(rt1) = ListBox1.Items.Item(rt1)
+                    列表文件名(rt1) = ListBox1.Items.Item(rt1)
                 Next
                 开始合并.Enabled = True '开始合并激活
             Else
@@ -44,42 +44,42 @@ Public Class 文档合并
     End Sub
 
     Private Sub 上移_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上移.Click
-        Dim po As Integer
+        Dim 原序号 As Integer
         Try
             If ListBox1.Items.Count > 0 And ListBox1.SelectedIndex > 0 Then
-                po = ListBox1.SelectedIndex
-                Dim temp = dprr(ListBox1.SelectedIndex).ToString
-                dprr(ListBox1.SelectedIndex) = dprr(ListBox1.SelectedIndex - 1)
-                dprr(ListBox1.SelectedIndex - 1) = temp
+                原序号 = ListBox1.SelectedIndex
+                Dim temp = 列表文件名(ListBox1.SelectedIndex).ToString
+                列表文件名(ListBox1.SelectedIndex) = 列表文件名(ListBox1.SelectedIndex - 1)
+                列表文件名(ListBox1.SelectedIndex - 1) = temp
                 ListBox1.Items.Clear()
-                For rt1 As Integer = 0 To dprr.Count
+                For rt1 As Integer = 0 To 列表文件名.Count
                     ' Entries of one character or fewer are skipped, so the blank slots left at
-                    ' the end of dprr by 删除选定 never come back as list items.
-                    If dprr(rt1).ToString.Length > 1 Then ListBox1.Items.Add(dprr(rt1))
+                    ' the end of 列表文件名 by 删除选定 never come back as list items.
+                    If 列表文件名(rt1).ToString.Length > 1 Then ListBox1.Items.Add(列表文件名(rt1))
                 Next
-                ListBox1.SelectedIndex = po - 1
+                ListBox1.SelectedIndex = 原序号 - 1
             End If
         Catch ex As Exception
-            ListBox1.SelectedIndex = po - 1
+            ListBox1.SelectedIndex = 原序号 - 1
         End Try
     End Sub
 
     Private Sub 下移_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 下移.Click
-        Dim po As Integer
+        Dim 原序号 As Integer
         Try
             If ListBox1.Items.Count > 0 And ListBox1.SelectedIndex < (ListBox1.Items.Count - 1) Then
-                po = ListBox1.SelectedIndex
-                Dim temp = dprr(ListBox1.SelectedIndex).ToString
-                dprr(ListBox1.SelectedIndex) = dprr(ListBox1.SelectedIndex + 1)
-                dprr(ListBox1.SelectedIndex + 1) = temp
+                原序号 = ListBox1.SelectedIndex
+                Dim temp = 列表文件名(ListBox1.SelectedIndex).ToString
+                列表文件名(ListBox1.SelectedIndex) = 列表文件名(ListBox1.SelectedIndex + 1)
+                列表文件名(ListBox1.SelectedIndex + 1) = temp
                 ListBox1.Items.Clear()
-                For rt1 As Integer = 0 To dprr.Count
-                    If dprr(rt1).ToString.Length > 1 Then ListBox1.Items.Add(dprr(rt1))
+                For rt1 As Integer = 0 To 列表文件名.Count
+                    If 列表文件名(rt1).ToString.Length > 1 Then ListBox1.Items.Add(列表文件名(rt1))
                 Next
-                ListBox1.SelectedIndex = po + 1
+                ListBox1.SelectedIndex = 原序号 + 1
             End If
         Catch ex As Exception
-            ListBox1.SelectedIndex = po + 1
+            ListBox1.SelectedIndex = 原序号 + 1
         End Try
     End Sub
 
@@ -92,13 +92,13 @@ Public Class 文档合并
             Dim dpy As Integer = ListBox1.SelectedIndex + spt
             Dim dpl As Integer = ListBox1.Items.Count - 1
             Dim dpr As Integer
-            ' Shifts later entries left over the deleted one, so dprr keeps its length with a
+            ' Shifts later entries left over the deleted one, so 列表文件名 keeps its length with a
             ' blank last slot, for example {a,b,c} minus a gives {b,c,""}.
             For dpr = (dpy) To dpl
-                dprr(dpr - 1) = dprr(dpr)
+                列表文件名(dpr - 1) = 列表文件名(dpr)
             Next dpr
             ' After the loop dpr equals the old item count, so this blanks the last used slot.
-            dprr(dpr - 1) = ""
+            列表文件名(dpr - 1) = ""
             ' This runs after the shift because the shift still needs the old SelectedIndex.
             ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
             Me.Text = "文档合并 - 当前列表中有 " & ListBox1.Items.Count
@@ -112,7 +112,7 @@ Public Class 文档合并
     Private Sub 清空列表_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 清空列表.Click
         ListBox1.Items.Clear()
         Me.Text = "文档合并 - 当前列表中有 " & ListBox1.Items.Count
-        ReDim dprr(0 To 0)
+        ReDim 列表文件名(0 To 0)
         开始合并.Enabled = False
     End Sub
 
@@ -129,10 +129,10 @@ Public Class 文档合并
         If ListBox1.Items.Count > 0 Then
             开始合并.Enabled = True
             GlobalState.WordApplication = AddInHost.AddInContext.ThisAddIn.Application
-            Dim doct As Word.Document
+            Dim 新文档 As Word.Document
             ' The new document is opened visible, and later InsertFile and InsertBreak calls act
             ' on the Selection.
-            doct = GlobalState.WordApplication.Documents.Add(Type.Missing, Type.Missing, Type.Missing, True)
+            新文档 = GlobalState.WordApplication.Documents.Add(Type.Missing, Type.Missing, Type.Missing, True)
             Dim t As Integer
             ' This stops at the second-last file so breaks go only between files; the last file is
             ' inserted after the loop, where t equals Count-1.
@@ -174,26 +174,26 @@ Public Class 文档合并
     Private Sub ListBox1_DragDrop(sender As Object, e As DragEventArgs) Handles ListBox1.DragDrop
 
         '获取拖放的所有文件路径
-        Dim ddrr As String()
-        ddrr = e.Data.GetData(DataFormats.FileDrop)
+        Dim 拖放文件 As String()
+        拖放文件 = e.Data.GetData(DataFormats.FileDrop)
 
         '小路径赋值
-        TXTPath.Text = System.IO.Path.GetDirectoryName(ddrr(0))
+        TXTPath.Text = System.IO.Path.GetDirectoryName(拖放文件(0))
         If Not TXTPath.Text.EndsWith("\") Then TXTPath.Text &= "\"
         ' A drop replaces the list instead of appending to it.
         ListBox1.Items.Clear()
 
-        For i As Integer = 0 To ddrr.Length - 1
-            Dim fileName As String = System.IO.Path.GetFileName(ddrr(i))
+        For i As Integer = 0 To 拖放文件.Length - 1
+            Dim fileName As String = System.IO.Path.GetFileName(拖放文件(i))
             ListBox1.Items.Add(fileName)
         Next
 
         Me.Text = "文档合并 - 当前列表中有 " & ListBox1.Items.Count
 
-        ReDim dprr(0 To (ListBox1.Items.Count - 1))
+        ReDim 列表文件名(0 To (ListBox1.Items.Count - 1))
 
         For rt1 As Integer = 0 To ListBox1.Items.Count - 1
-            dprr(rt1) = ListBox1.Items.Item(rt1)
+            列表文件名(rt1) = ListBox1.Items.Item(rt1)
         Next
         开始合并.Enabled = True
     End Sub
