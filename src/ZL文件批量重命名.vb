@@ -752,8 +752,8 @@ Public Class ZL文件批量重命名
         If 开头编号.Checked = False Then
         Else
             恢复初始状态()
-            Dim myname As String = 开始值.Text
-            If myname = "" Then
+            Dim 开始 As String = 开始值.Text
+            If 开始 = "" Then
                 Exit Sub
             End If
             Dim i As Integer, j As Integer
@@ -787,9 +787,9 @@ Public Class ZL文件批量重命名
         If 末尾编号.Checked = False Then
         Else
             恢复初始状态()
-            Dim myname As String = 补位.Value
+            Dim 补位数 As String = 补位.Value
             ' A pad width below 1 skips the suffix pass.
-            If myname < 1 Then
+            If 补位数 < 1 Then
                 Exit Sub
             End If
             Dim i As Integer, j As Integer

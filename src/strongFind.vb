@@ -37,7 +37,7 @@ Partial Public Class strongFind
     ''' the list and tree only while the panel is expanded.
     ''' </summary>
     Sub Net正则实时匹配()
-        Dim Regke As System.Text.RegularExpressions.Regex
+        Dim reg As System.Text.RegularExpressions.Regex
         Dim Count As Integer
         Dim uAll As System.Text.StringBuilder
         Dim mc As MatchCollection
@@ -59,7 +59,7 @@ Partial Public Class strongFind
 
         selectedRegexOptions = SelectOptions()
         Try
-            Regke = New Regex(TextBox3.Text, selectedRegexOptions)
+            reg = New Regex(TextBox3.Text, selectedRegexOptions)
             Dim str As String
             str = GlobalState.WordApplication.ActiveDocument.Content.Text
             If 换行符模式.CheckState Then
@@ -69,9 +69,9 @@ Partial Public Class strongFind
                 ' AppendLine adds CR LF and Left drops only the last character, so one CR stays at
                 ' the end. For example, a 10-character text becomes 12 characters here and 11 are
                 ' matched.
-                mc = Regke.Matches(Strings.Left(uAll.ToString, Len(uAll.ToString) - 1))
+                mc = reg.Matches(Strings.Left(uAll.ToString, Len(uAll.ToString) - 1))
             Else
-                mc = Regke.Matches(str)
+                mc = reg.Matches(str)
 
             End If
             Dim RangeStart As Integer
@@ -152,8 +152,8 @@ Partial Public Class strongFind
     ''' stays.
     ''' </summary>
     Sub Net正则查找全部()
-        Dim dialog, IsStart As Boolean
-        Dim Regke As System.Text.RegularExpressions.Regex
+        Dim 已询问, 继续 As Boolean
+        Dim reg As System.Text.RegularExpressions.Regex
         Dim Stra As String
         Dim mcol As MatchCollection
         Dim singleMatch As Match
@@ -173,15 +173,15 @@ Partial Public Class strongFind
         selectedRegexOptions = SelectOptions()
         Try
 
-            Regke = New Regex(TextBox3.Text, selectedRegexOptions)
+            reg = New Regex(TextBox3.Text, selectedRegexOptions)
             Stra = GlobalState.WordApplication.ActiveDocument.Content.Text
 
             If 换行符模式.CheckState Then
                 Stra = Replace(Stra, Marks.换行符标记, Chr(3))
                 M.AppendLine(Stra)
-                mcol = Regke.Matches(Strings.Left(M.ToString, Len(M.ToString) - 1))
+                mcol = reg.Matches(Strings.Left(M.ToString, Len(M.ToString) - 1))
             Else
-                mcol = Regke.Matches(Stra)
+                mcol = reg.Matches(Stra)
             End If
 
 
@@ -196,14 +196,14 @@ Partial Public Class strongFind
                 RangeEnd = mcol(i).Index + mcol(i).Length
                 CounterNumber = CounterNumber + 1
                 GlobalState.WordApplication.ActiveDocument.Range(RangeStart, RangeEnd).Editors.Add(Microsoft.Office.Interop.Word.WdEditorType.wdEditorEveryone)
-                ' The dialog flag limits the prompt to one time, when the 51st range has been
+                ' The 已询问 flag limits the prompt to one time, when the 51st range has been
                 ' added.
-                If (CounterNumber > 50) And (dialog = False) Then
-                    IsStart = MsgBox("搜索到大量内容，程序可能运行较慢，是否继续?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
-                    If (IsStart = False) Then
+                If (CounterNumber > 50) And (已询问 = False) Then
+                    继续 = MsgBox("搜索到大量内容，程序可能运行较慢，是否继续?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes
+                    If (继续 = False) Then
                         Exit For
                     Else
-                        dialog = True
+                        已询问 = True
                     End If
                 End If
             Next
@@ -348,8 +348,8 @@ Partial Public Class strongFind
         selectedRegexOptions = SelectOptions()
         Try
             GlobalState.WordApplication.ScreenUpdating = False
-            Dim Regke As System.Text.RegularExpressions.Regex
-            Regke = New Regex(TextBox3.Text, selectedRegexOptions)
+            Dim reg As System.Text.RegularExpressions.Regex
+            reg = New Regex(TextBox3.Text, selectedRegexOptions)
             Dim str As String
             str = GlobalState.WordApplication.ActiveDocument.Content.Text
 
@@ -357,9 +357,9 @@ Partial Public Class strongFind
             If 换行符模式.CheckState Then
                 str = Replace(str, Marks.换行符标记, Chr(3))
                 uAll.AppendLine(str)
-                mcol = Regke.Matches(Strings.Left(uAll.ToString, Len(uAll.ToString) - 1))
+                mcol = reg.Matches(Strings.Left(uAll.ToString, Len(uAll.ToString) - 1))
             Else
-                mcol = Regke.Matches(str)
+                mcol = reg.Matches(str)
 
             End If
 
@@ -511,9 +511,9 @@ Partial Public Class strongFind
             If 换行符模式.CheckState Then
                 str = Replace(str, Marks.换行符标记, Chr(3))
             End If
-            Dim Regke As New Regex(TextBox3.Text, SelectOptions())
-            Dim mc As Match = Regke.Match(str, GlobalState.WordApplication.Selection.End)
-            If Not mc.Success Then mc = Regke.Match(str)
+            Dim reg As New Regex(TextBox3.Text, SelectOptions())
+            Dim mc As Match = reg.Match(str, GlobalState.WordApplication.Selection.End)
+            If Not mc.Success Then mc = reg.Match(str)
             If mc.Success Then GlobalState.WordApplication.ActiveDocument.Range(mc.Index, mc.Index + mc.Length).Select()
         Catch ex As Exception
             Label6.Text = "表达式错误，请检查括号匹配"

@@ -57,13 +57,13 @@ Public Class 批量查找替换
     ''' <summary>Swaps the selected file with the one above it (偏移 -1) or below it (偏移 1).</summary>
     Private Sub 移动选定文件(ByVal 偏移 As Integer)
         Dim index As Integer
-        Dim tampzf As String
+        Dim 交换值 As String
 
         If Me.文件列表.Items.Count > 1 And Me.文件列表.SelectedIndex >= 0 And Me.文件列表.SelectedIndex + 偏移 >= 0 And Me.文件列表.SelectedIndex + 偏移 < Me.文件列表.Items.Count Then
             index = Me.文件列表.SelectedIndex
-            tampzf = Me.ArrayList1(Me.文件列表.SelectedIndex)
+            交换值 = Me.ArrayList1(Me.文件列表.SelectedIndex)
             Me.ArrayList1(Me.文件列表.SelectedIndex) = Me.ArrayList1(Me.文件列表.SelectedIndex + 偏移)
-            Me.ArrayList1(Me.文件列表.SelectedIndex + 偏移) = tampzf
+            Me.ArrayList1(Me.文件列表.SelectedIndex + 偏移) = 交换值
             Me.文件列表.Items.Clear()
             For t = 1 To Me.ArrayList1.Count
                 ' The list box is rebuilt from ArrayList1, and entries of one character or fewer

@@ -103,7 +103,7 @@ Public Class 按Txt列表读取word文档
         Dim Reg As New System.Text.RegularExpressions.Regex("[\r\n]")
 
         Dim paths As String = Clipboard.GetText()
-        Dim temp2 As Integer = 0
+        Dim 剪贴板已添加 As Integer = 0
         ' The clipboard counts only if it holds a CRLF. Lines that are not existing files are
         ' skipped.
         If (InStr(paths, VbCrLf, CompareMethod.Binary) > 0) Then
@@ -115,11 +115,11 @@ Public Class 按Txt列表读取word文档
                 Dim fi As IO.FileInfo = New IO.FileInfo(path)
                 Dim col As ListViewItem = ListView1.Items.Add(path)
                 col.SubItems.Add(Math.Round(fi.Length / 1000000, 2) & "MB")
-                temp2 = 1
+                剪贴板已添加 = 1
             Next
         End If
         ' The saved list file is loaded only when the clipboard added nothing.
-        If (temp2 = 0) Then
+        If (剪贴板已添加 = 0) Then
             paths = WordToolkit.INIRead("批量打开", "目录文件", Me.iniPath)
             If (System.IO.File.Exists(paths)) Then
                 选择文本框.Text = paths

@@ -48,9 +48,9 @@ Public Class 文档内图片提取
     End Sub
 
     Private Sub 选择保存路径(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 路径选择.Click
-        Dim path As New FolderBrowserDialog
+        Dim 对话框 As New FolderBrowserDialog
         Dim sf As String
-        With path
+        With 对话框
             .Description = "请选择PDF在硬盘上的目录位置"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 sf = .SelectedPath
@@ -65,17 +65,17 @@ Public Class 文档内图片提取
         ToolTip1.SetToolTip(PictureBox1, "由于Word文件插入图片数量众多及形态繁杂，仅对于使用Word自身工具插入的矢量图片（以绘制图形为主）识别效果良好，较难识别普通工具或微信等插件插入的图片；与此同时该功能会对全文内非文本元素造成影响。该功能已在主菜单置为最前，可以立刻运行。")
         ' ActiveDocument needs an open document when the form loads.
         GlobalState.WordApplication = AddInContext.ThisAddIn.Application
-        Dim name As String
-        name = GlobalState.WordApplication.ActiveDocument.Path '获取Word文件所在目录地址
-        Dim ttt As String
-        ttt = GlobalState.WordApplication.ActiveDocument.FullName '获取全部路径信息
-        图片保存路径.Text = name
+        Dim 目录 As String
+        目录 = GlobalState.WordApplication.ActiveDocument.Path '获取Word文件所在目录地址
+        Dim 全名 As String
+        全名 = GlobalState.WordApplication.ActiveDocument.FullName '获取全部路径信息
+        图片保存路径.Text = 目录
         ' A saved document (it has a folder) gives its file name without the extension, whatever the
         ' extension; an unsaved one's name has none and is used whole.
-        If name <> "" Then '判断是否保存过，名称是否包含文件后缀名，作为条件
-            图片名.Text = Path.GetFileNameWithoutExtension(ttt) '如果已保存，从FullName中取出不带后缀的文件名作为图片名
+        If 目录 <> "" Then '判断是否保存过，名称是否包含文件后缀名，作为条件
+            图片名.Text = Path.GetFileNameWithoutExtension(全名) '如果已保存，从FullName中取出不带后缀的文件名作为图片名
         Else
-            图片名.Text = ttt '如果未保存，直接使用文档名称作为图片名
+            图片名.Text = 全名 '如果未保存，直接使用文档名称作为图片名
         End If
     End Sub
     Private Sub 窗体置顶(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 置顶.Click

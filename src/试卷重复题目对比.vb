@@ -5,11 +5,11 @@ Public Class 试卷重复题目对比
     ''' <summary>
     ''' Used as a set: keys are the full names already in ComboBox1, and the value is always 1.
     ''' </summary>
-    Dim ar As New Dictionary(Of String, Int16)
+    Dim 名称集1 As New Dictionary(Of String, Int16)
     ''' <summary>
     ''' Same set for ComboBox2, kept separately so each list is filled on its own.
     ''' </summary>
-    Dim ar2 As New Dictionary(Of String, Int16)
+    Dim 名称集2 As New Dictionary(Of String, Int16)
     Dim app
 
     Public Sub New()
@@ -58,21 +58,21 @@ Public Class 试卷重复题目对比
         ' Seeds both sets from the current items so that rescanning open documents on each
         ' selection adds every name only once per list.
         For Each successChooseName In Me.ComboBox1.Items
-            ar.Item(successChooseName) = 1
+            名称集1.Item(successChooseName) = 1
         Next
         For Each successChooseName In Me.ComboBox2.Items
-            ar2.Item(successChooseName) = 1
+            名称集2.Item(successChooseName) = 1
         Next
         Dim doc As Word.Document
         ' Documents opened since the last selection are picked up here, so the lists grow and are
         ' never pruned.
         For Each doc In app.Documents
-            If (Not (ar.ContainsKey(doc.FullName))) Then
-                ar.Item(doc.FullName) = 1
+            If (Not (名称集1.ContainsKey(doc.FullName))) Then
+                名称集1.Item(doc.FullName) = 1
                 ComboBox1.Items.Add(doc.FullName)
             End If
-            If (Not (ar2.ContainsKey(doc.FullName))) Then
-                ar2.Item(doc.FullName) = 1
+            If (Not (名称集2.ContainsKey(doc.FullName))) Then
+                名称集2.Item(doc.FullName) = 1
                 ComboBox2.Items.Add(doc.FullName)
             End If
         Next
@@ -94,19 +94,19 @@ Public Class 试卷重复题目对比
         Dim successChooseName As String
         app = GetObject(, "kwps.Application")
         For Each successChooseName In Me.ComboBox1.Items
-            ar.Item(successChooseName) = 1
+            名称集1.Item(successChooseName) = 1
         Next
         For Each successChooseName In Me.ComboBox2.Items
-            ar2.Item(successChooseName) = 1
+            名称集2.Item(successChooseName) = 1
         Next
         Dim doc As Word.Document
         For Each doc In app.Documents
-            If (Not (ar.ContainsKey(doc.FullName))) Then
-                ar.Item(doc.FullName) = 1
+            If (Not (名称集1.ContainsKey(doc.FullName))) Then
+                名称集1.Item(doc.FullName) = 1
                 ComboBox1.Items.Add(doc.FullName)
             End If
-            If (Not (ar2.ContainsKey(doc.FullName))) Then
-                ar2.Item(doc.FullName) = 1
+            If (Not (名称集2.ContainsKey(doc.FullName))) Then
+                名称集2.Item(doc.FullName) = 1
                 ComboBox2.Items.Add(doc.FullName)
             End If
         Next
