@@ -150,7 +150,7 @@ Public Class 批量查找替换
         Dim i As Integer
         Dim 文档集 As Word.Documents
         Dim doc As Word.Document
-        Dim str As Word.Range
+        Dim 区域 As Word.Range
 
         文档集 = GlobalState.WordApplication.Documents
         doc = 文档集.Open(FileName:=文件名, Visible:=1)
@@ -162,12 +162,12 @@ Public Class 批量查找替换
             End With
         End If
         For t = 0 To UBound(关键字)
-            For Each str In doc.StoryRanges
+            For Each 区域 In doc.StoryRanges
                 ' Story ranges with two or fewer characters after trimming are skipped.
-                If Len(Trim(str.Text)) > 2 Then
-                    ' On success Find.Execute moves str onto the matched text, so the paste or
+                If Len(Trim(区域.Text)) > 2 Then
+                    ' On success Find.Execute moves 区域 onto the matched text, so the paste or
                     ' replace below acts on that match only.
-                    Do While str.Find.Execute(关键字(t), , , 格式)
+                    Do While 区域.Find.Execute(关键字(t), , , 格式)
                         '粘贴方式
                         If 格式 = 0 Then
                             ' A marker "x" at the very end of the replacement is left out of the
@@ -176,22 +176,22 @@ Public Class 批量查找替换
                             If Strings.Right(粘贴区域.Text, 1) = "x" Then
                                 粘贴区域.End = 粘贴区域.End - 1
                             End If
-                            str.FormattedText = 粘贴区域.FormattedText
+                            区域.FormattedText = 粘贴区域.FormattedText
                             批注数量 = 批注数量 + 1
                             i = i + 1
                         Else
                             ' The replacement text has "^w" and "x" removed; wdReplaceOne replaces
                             ' only this one match.
-                            str.Find.Execute(关键字(t), , , 格式, , , , , , Replace(Replace(批注区域(t).Text, "^w", ""), "x", ""), Word.WdReplace.wdReplaceOne)
+                            区域.Find.Execute(关键字(t), , , 格式, , , , , , Replace(Replace(批注区域(t).Text, "^w", ""), "x", ""), Word.WdReplace.wdReplaceOne)
                             批注数量 = 批注数量 + 1
                             i = i + 1
                         End If
                         ' Collapse to the end of the match so the next search starts after it and
                         ' the loop finishes at the end of the story.
-                        str.Find.Parent.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+                        区域.Find.Parent.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                     Loop
                 End If
-            Next str
+            Next 区域
         Next t
 
         GlobalState.WordApplication.ScreenUpdating = True
@@ -253,10 +253,10 @@ Public Class 批量查找替换
         For Each 文件名 As String In Me.文件列表.Items
             Dim doc As Word.Document = GlobalState.WordApplication.Documents.Open(FileName:=Path.Combine(Me.文件目录.Text, 文件名), Visible:=0)
             For t = 0 To UBound(关键字)
-                Dim str As Word.Range = doc.Content
-                Do While str.Find.Execute(关键字(t), , , IIf(Me.通配符模式.Checked, 1, 0))
-                    结果.Append(文件名 & vbTab & 关键字(t) & vbTab & str.Start & vbCr)
-                    str.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
+                Dim 区域 As Word.Range = doc.Content
+                Do While 区域.Find.Execute(关键字(t), , , IIf(Me.通配符模式.Checked, 1, 0))
+                    结果.Append(文件名 & vbTab & 关键字(t) & vbTab & 区域.Start & vbCr)
+                    区域.Collapse(Word.WdCollapseDirection.wdCollapseEnd)
                 Loop
             Next t
             doc.Close(SaveChanges:=Word.WdSaveOptions.wdDoNotSaveChanges)
