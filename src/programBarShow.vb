@@ -1,5 +1,5 @@
 Public Class programBarShow
-    Private Sub frmProgressBar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub programBarShow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '将Label1的父控件嵌套过来
         Label1.Parent = lblProgress
         ' Transparent only paints the parent's background, which is why Label1 is re-parented onto
