@@ -86,8 +86,7 @@ Public Class 文档合并
     Private Sub 删除选定_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除选定.Click
         If ListBox1.Items.Count > 0 And ListBox1.SelectedIndex >= 0 Then
 
-            Dim spp, spt As Integer
-            spp = ListBox1.SelectedIndex
+            Dim spt As Integer
             spt = 1
             Dim dpy As Integer = ListBox1.SelectedIndex + spt
             Dim dpl As Integer = ListBox1.Items.Count - 1
