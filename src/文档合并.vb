@@ -86,18 +86,18 @@ Public Class 文档合并
     Private Sub 删除选定_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除选定.Click
         If ListBox1.Items.Count > 0 And ListBox1.SelectedIndex >= 0 Then
 
-            Dim spt As Integer
-            spt = 1
-            Dim dpy As Integer = ListBox1.SelectedIndex + spt
-            Dim dpl As Integer = ListBox1.Items.Count - 1
-            Dim dpr As Integer
+            Dim 偏移 As Integer
+            偏移 = 1
+            Dim 起点 As Integer = ListBox1.SelectedIndex + 偏移
+            Dim 末位 As Integer = ListBox1.Items.Count - 1
+            Dim 位置 As Integer
             ' Shifts later entries left over the deleted one, so 列表文件名 keeps its length with a
             ' blank last slot, for example {a,b,c} minus a gives {b,c,""}.
-            For dpr = (dpy) To dpl
-                列表文件名(dpr - 1) = 列表文件名(dpr)
-            Next dpr
-            ' After the loop dpr equals the old item count, so this blanks the last used slot.
-            列表文件名(dpr - 1) = ""
+            For 位置 = (起点) To 末位
+                列表文件名(位置 - 1) = 列表文件名(位置)
+            Next 位置
+            ' After the loop 位置 equals the old item count, so this blanks the last used slot.
+            列表文件名(位置 - 1) = ""
             ' This runs after the shift because the shift still needs the old SelectedIndex.
             ListBox1.Items.RemoveAt(ListBox1.SelectedIndex)
             Me.Text = "文档合并 - 当前列表中有 " & ListBox1.Items.Count
