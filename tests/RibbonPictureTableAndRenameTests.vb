@@ -4,8 +4,9 @@ Imports System.Reflection
 Imports Word = Microsoft.Office.Interop.Word
 Imports Core = Microsoft.Office.Core
 
-' Issue 8: the ribbon controls that had no handler, the rename and registration dialogs.
-Public Class Issue8Tests
+' The ribbon's picture, table, blank page, outline, paste, numbering and gallery controls, and the
+' registration and batch rename dialogs.
+Public Class RibbonPictureTableAndRenameTests
     ''' <summary>A picture file of w x h pixels in a new folder.</summary>
     Private Shared Function Picture(ByVal w As Integer, ByVal h As Integer, Optional ByVal name As String = "p.png") As String
         Dim path As String = IO.Path.Combine(Host.NewFolder(), name)

@@ -1,8 +1,9 @@
 Imports Word实用工具箱
 Imports Word = Microsoft.Office.Interop.Word
 
-' Issue 13, items 6, 8, 9 and 10: question and paragraph commands tried on input made for each fault.
-Public Class Issue13ParagraphTests
+' Question and paragraph commands (B-type options, pasting without blank lines, paragraph spacing)
+' tried on input made for each edge case.
+Public Class QuestionAndParagraphInputTests
     <Fact>
     Public Sub BTypeOptionsGoOnlyToStemsOfTheirGroup()
         ' A.甲 is shared; 答案：A takes nothing, the heading ends the group, 3.丙题's own A.丙 stays.

@@ -2,9 +2,9 @@ Imports System.Drawing
 Imports Word = Microsoft.Office.Interop.Word
 Imports Word实用工具箱
 
-' Issue 11: tables, pictures, cells and page numbers kept through the jobs' saves, copies and deletes;
-' and issue 13 item 7: 文档分割 copies each page's tables and pictures.
-Public Class Issue11Tests
+' Tables, pictures, cells and page numbers kept through the jobs' saves, copies and deletes, and
+' 文档分割 copying each page's tables and pictures.
+Public Class TablesAndPicturesKeptTests
     Private Shared Function Picture() As String
         Dim path As String = IO.Path.Combine(Host.NewFolder(), "pic.png")
         Using b As New Bitmap(8, 4)

@@ -3,9 +3,9 @@ Imports iTextSharp.text
 Imports iTextSharp.text.pdf
 Imports Word实用工具箱
 
-' The PDF tools (issue 6): each form opened by its ribbon control, fed small PDFs and pictures made
+' The PDF tools: each form opened by its ribbon control, fed small PDFs and pictures made
 ' here; the files written are read back with iTextSharp.
-Public Class Issue6Tests
+Public Class PdfToolTests
     Private ReadOnly Dir As String = Host.NewFolder()
     Private Shown As List(Of String)
     Private Shared ReadOnly No As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.No

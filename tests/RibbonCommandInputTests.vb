@@ -1,8 +1,8 @@
 Imports Word实用工具箱
 
-' Issue 13: ribbon command faults seen when the commands were tried as a new user would, each through
-' its ribbon click in the host session.
-Public Class Issue13Tests
+' Ribbon commands tried as a new user would (no table of contents, the caret outside a table, a
+' selection or none, repeated options), each through its ribbon click in the host session.
+Public Class RibbonCommandInputTests
     <Fact>
     Public Sub TocLevelOneBoldWithoutTocAsksForOne()
         Dim d = Host.OpenDocument("a")

@@ -1,5 +1,6 @@
 Imports Microsoft.Office.Tools.Ribbon
 
+' The add-in's start: loaded through the host's VSTO sequence, with its ribbon built and its handlers joined.
 Public Class StartTests
     <Fact>
     Public Sub AddInLoadsThroughTheHostAndBuildsItsRibbon()

@@ -1,10 +1,10 @@
 Imports Word实用工具箱
 Imports Word = Microsoft.Office.Interop.Word
 
-' Issue 3: the ribbon commands of Ribbon1.SpacingAndHeaders, .SectionsAndPageNumbers, .UnitSpacingAndHalfWidth,
-' .ReferencesAndContents, .BuiltInCommandsAndForms and WordToolkit, clicked through the host session on
-' small documents, then the rules they rest on.
-Public Class Issue3Tests
+' The ribbon's paragraph, spacing, font, header/footer, page number, table of contents and table commands
+' and its buttons for Word's built-ins, clicked through the host session on small documents, then the
+' rules they rest on (WordToolkit's progress text and find check and the like).
+Public Class RibbonFormattingCommandTests
     Private Shared Function Doc(ParamArray lines As String()) As Word.Document
         WordToolkit.登录状态 = False
         Return Host.OpenDocument(lines)

@@ -1,8 +1,9 @@
 Imports System.Drawing
 Imports Word实用工具箱
 
-' Issue 12: faults of the find dialogs and other dialogs, each dialog opened as the ribbon opens it.
-Public Class Issue12Tests
+' The find dialogs and the exam comparison, picture deletion and chapter title dialogs, each opened as
+' the ribbon opens it.
+Public Class RibbonDialogTests
     ' ---- 批量查找替换 (Group8's launcher) ----
 
     <Fact>

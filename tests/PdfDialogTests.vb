@@ -2,8 +2,8 @@ Imports iTextSharp.text
 Imports iTextSharp.text.pdf
 Imports Word实用工具箱
 
-' Issue 12, PDF part: the page number, merge and Word to PDF dialogs, each opened by its ribbon control.
-Public Class Issue12PdfTests
+' The PDF page number, PDF merge and Word to PDF dialogs, each opened by its ribbon control.
+Public Class PdfDialogTests
     Private ReadOnly Dir As String = Host.NewFolder()
 
     ''' <summary>A PDF whose page n is 200 + n points wide and 500 high, so each page is known by its size.</summary>

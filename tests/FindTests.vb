@@ -1,7 +1,7 @@
 Imports Word = Microsoft.Office.Interop.Word
 
-' Issue 5: the find group (Group8) and the find dialogs strongFind and 批量查找替换.
-Public Class Issue5Tests
+' The find group (Group8) and the find dialogs strongFind and 批量查找替换.
+Public Class FindTests
     Private Shared Function Selected() As String
         Return Host.Session.Application.Selection.Text
     End Function

@@ -2,9 +2,9 @@ Imports System.Drawing
 Imports Word = Microsoft.Office.Interop.Word
 Imports Word实用工具箱
 
-' Issue 7: the document dialogs, each opened as the ribbon opens it (New form, Show) on documents the
+' The document dialogs, each opened as the ribbon opens it (New form, Show) on documents the
 ' test makes, then driven through its own controls.
-Public Class Issue7Tests
+Public Class DocumentDialogTests
     Private Shared Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function

@@ -1,8 +1,9 @@
 Imports Word = Microsoft.Office.Interop.Word
 Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
-' Issue 4: the commands of Ribbon1's question, chart, picture and table files, each through its ribbon click in the host session.
-Public Class Issue4Tests
+' The ribbon's question (and question-to-PowerPoint), chart, picture and table-wrap commands, each
+' through its ribbon click in the host session.
+Public Class RibbonQuestionAndPictureCommandTests
     Private Shared Function Paras(ByVal doc As Word.Document) As String()
         Return doc.Content.Text.TrimEnd(vbCr).Split(vbCr)
     End Function
