@@ -161,7 +161,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public Property Alignment As WdParagraphAlignment
             Get
-                Return CInt(GetValue("Alignment", 3))
+                Return CInt(GetValue("Alignment", CInt(WdParagraphAlignment.wdAlignParagraphJustify)))
             End Get
             Set(ByVal value As WdParagraphAlignment)
                 SetValue("Alignment", CInt(value))

@@ -95,7 +95,7 @@ Namespace Microsoft.Office.Interop.Word
                 Loop
             End If
             Dim moved As Integer = Start - target
-            If Extend IsNot Nothing AndAlso CInt(Extend) = 1 Then SetRange(target, [End]) Else SetRange(target, target)
+            If Extend IsNot Nothing AndAlso CInt(Extend) = WdMovementType.wdExtend Then SetRange(target, [End]) Else SetRange(target, target)
             Return moved
         End Function
 
@@ -111,7 +111,7 @@ Namespace Microsoft.Office.Interop.Word
                 Loop
             End If
             Dim moved As Integer = target - [End]
-            If Extend IsNot Nothing AndAlso CInt(Extend) = 1 Then SetRange(Start, target) Else SetRange(target, target)
+            If Extend IsNot Nothing AndAlso CInt(Extend) = WdMovementType.wdExtend Then SetRange(Start, target) Else SetRange(target, target)
             Return moved
         End Function
     End Class
