@@ -41,7 +41,7 @@ Namespace Microsoft.Office.Interop.Word
 
         Public ReadOnly Property Name As String
             Get
-                Return If(FullName = "", "Document" & (_app.Documents.Count), System.IO.Path.GetFileName(FullName))
+                Return If(FullName = "", "Document" & _app.Documents.Count, System.IO.Path.GetFileName(FullName))
             End Get
         End Property
 
@@ -142,11 +142,9 @@ Namespace Microsoft.Office.Interop.Word
             Chars.RemoveRange(start, [end] - start)
             Buffer.Insert(start, text)
             Chars.InsertRange(start, added)
-            Dim finalMark As Integer = 0
             If Buffer.Length = 0 OrElse Buffer(Buffer.Length - 1) <> vbCr Then
                 Buffer.Append(vbCr)
                 Chars.Add(paraFrom.Copy())
-                finalMark = 1
             End If
             Saved = False
             Dim delta As Integer = text.Length - ([end] - start)

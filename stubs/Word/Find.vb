@@ -230,12 +230,12 @@ Namespace Microsoft.Office.Interop.Word
                 End If
                 i += 1
             Loop
-            Dim body2 As String = sb.ToString()
-            If wholeWord Then body2 = "(?<!\w)" & body2 & "(?!\w)"
+            Dim expression As String = sb.ToString()
+            If wholeWord Then expression = "(?<!\w)" & expression & "(?!\w)"
             ' Word's wildcard search always matches case.
             Dim options As RegexOptions = RegexOptions.None
             If Not matchCase AndAlso Not wildcards Then options = RegexOptions.IgnoreCase
-            Return New Regex(body2, options)
+            Return New Regex(expression, options)
         End Function
 
         ''' <summary>A [...] set: ! negates; ^ codes and regex-special characters are escaped.
