@@ -45,7 +45,7 @@ Namespace Microsoft.Office.Interop.Word
             If MatchWholeWord IsNot Nothing Then Me.MatchWholeWord = CBool(MatchWholeWord)
             If MatchWildcards IsNot Nothing Then Me.MatchWildcards = CBool(MatchWildcards)
             If Forward IsNot Nothing Then Me.Forward = CBool(Forward)
-            If Wrap IsNot Nothing Then Me.Wrap = CType(CInt(Wrap), WdFindWrap)
+            If Wrap IsNot Nothing Then Me.Wrap = CType(Wrap, WdFindWrap)
             If Format IsNot Nothing Then Me.Format = CBool(Format)
             If ReplaceWith IsNot Nothing Then Replacement.Text = CStr(ReplaceWith)
             Dim mode As Integer = If(Replace Is Nothing, WdReplace.wdReplaceNone, CInt(Replace))
