@@ -23,8 +23,6 @@ Public Class PDF合并工具
             Dim itmX() As String
             itmX = FileDialog.FileNames
             Dim itm As String
-            Dim oItem As System.Windows.Forms.ColumnHeader
-            Dim qItem As ListViewItem
             Dim file_size As System.IO.FileInfo
             Dim num_added As Integer = 0
             Dim pdf As iTextSharp.text.pdf.PdfReader = Nothing
@@ -75,7 +73,6 @@ Public Class PDF合并工具
     Private Sub 上移_Click(sender As Object, e As EventArgs) Handles 上移.Click
         Dim cur_row As Integer
         Dim cur_col As Integer
-        Dim i As Integer
         If DataGridView1.SelectedRows.Count = 0 Then
             MsgBox("没有选中的行")
             Exit Sub
@@ -108,7 +105,6 @@ Public Class PDF合并工具
     Private Sub 下移_Click(sender As Object, e As EventArgs) Handles 下移.Click
         Dim cur_row As Integer
         Dim cur_col As Integer
-        Dim i As Integer
         If DataGridView1.SelectedRows.Count = 0 Then
             MsgBox("没有选中的行")
             Exit Sub
@@ -169,7 +165,6 @@ Public Class PDF合并工具
     Private Sub 移动到底部_Click(sender As Object, e As EventArgs) Handles 移动到底部.Click
         Dim cur_row As Integer
         Dim cur_col As Integer
-        Dim i As Integer
         If DataGridView1.SelectedRows.Count = 0 Then
             MsgBox("没有选中的行")
             Exit Sub
@@ -391,7 +386,6 @@ Public Class PDF合并工具
         Dim writer As pdf.PdfWriter = Nothing
         Dim fs As FileStream = Nothing
         Dim cb As pdf.PdfContentByte = Nothing
-        Dim tmppage As pdf.PdfImportedPage
         Dim page As pdf.PdfImportedPage = Nothing
         Dim rotation As Integer = 0
         Dim r As Regex = New Regex("\.(docx|doc)$", RegexOptions.IgnoreCase)
@@ -595,8 +589,6 @@ Public Class PDF合并工具
         ' FileDrop data is a String() of full paths.
         itmX = e.Data.GetData(DataFormats.FileDrop)    '将文件列表赋值到数组
         Dim itm As String
-        Dim oItem As System.Windows.Forms.ColumnHeader
-        Dim qItem As ListViewItem
         Dim file_size As System.IO.FileInfo
         Dim num_added As Integer = 0
         Dim pdf As iTextSharp.text.pdf.PdfReader = Nothing

@@ -156,7 +156,6 @@ Partial Public Class strongFind
         Dim reg As System.Text.RegularExpressions.Regex
         Dim Stra As String
         Dim mcol As MatchCollection
-        Dim singleMatch As Match
         Dim RangeStart, RangeEnd As Integer
         Dim M As System.Text.StringBuilder
         M = New System.Text.StringBuilder()
