@@ -118,9 +118,9 @@ Partial Public Class Ribbon1
 
             If (InStr(CStr(cp.Range.ParagraphFormat.Style.NameLocal), "1") Or InStr(CStr(cp.Range.ParagraphFormat.Style), "标题 1")) Then
                 reP1 = Me._wordApp.ActiveDocument.Range(cp.Range.Start, cp.Range.Start)
-                ' MoveEndUntil stops at the first character found from its set within this
-                ' paragraph, so only the text before it is bolded and the rest is unbolded.
-                reP1.MoveEndUntil("目录", Len(cp.Range.Text))
+                ' MoveEndUntil stops at the first 目, 录 or paragraph mark, so only the text
+                ' before it, within this paragraph, is bolded and the rest is unbolded.
+                reP1.MoveEndUntil("目录" & vbCr)
                 reP1.Font.Bold = 1
                 Me._wordApp.ActiveDocument.Range(reP1.End, cp.Range.End).Font.Bold = 0
             Else

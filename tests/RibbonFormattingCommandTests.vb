@@ -358,7 +358,8 @@ Public Class RibbonFormattingCommandTests
         Assert.Equal(1, d.Range(at - 3, at).Font.Bold)
         Assert.Equal(0, d.Range(at, d.Paragraphs(1).Range.End).Font.Bold)
         Assert.Equal(0, d.Paragraphs(2).Range.Font.Bold)
-        ' A level-1 entry without either character bolds nothing past its paragraph.
+        ' A level-1 entry without either character is bold to its paragraph's end, and no further.
+        Assert.Equal(1, d.Range(d.Paragraphs(3).Range.Start, d.Paragraphs(3).Range.End - 1).Font.Bold)
         Assert.Equal(0, d.Paragraphs(5).Range.Font.Bold)
     End Sub
 
